@@ -1,0 +1,56 @@
+Option Explicit On
+''' <summary>
+''' Converts "YYYYMMDD" strings to day numbers and back, so subtracting two day numbers gives the
+''' days between dates.
+''' </summary>
+Module JulGregDates
+    ''' <summary>
+    ''' Year comes from the first four characters, month from characters five and six, day from the
+    ''' last two; non-numeric parts throw.
+    ''' </summary>
+    Public Function JDNumFor(ByRef DateString_Renamed As String) As Double
+        Dim m As Short
+        Dim d As Short
+        Dim y As Short
+        Dim A As Single
+        Dim JDNum As Double
+        m = CType(Mid(DateString_Renamed, 5, 2), Short)
+        d = CType(Right(DateString_Renamed, 2), Short)
+        y = CType(Left(DateString_Renamed, 4), Short)
+        A = Int((m - 14) / 12)
+        JDNum = Int(1461 * (y + 4800 + A) / 4) + Int(367 * (m - 2 - 12 * A) / 12) - Int(3 * Int((y + 4900 + A) / 100) / 4) + d - 32075
+        JDNumFor = JDNum
+    End Function
+    Public Function DateFor(ByRef JD As Single) As String
+        Dim d_Renamed As Integer
+        Dim daystring As String
+        Dim A As Integer
+        Dim ALPHA As Double
+        Dim b As Integer
+        Dim c As Integer
+        Dim e As Integer
+        Dim M_Renamed As Object
+        Dim Y_Renamed As Short
+
+        ' Converting to Integer rounds any fractional JD to a whole day.
+        A = CType(JD + 68569, Integer)
+
+        b = CType(Int((4 * A) / 146097), Integer)
+        A = CType(A - Int(((146097 * b) + 3) / 4), Integer)
+
+        c = CType(Int((4000 * (A + 1)) / 1461001), Integer)
+        A = CType(A - Int((1461 * c) / 4) + 31, Integer)
+
+        ALPHA = Int((80 * A) / 2447)
+        d_Renamed = CType(A - Int((2447 * ALPHA) / 80), Integer)
+
+        A = CType(Int(ALPHA / 11), Integer)
+
+        M_Renamed = ALPHA + 2 - (12 * A)
+        Y_Renamed = CType((100 * (b - 49)) + c + A, Short)
+        ' Zero-padding returns the same "YYYYMMDD" layout JDNumFor reads.
+        daystring = Format(Y_Renamed, "0000") & Format(CInt(M_Renamed), "00") & Format(d_Renamed, "00")
+
+        DateFor = daystring
+    End Function
+End Module

@@ -1,0 +1,56 @@
+Partial Class MainForm
+	Inherits System.Windows.Forms.Form
+
+	Public WithEvents chkWarranty As System.Windows.Forms.CheckBox
+	Public WithEvents txtServWarranty As System.Windows.Forms.TextBox
+	Public WithEvents lblServServ As System.Windows.Forms.Label
+	Public WithEvents lblServDesc As System.Windows.Forms.Label
+	Public WithEvents lblServTotal As System.Windows.Forms.Label
+	Public WithEvents lblServNotes As System.Windows.Forms.Label
+	Public WithEvents lblServVend As System.Windows.Forms.Label
+	Public WithEvents lblServDate As System.Windows.Forms.Label
+	Public WithEvents lblServParts As System.Windows.Forms.Label
+	Public WithEvents lblServCat As System.Windows.Forms.Label
+	Public WithEvents lblServPmt As System.Windows.Forms.Label
+	Public WithEvents lblServOdo As System.Windows.Forms.Label
+	Public WithEvents lblServTax As System.Windows.Forms.Label
+	Public WithEvents lblServLabor As System.Windows.Forms.Label
+	Public WithEvents lblServVeh As System.Windows.Forms.Label
+	Public WithEvents lblServOdoUnits As System.Windows.Forms.Label
+	Public WithEvents frmService As System.Windows.Forms.GroupBox
+	Public WithEvents cmdServiceList As System.Windows.Forms.Button
+	Public WithEvents lblGridTitle As System.Windows.Forms.Label
+	Public WithEvents frmViewer As System.Windows.Forms.Panel
+	Public WithEvents lblButtons As System.Windows.Forms.Label
+	Public WithEvents lblList As System.Windows.Forms.Label
+	Public WithEvents mnuSaveAll As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuSep6 As System.Windows.Forms.ToolStripSeparator
+	Public WithEvents mnuImport As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuExport As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuSep10 As System.Windows.Forms.ToolStripSeparator
+	Public WithEvents mnuBackup As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuRestore As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuHandheld As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuSep4 As System.Windows.Forms.ToolStripSeparator
+	Public WithEvents mnuGraph As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuSep5 As System.Windows.Forms.ToolStripSeparator
+	Public WithEvents mnuPrint As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuPrintMaster As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuSep3 As System.Windows.Forms.ToolStripSeparator
+	Public WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuEditMaster As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuSepEdit2 As System.Windows.Forms.ToolStripSeparator
+	Public WithEvents mnuPrefs As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuPassword As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuEdit As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuPurchase As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuRegister As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuManual As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuAbout As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuH1 As System.Windows.Forms.ToolStripSeparator
+	Public WithEvents mnuWebsite As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuDnldUpdate As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+	Public WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+End Class
