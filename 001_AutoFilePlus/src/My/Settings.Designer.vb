@@ -51,6 +51,22 @@ Namespace My
     End Class
 End Namespace
 
+Namespace My
+    
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module MySettingsProperty
+        
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+        Friend ReadOnly Property Settings() As Global.AutoFilePlus.My.MySettings
+            Get
+                Return Global.AutoFilePlus.My.MySettings.Default
+            End Get
+        End Property
+    End Module
+End Namespace
+
 Namespace Global.RustemSoft.Skater
 <AttributeUsage(AttributeTargets.Assembly Or AttributeTargets.Class)> Public Class Skater_NET_Obfuscator
     Inherits System.Attribute
