@@ -14,19 +14,11 @@ Imports System.Text.RegularExpressions
 ''' </summary>
 Module CommonMod
 
-    ''' <summary>
-    ''' Ansi profile calls used by ReadINI and WriteINI. Window layout, the backup folder and the
-    ''' trial date live in the INI file in the data folder.
-    ''' </summary>
-    Public Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
+    ' The profile calls used by ReadINI and WriteINI (window layout, the backup folder and the trial
+    ' date live in the INI file in the data folder) and the process waits of ShellAndWait are in
+    ' stubs/Win32.
     Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
     Public Declare Function FindExecutable Lib "shell32.dll" Alias "FindExecutableA" (ByVal lpFile As String, ByVal lpDirectory As String, ByVal lpResult As String) As Integer
-
-    ' Declarations for Shell and Wait function:
-    Private Declare Function OpenProcess Lib "kernel32" (ByVal dwDesiredAccess As Integer, ByVal bInheritHandle As Integer, ByVal dwProcessID As Integer) As Integer
-    Private Declare Function CloseHandle Lib "kernel32" (ByVal hObject As Integer) As Integer
-    Private Declare Function WaitForSingleObject Lib "kernel32" (ByVal hHandle As Integer, ByVal dwMilliseconds As Integer) As Integer
 
     ' Public Access Declares.
     Public Const ODBC_ADD_DSN As Long = 1 ' Add data source.
@@ -312,7 +304,7 @@ Module CommonMod
             ' The name pattern is AutoFile-YYYYMMDD-HHMM.zip. restore_common lists only
             ' AutoFile*.zip, so the prefix must stay, and two backups in the same minute get the
             ' same name.
-            zipfile = "AutoFile-" & CStr(Year(Now)) & Format(Month(Now), "00") & Format(Day(Now), "00") & "-" & Format(Hour(Now), "00") & Format(Minute(Now), "00") & ".zip"
+            zipfile = "AutoFile-" & CStr(Year(Now)) & Format(Month(Now), "00") & Format(DateAndTime.Day(Now), "00") & "-" & Format(Hour(Now), "00") & Format(Minute(Now), "00") & ".zip"
             ' first make sure backup folder and zipfile can be created
             Try
                 If Not My.Computer.FileSystem.DirectoryExists(backupPath) Then
@@ -418,7 +410,7 @@ Module CommonMod
             ' Only WM installs write sync_mode. A "Win" install exits with no restore message.
             If InstallType = "WM" Then
                 result = MsgBox("Database restore complete. The PC software will now be closed." & CR & CR & "You must synchronize your handheld in order to update the handheld data files." & CR & CR & "PLEASE ACTIVESYNC NOW.", MsgBoxStyle.OkOnly, "Restore Complete")
-                subkeyvalue = "device_overwrites"
+                subkeyvalue = "pc_overwrites"
                 Dim regKey As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\QuareNo\AutoFile")
                 regKey.SetValue("sync_mode", subkeyvalue)
             ElseIf InstallType = "BB" Then
@@ -1006,7 +998,10 @@ Module CommonMod
     Public Sub OpenWebSite(ByRef handle As Integer, ByRef webpage As String)
 
         Try
-            System.Diagnostics.Process.Start(webpage)
+            ' The desktop's URL opener takes the address; one without a scheme is a web address,
+            ' as Windows' shell takes it.
+            If InStr(webpage, "://") = 0 Then webpage = "http://" & webpage
+            System.Diagnostics.Process.Start("xdg-open", webpage)
 
         Catch ex As Exception
             ShowError(ex, "OpenWebSite")
@@ -1109,10 +1104,10 @@ Module CommonMod
         Dim current As Double
         Dim finish As Double
 
-        curr_time = Timer
+        curr_time = DateAndTime.Timer
         finish = curr_time + sngDelay
         Do
-            current = Timer
+            current = DateAndTime.Timer
             If current < curr_time Then ' Crossed midnight
                 finish = curr_time - 86400
             End If
@@ -1466,7 +1461,7 @@ Module CommonMod
             Dim monthend() As Integer = {31, 28, 31, 30, 31, 30, 31, 31, 30, 31, 30, 31}
             ' Starting on day 25 of a 31-day month gives 39 - 31 = day 8 of the next month. A
             ' December start wraps to month 1 of the next year.
-            j = Day(Now) + 14
+            j = DateAndTime.Day(Now) + 14
             If j > monthend(Month(Now) - 1) Then
                 m = Month(Now) + 1
                 j = j - monthend(Month(Now) - 1)
@@ -1489,11 +1484,11 @@ Module CommonMod
             expired = 1
             ' While still in the start month, today's day is always past a wrapped expiry day
             ' (start day 25, expiry day 8). The two next-month tests depend on that.
-            If m = Month(Now) And j >= Day(Now) Then
+            If m = Month(Now) And j >= DateAndTime.Day(Now) Then
                 expired = 0
-            ElseIf m > 1 And m = Month(Now) + 1 And j <= Day(Now) Then
+            ElseIf m > 1 And m = Month(Now) + 1 And j <= DateAndTime.Day(Now) Then
                 expired = 0
-            ElseIf m = 1 And Month(Now) = 12 And j <= Day(Now) Then
+            ElseIf m = 1 And Month(Now) = 12 And j <= DateAndTime.Day(Now) Then
                 expired = 0
             End If
             If expired = 1 Then

@@ -177,8 +177,6 @@ Partial Class MainForm
     Private mLastFile As String
     Private mLoading As Boolean
 
-    Private Declare Ansi Function FindWindow Lib "user32" Alias "FindWindowA" (ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
-
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()
         InitializeComponent()
