@@ -44,7 +44,6 @@ Partial Friend Class MainForm
                     Me.txtFuelCost.Text = rs(8)
                     Me.txtFuelCostQty.Text = rs(9)
                     Me.txtFuelComp.Text = rs.GetString(10)
-                    origFuelOdo = Me.txtFuelOdo.Text
                     ' CheckState.Checked is 1, so "1" in the fill-up field checks the box and "0"
                     ' clears it. Any other number would not map to a named state.
                     Me.chkFillup.CheckState = System.Windows.Forms.CheckState.Checked * Val(Me.txtFuelFillup.Text)
@@ -73,6 +72,7 @@ Partial Friend Class MainForm
                         Me.txtFuelOdo.Text = Format(CDbl(rs(4)), "000000")
                         Me.txtFuelTrip.Text = Format(CDbl(rs(5)), "0.0")
                     End If
+                    origFuelOdo = Me.txtFuelOdo.Text
                     If units_volume = "UK gal" Then
                         ' Volumes are stored in US gallons. One US gallon is 0.832674184629 UK
                         ' gallons or 3.785411784 liters, so 10 US gal shows as 37.85 liters.
@@ -134,7 +134,7 @@ Partial Friend Class MainForm
                         Me.txtTripEndOdo.Text = Format(CDbl(rs.GetValue(9)), "000000.0")
                         Me.txtTripDist.Text = Format(CDbl(rs.GetValue(10)), "0.0")
                     End If
-                    origTripStartOdo = Me.txtTripStartOdo.Text
+                    oldKeyPart = Me.txtTripStartOdo.Text
                     Me.lblTripDistUnits.Text = units_distance
                     Me.lblTripEndOdoUnits.Text = units_distance
                     Me.lblTripStartOdoUnits.Text = units_distance
@@ -165,6 +165,7 @@ Partial Friend Class MainForm
                     Else
                         Me.txtServOdo.Text = Format(CDbl(rs(5)), "000000")
                     End If
+                    oldKeyPart = Me.txtServOdo.Text
                     Me.txtServWarranty.Text = rs(6)
                     Me.txtServTotal.Text = ""
                     Me.txtServParts.Text = ""
@@ -246,8 +247,8 @@ Partial Friend Class MainForm
                     Me.txtMemoNotes.Text = rs(3).ToString
                 End If
                 rs.Close()
-                origMemoTitle = txtMemoTitle.Text
-                origMemoNotes = txtMemoNotes.Text
+                fx = txtMemoTitle.Text
+                fy = txtMemoNotes.Text
             End If
 
             Exit Sub
@@ -293,12 +294,6 @@ Partial Friend Class MainForm
 
     Private Sub cboVehicles_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboVehicles.SelectedIndexChanged
         cboVeh_TextChanged(cboVehicles, New System.EventArgs())
-    End Sub
-
-    Private Sub chkFillup_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        ' Unchecked gives "0", Checked "1" and Indeterminate "2". Str puts a leading space before
-        ' non-negative numbers, and Trim removes it.
-        Me.txtFuelFillup.Text = Trim(Str(chkFillup.CheckState))
     End Sub
 
     ''' <summary>

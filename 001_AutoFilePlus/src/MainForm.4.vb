@@ -108,7 +108,7 @@ Partial Friend Class MainForm
                 '----------------------------------------------------------
                 'check to see if odometer changed
                 '------------------------------------------------------------
-                If fu_DATx(3) <> REC_LENGTH And B20AA <> "Add" And fu_DATx(3) <> REC_LENGTH Then
+                If fu_DATx(3) <> origFuelOdo And B20AA <> "Add" And fu_DATx(3) <> origFuelOdo Then
                     delete_record(txtFuelKey.Text, "AutoFileFuel")
                     B20AA = "Add"
                     newstatus = 8
@@ -216,9 +216,9 @@ Partial Friend Class MainForm
                 End If
 
                 '----------------------------------------------------------
-                'check to see if date changed
+                'check to see if start odometer changed
                 '------------------------------------------------------------
-                If TR_DATx(2) <> oldKeyPart And B20AA <> "Add" And TR_DATx(2) <> oldKeyPart Then
+                If TR_DATx(4) <> oldKeyPart And B20AA <> "Add" And TR_DATx(4) <> oldKeyPart Then
                     delete_record(txtTripKey.Text, "AutoFileTrip")
                     B20AA = "Add"
                     newstatus = 8
@@ -517,7 +517,7 @@ Partial Friend Class MainForm
                 '----------------------------------------------------------
                 'check to see if date or miles changed
                 '------------------------------------------------------------
-                If B20AA <> "Add" And (nextDate <> RM_DATx(3) Or reminder_miles <> RM_DATx(4)) Then
+                If B20AA <> "Add" And (origRemDate <> RM_DATx(3) Or origRemDist <> RM_DATx(4)) Then
                     delete_record(keyfield, "AutoFileSRem")
                     B20AA = "Add"
                     newstatus = 8

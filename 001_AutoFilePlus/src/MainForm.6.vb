@@ -4,6 +4,7 @@ Partial Friend Class MainForm
 
 	Private fx As String
 	Private fy As String
+	Private origFuelOdo, oldKeyPart, origRemDate, origRemDist As String
 	''' <summary>
 	''' Which of the fuel cost or cost-per-unit fields calc_mpg last computed: "cost" or "costqty".
 	''' </summary>
@@ -74,7 +75,7 @@ Partial Friend Class MainForm
 			load_why()
 			load_services()
 
-			gk(eventSender, eventArgs)
+			cmdFuel_Click(eventSender, eventArgs)
 
 			ChangeMode("Clear")
 			B20AA = ""
@@ -135,6 +136,8 @@ Partial Friend Class MainForm
 	End Sub
 
 	Public Sub mnuSaveAll_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuSaveAll.Click
+		' Save and Cancel show only while a record is open for adding or editing.
+		If cmdNewSave.Visible = True Then cmdNewSave_Click(cmdNewSave, New System.EventArgs())
 	End Sub
 
 	Private Sub mnuHandheld_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuHandheld.Click
@@ -150,7 +153,7 @@ Partial Friend Class MainForm
 		Dim a As Integer
 		a = FindWindow(vbNullString, "Hotsync Progress")
 		If a Then
-			gc = True
+			hotsync = True
 			Timer1.Enabled = False
 			Me.Close()
 		End If

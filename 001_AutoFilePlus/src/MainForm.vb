@@ -386,9 +386,9 @@ Partial Friend Class MainForm
 			StatusBar1.Items.Item(0).Text = "EDIT MODE"
 
 			' With no vehicles on file, an edit can only be an add.
-			If count_records("AutoFileVeh") < 1 Then edit_mode = "Add"
+			If count_records("AutoFileVeh") < 1 Then B20AA = "Add"
 		Else
-			' Any mode other than "Add" or "Edit" returns to browse and clears edit_mode.
+			' Any mode other than "Add" or "Edit" returns to browse and clears B20AA.
 			cmdAdd.Enabled = True
 			cmdEdit.Enabled = True
 			cmdDel.Enabled = True
@@ -402,7 +402,7 @@ Partial Friend Class MainForm
 			cboVehicles.Enabled = True
 			StatusBar1.Items.Item(0).Text = ""
 
-			edit_mode = ""
+			B20AA = ""
 		End If
 
 	End Sub

@@ -333,7 +333,7 @@ Module Module1
     ''' </summary>
     Function assign_ID() As String
         ' returns unique ID
-        assign_ID = Format(Year(Now), "0000") + Format(Month(Now), "00") + Format(Day(Now), "00") _
+        assign_ID = Format(Year(Now), "0000") + Format(Month(Now), "00") + Format(DateAndTime.Day(Now), "00") _
             + Format(Hour(Now), "00") + Format(Minute(Now), "00") + Format(Second(Now), "00") + "p"
     End Function
 

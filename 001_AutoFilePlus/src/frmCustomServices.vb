@@ -3,6 +3,8 @@ Option Explicit On
 Imports Microsoft.VisualBasic.Compatibility
 Friend Class frmCustomServices
 	Inherits System.Windows.Forms.Form
+	' REC_STATUS values: new, unchanged, changed and deleted, as the rest of the code writes them.
+	Private Const REC_NEW As Short = 8, REC_UNCH As Short = 0, REC_CHGE As Short = 4, REC_DEL As Short = 2
     Private Sub cboMasterList_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboMasterList.TextChanged
         Dim MasterItemsCmd As OleDb.OleDbCommand
         Dim MasterItemsRS As OleDb.OleDbDataReader

@@ -145,12 +145,12 @@ Friend Class frmGraph
         ini = ReadINI(strKey, strRecord, strTextDef, INIfile)
         ' The date is stored as a yyyymmdd integer (year*10000 + month*100 + day), so integer
         ' order matches date order and it can be compared with column 3 below.
-        tmpstart = Year(CDate(ini)) * 10000 + Month(CDate(ini)) * 100 + Day(CDate(ini))
+        tmpstart = Year(CDate(ini)) * 10000 + Month(CDate(ini)) * 100 + DateAndTime.Day(CDate(ini))
         strKey = "Main"
         strRecord = "GraphDateEnd"
         strTextDef = Now
         ini = ReadINI(strKey, strRecord, strTextDef, INIfile)
-        tmpend = Year(CDate(ini)) * 10000 + Month(CDate(ini)) * 100 + Day(CDate(ini))
+        tmpend = Year(CDate(ini)) * 10000 + Month(CDate(ini)) * 100 + DateAndTime.Day(CDate(ini))
         'Fix dates to have begin and end times
         DTGraphStart.Value = New Date(DTGraphStart.Value.Year, DTGraphStart.Value.Month, DTGraphStart.Value.Day, 0, 0, 0)
         ' Only the pickers get these times, since the query bounds already came from the settings
