@@ -677,7 +677,7 @@ Friend Class frmImport
     ''' item moves, and the selection follows it. The selection is cleared first because the list
     ''' allows several selected items.
     ''' </summary>
-    Private Sub Move(ByVal Direction As Integer)
+    Private Shadows Sub Move(ByVal Direction As Integer)
 
         Dim Temp As String
         Dim Item1 As Integer
