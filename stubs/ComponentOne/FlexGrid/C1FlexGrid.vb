@@ -164,12 +164,14 @@ Namespace Global.C1.Win.C1FlexGrid
             End Set
         End Property
 
+        ' Mono paints no cell text unless a whole line fits in the row less 4 pixels of
+        ' border and padding (17 is too short for Arial 8), so rows keep room for the font.
         Public Property DefaultSize As Integer
             Get
                 Return g.RowTemplate.Height
             End Get
             Set(ByVal value As Integer)
-                g.RowTemplate.Height = value
+                g.RowTemplate.Height = Math.Max(value, g.Font.Height + 5)
             End Set
         End Property
     End Class
