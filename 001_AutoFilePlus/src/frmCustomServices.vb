@@ -251,14 +251,14 @@ Friend Class frmCustomServices
         lstKeys.Items.Clear()
         VehicleCmd.Connection = con
         ' lstKeys is filled in the same order as cboMasterList, so an index into one is also an
-        ' index into the other.
-        VehicleCmd.CommandText = "SELECT * FROM AutoFileVeh WHERE REC_STATUS <> 2"
+        ' index into the other. Records key on the VehID; the order is frmEditMaster's.
+        VehicleCmd.CommandText = "SELECT * FROM AutoFileVeh WHERE REC_STATUS <> 2 ORDER BY [Name] Asc"
         VehicleRS = VehicleCmd.ExecuteReader
         If VehicleRS.HasRows Then
             Do While VehicleRS.Read
                 lstMasterItems.Items.Add((VehicleRS.Item(3).ToString))
                 cboMasterList.Items.Add((VehicleRS.Item(2).ToString))
-                lstKeys.Items.Add((VehicleRS.Item(2).ToString))
+                lstKeys.Items.Add((VehicleRS.Item(3).ToString))
             Loop
         End If
         VehicleRS.Close()
@@ -272,7 +272,8 @@ Friend Class frmCustomServices
         Dim servicecmd As OleDb.OleDbCommand
         Dim servicers As OleDb.OleDbDataReader
         Try
-            If lstMasterItems.Items.Count < 1 Then Exit Sub
+            ' Removing the selected item (Delete) fires this with no selection left.
+            If lstMasterItems.Items.Count < 1 Or lstMasterItems.SelectedIndex < 0 Then Exit Sub
             servicecmd = New OleDb.OleDbCommand
             servicecmd.Connection = con
             servicecmd.CommandText = "SELECT * FROM AutoFileSVeh WHERE REC_STATUS <> 2 AND Key like ?"

@@ -271,8 +271,8 @@ Friend Class frmEditMaster
                 ' This one parameter serves all ten statements below, because only CommandText
                 ' changes between them. OLE DB binds "?" by position, so the name "@Key" is never
                 ' used. The trailing % makes LIKE match every row whose Key starts with the
-                ' vehicle's key.
-                mycmd.Parameters.AddWithValue("@Key", txtKey.Text & "%")
+                ' vehicle's VehID.
+                mycmd.Parameters.AddWithValue("@Key", txtVehID.Text & "%")
                 '-----------------------------------------------------------------------
                 'remove vehicle data from AutoFileFuel
                 If InstallType = "Win" Then

@@ -611,7 +611,8 @@ Friend Class frmImport
                     'fuel
                     oleCmd.Parameters.Clear()
                     oleCmd.CommandText = "SELECT * FROM AutoFileFuel WHERE REC_STATUS <> 2 AND Key like ? ORDER BY Key DESC"
-                    oleCmd.Parameters.AddWithValue("@Key", cboVehicles.Tag.ToString)
+                    ' The % makes LIKE match every key that begins with the vehicle's ID.
+                    oleCmd.Parameters.AddWithValue("@Key", cboVehicles.Tag.ToString & "%")
 
                     oleDr = oleCmd.ExecuteReader()
 

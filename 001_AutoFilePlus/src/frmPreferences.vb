@@ -81,6 +81,8 @@ Friend Class frmPreferences
             Else
                 units_economy_short = "mpg"
             End If
+            ' Reads them back as at start-up, which also puts the currency on the entry labels.
+            load_db_prefs()
 
             ' Synchronize mode
             ' ================

@@ -16,8 +16,6 @@ Friend Class frmRegister
 		If registered Then
 			' read_reg_db reads these back at the next start.
 			save_reg_code(ID, Code, "AutoFileReg")
-			' check_exp_date gave the title "(Evaluation Version)" at start-up.
-			MainForm.Text = "AutoFile Plus - PC Companion"
 			result = MsgBox("Thank you for registering AutoFile Plus.", MsgBoxStyle.OkOnly, "Registration Complete")
 			Me.Close()
 		Else
