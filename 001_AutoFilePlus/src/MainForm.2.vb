@@ -119,6 +119,11 @@ Partial Friend Class MainForm
                         Me.dtTripStartTime.Value = New DateTime(2009, 1, 1, CInt(rs.GetString(4).Substring(0, 2)), CInt(rs.GetString(4).Substring(3, 2)), 0)
                     End If
 
+                    ' The end date, time and duration are shown too, so a save writes them back unchanged.
+                    dt = rs.GetString(5)
+                    If dt <> "" Then Me.dtTripEndDate.Value = New DateTime(CInt(dt.Substring(0, 4)), CInt(dt.Substring(4, 2)), CInt(dt.Substring(6, 2)))
+                    If rs.GetString(6) <> "" Then Me.dtTripEndTime.Value = New DateTime(2009, 1, 1, CInt(rs.GetString(6).Substring(0, 2)), CInt(rs.GetString(6).Substring(3, 2)), 0)
+                    Me.txtTripDuration.Text = rs.GetString(7)
                     Me.cboTripDest.Text = rs.GetString(11)
                     Me.cboTripCat.Text = rs.GetString(12)
                     Me.cboTripFor.Text = rs.GetString(13)
@@ -196,6 +201,7 @@ Partial Friend Class MainForm
                     Me.txtServiceRemIDNum.Text = rs.GetInt32(0)
                     Me.txtServiceRemStatus.Text = rs.GetInt16(1)
                     Me.txtServiceRemKey.Text = rs.GetString(2)
+                    Me.cboServiceRemVeh.SelectedIndex = cboVehicles.SelectedIndex
                     Dim dt As String = rs.GetString(4)
                     If dt = "" Then
                         Me.dtServiceRemDate.Value = Now
@@ -224,7 +230,8 @@ Partial Friend Class MainForm
                 ' These originals are captured even when no row matched, and then they reflect
                 ' whatever the controls already held. An empty distance is stored as "0" so it
                 ' always holds a number string.
-                origRemDate = Format(Me.dtServiceRemDate.Value, "yyyyMMdd")
+                ' An unchecked date is saved as "", so it is kept as "" here.
+                origRemDate = IIf(chkServiceRemDate.Checked, Format(Me.dtServiceRemDate.Value, "yyyyMMdd"), "")
                 origRemDist = Me.txtRemDist.Text
                 If origRemDist = "" Then
                     origRemDist = "0"

@@ -507,7 +507,8 @@ Partial Friend Class MainForm
                 Else
                     RM_DATx(3) = Format(dtServiceRemDate.Value, "yyyyMMdd")
                 End If
-                RM_DATx(4) = txtRemDist.Text
+                ' Likewise an unchecked distance box stores no distance.
+                If chkServiceRemDist.CheckState = CheckState.Checked Then RM_DATx(4) = txtRemDist.Text
                 ' A blank distance is stored as 0, which keeps the CDbl conversion and the padded
                 ' key valid for date-only reminders.
                 If RM_DATx(4) = "" Then RM_DATx(4) = "0"

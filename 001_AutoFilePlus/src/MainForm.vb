@@ -385,6 +385,8 @@ Partial Friend Class MainForm
 			cmdNewSave.Visible = True
 			StatusBar1.Items.Item(0).Text = "EDIT MODE"
 
+			' Add marks the record new for the save; later edits to its fields keep it an add.
+			If Mode = "Add" Then B20AA = "Add"
 			' With no vehicles on file, an edit can only be an add.
 			If count_records("AutoFileVeh") < 1 Then B20AA = "Add"
 		Else
