@@ -371,6 +371,9 @@ Friend Class frmGraph
 
                 ' The end reading carries forward as the floor for the next month's start.
                 Total = Var2
+                ' A month with no reading of its own or carried from before has no start, so it
+                ' gets no distance rather than the whole next reading.
+                If Var1 = 0 Then Var2 = 0
                 ' For example, a start of 1000 and an end of 1500 gives 500 before unit
                 ' conversion. Any drop or difference below 1 is plotted as 0.
                 Var1 = Var2 - Var1

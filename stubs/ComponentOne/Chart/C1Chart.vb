@@ -75,10 +75,14 @@ Namespace Global.C1.Win.C1Chart
             End Using
         End Sub
 
+        ' The page is drawn in points (k = 0.72 of the hundredths of an inch of MarginBounds), since
+        ' Mono places text on a printer in points whatever the PageUnit, which cut the labels off.
         Private Sub PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
             Dim r As Rectangle = e.MarginBounds
-            Dim f As Single = Math.Min(CSng(r.Width / Width), CSng(r.Height / Height))
-            Draw(e.Graphics, New RectangleF(r.X, r.Y, Width * f, Height * f))
+            Dim k As Single = 0.72F
+            Dim f As Single = Math.Min(CSng(r.Width / Width), CSng(r.Height / Height)) * k
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            Draw(e.Graphics, New RectangleF(r.X * k, r.Y * k, Width * f, Height * f))
         End Sub
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
