@@ -526,7 +526,9 @@ GetOut:
     End Sub
 
     Public Sub mnuExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuExit.Click
-        Application.Exit()
+        ' Closing the form runs FormClosed (the unsaved-changes prompt, the last vehicle and the
+        ' window position), which Mono's Application.Exit skips.
+        Me.Close()
     End Sub
 
 End Class
