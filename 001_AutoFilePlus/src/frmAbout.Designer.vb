@@ -36,7 +36,7 @@
         Me.lblTitle.Font = New System.Drawing.Font("Arial", 14.0!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitle.Location = New System.Drawing.Point(10, 10)
         Me.lblTitle.Name = "lblTitle"
-        Me.lblTitle.Size = New System.Drawing.Size(280, 26)
+        Me.lblTitle.Size = New System.Drawing.Size(280, 32)
         Me.lblTitle.TabIndex = 1
         Me.lblTitle.Text = "AutoFile Plus - PC Companion"
         Me.lblTitle.TextAlign = System.Drawing.ContentAlignment.TopCenter
