@@ -90,20 +90,13 @@ Public Class StartExitTests
         End Using
     End Function
 
-    ' Mono now and then fails to open the display as a program starts ("Could not open display")
-    ' and the process ends at once: it is started again then.
+    ' Starts AutoFilePlus.exe under this test's HOME; Find waits for its windows.
     Private Sub Launch()
         before = Xdo("search --name .").Split(CChar(vbLf))
         Dim si As New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False}
         si.EnvironmentVariables("HOME") = home
         si.EnvironmentVariables("MONO_IOMAP") = "all"
-        For i As Integer = 1 To 3
-            child = Process.Start(si)
-            Dim sw As Stopwatch = Stopwatch.StartNew()
-            Do Until child.WaitForExit(200) OrElse Shown(".").Any() OrElse sw.ElapsedMilliseconds > 30000
-            Loop
-            If Not child.HasExited Then Return
-        Next
+        child = Process.Start(si)
     End Sub
 
     ' The child's shown windows whose names match the pattern; windows there before it started
