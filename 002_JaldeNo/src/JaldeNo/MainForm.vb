@@ -1,11 +1,11 @@
 Namespace JaldeNo
 Public Class MainForm
 
-    Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         Try
             Dim ok_to_sync As Boolean = False
-            ' Show the form now so progress and log stay visible while the synchronization calls
-            ' below run inside this handler.
+            ' Run once the form is shown (Mono puts no form on the screen from inside Load), so
+            ' progress and log stay visible while the synchronization calls below run in this handler.
             Me.Show()
 
             pc_data_path = ""
