@@ -140,6 +140,7 @@ Partial Friend Class MainForm
                         Me.txtTripDist.Text = Format(CDbl(rs.GetValue(10)), "0.0")
                     End If
                     oldKeyPart = Me.txtTripStartOdo.Text
+                    ga = ""
                     Me.lblTripDistUnits.Text = units_distance
                     Me.lblTripEndOdoUnits.Text = units_distance
                     Me.lblTripStartOdoUnits.Text = units_distance

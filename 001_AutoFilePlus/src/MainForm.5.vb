@@ -401,8 +401,8 @@ GetOut:
             End If
 
             If import_old_data = True Then
-                Compatibility.VB6.ShowForm(frmImport, 1, Me)
-                cmdFuel_Click(eventSender, eventArgs)
+                ' As File > Import: the lists are reloaded before the fuel view opens.
+                mnuImport_Click(eventSender, eventArgs)
             End If
 
             If InstallType = "Win" Then
@@ -424,18 +424,21 @@ GetOut:
         End Try
     End Sub
 
+    ' Asked while the close can still be cancelled: Yes keeps the program and the open record.
+    Private Sub MainForm_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' The unsaved-changes prompt is skipped after a restore or a detected hotsync.
+        If justRestored = False And hotsync = False Then
+            If cmdNewSave.Visible = True Then
+                result = MsgBox("You have made changes that have not been saved." & CR & CR & "Do you want to go back and save changes?", 4, "Changes Not Saved")
+                If result = MsgBoxResult.Yes Then eventArgs.Cancel = True
+            End If
+        End If
+    End Sub
+
     Private Sub MainForm_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Dim myRoutine As String
 
         Try
-
-            ' The unsaved-changes prompt is skipped after a restore or a detected hotsync.
-            If justRestored = False And hotsync = False Then
-                If cmdNewSave.Visible = True Then
-                    result = MsgBox("You have made changes that have not been saved." & CR & CR & "Do you want to go back and save changes?", 4, "Changes Not Saved")
-                    If result = MsgBoxResult.Yes Then Exit Sub
-                End If
-            End If
 
             ' The last vehicle is saved before the form is disabled and the process ends in
             ' Finally.
@@ -526,8 +529,8 @@ GetOut:
     End Sub
 
     Public Sub mnuExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuExit.Click
-        ' Closing the form runs FormClosed (the unsaved-changes prompt, the last vehicle and the
-        ' window position), which Mono's Application.Exit skips.
+        ' Closing the form runs FormClosing (the unsaved-changes prompt) and FormClosed (the last
+        ' vehicle and the window position), which Mono's Application.Exit skips.
         Me.Close()
     End Sub
 

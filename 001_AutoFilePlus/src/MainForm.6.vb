@@ -236,7 +236,7 @@ Partial Friend Class MainForm
 
 			' End odometer = start + distance. Writing it fires calc_trip_dist(5), which ga =
 			' "odo" stops. After a distance-driven update, odometer edits no longer recompute
-			' distance.
+			' distance until the next trip record is opened.
 			If Index = 6 And ga <> "dist" Then
 				ga = "odo"
 				Me.txtTripEndOdo.Text = Format(Val(Me.txtTripStartOdo.Text) + Val(Me.txtTripDist.Text), "")

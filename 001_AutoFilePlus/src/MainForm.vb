@@ -327,6 +327,8 @@ Partial Friend Class MainForm
 			txtTripIDNum.Text = "0"
 			txtTripStatus.Text = "8"
 			txtTripKey.Text = ""
+			' Each trip record starts with both of calc_trip_dist's directions open.
+			ga = ""
 			lblTripDistUnits.Text = units_distance
 			lblTripEndOdoUnits.Text = units_distance
 			lblTripStartOdoUnits.Text = units_distance

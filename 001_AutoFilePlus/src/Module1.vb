@@ -632,7 +632,7 @@ Error_Handler:
             Else
                 SQL = "UPDATE AutoFileVeh SET REC_STATUS='" & tempStatus & "', [Name]='" + tempName + "', [VehID]='" + tempVehID _
                            + "', [Year]='" + tempYear + "', [Make]='" + tempMake + "', [Model]='" + tempModel + "', [Odometer]='" + tempOdo + "', [VIN]='" + tempVIN _
-                           + "', [Plate]='" + tempPlate + "', [Fuel]='', [Oil]='" + tempOil + "', [Tires]='" + tempTires + "', [Notes]='" + tempNotes + "', [Insurance]='" + tempIns _
+                           + "', [Plate]='" + tempPlate + "', [Fuel]='" + tempFuel + "', [Oil]='" + tempOil + "', [Tires]='" + tempTires + "', [Notes]='" + tempNotes + "', [Insurance]='" + tempIns _
                            + "' WHERE [VehID]='" + tempVehID + "'"
             End If
 

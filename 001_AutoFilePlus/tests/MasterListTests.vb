@@ -1,14 +1,20 @@
 Imports AutoFilePlus
 
 Public Class MasterListTests
-    ' Edit > Master Lists: a vehicle, a payment type (short list) and a vendor (long list) are
-    ' added and deleted, and MainForm's lists follow each time the dialog closes.
+    ' Edit > Master Lists: a vehicle (added, then edited), a payment type (short list) and a vendor
+    ' (long list) are added and deleted, and MainForm's lists follow each time the dialog closes.
     <Fact>
     Public Sub MasterListsAddAndDeleteAVehicleAPaymentTypeAndAVendor()
         Dim f As MainForm = Ui.Main()
         Ui.Run(Sub()
                    Lists(f, Sub(m)
                                 NewVehicle(m, "Test Van")
+                                ' An edit keeps the fuel grade it is saved with.
+                                m.lstMasterItems.SelectedItem = "Test Van"
+                                m.menuEdit.PerformClick()
+                                m.cboFuel.Text = "Regular"
+                                m.txtVModel.Text = "Minivan"
+                                m.cmdSave.PerformClick()
                                 m.cboMasterList.SelectedIndex = 4
                                 m.menuNew.PerformClick()
                                 m.txtMaster1.Text = "Test Voucher"
@@ -20,6 +26,7 @@ Public Class MasterListTests
                                 m.cmdSave.PerformClick()
                             End Sub)
                    Assert.Contains("Test Van", Items(f.cboVehicles))
+                   Assert.Equal("Regular|Minivan", Value("SELECT Fuel || '|' || Model FROM AutoFileVeh WHERE Name=?", "Test Van"))
                    Assert.Contains("Test Voucher", Items(f.cboFuelPmtType))
                    Assert.Contains("Test Garage", Items(f.cboServiceVend))
                    Assert.Equal("555-0199", Value("SELECT Phone FROM AutoFileVend WHERE MasterItem=?", "Test Garage"))

@@ -78,6 +78,36 @@ Public Class RecordTests
     End Sub
 
     <Fact>
+    Public Sub TripsAddedFromTheToolbarComputeTheDistanceOrTheEndOdometer()
+        Run(Sub(f)
+                Dim veh As String = Sedan(f)
+                Dim first As String = veh & "-9977599.92025030108:00", second As String = veh & "-9977577.92025030209:00"
+                Dim add As Action(Of Date, Action) = Sub(d, fill)
+                                                         f.cmdAdd.PerformClick()
+                                                         f.dtTripStartDate.Value = d
+                                                         f.dtTripStartTime.Value = d
+                                                         SetLists(f.cboTripDest, "Lake Cabin", f.cboTripCat, "Personal", f.cboTripFor, "Personal", f.cboTripWhy, "Vacation")
+                                                         fill()
+                                                         f.cmdNewSave.PerformClick()
+                                                     End Sub
+                Try
+                    f.cmdTrip.PerformClick()
+                    add(#3/1/2025 8:00:00 AM#, Sub()
+                                                   f.txtTripStartOdo.Text = "022400"
+                                                   f.txtTripEndOdo.Text = "022422"
+                                               End Sub)
+                    Assert.Equal({"22400", "22422", "22"}, Recs("AutoFileTrip", first).Single().Skip(8).Take(3).Select(Function(v) CStr(v)))
+                    ' The next trip starts where that one ended; its distance gives the end.
+                    add(#3/2/2025 9:00:00 AM#, Sub() f.txtTripDist.Text = "45")
+                    Assert.Equal({"22422", "22467", "45"}, Recs("AutoFileTrip", second).Single().Skip(8).Take(3).Select(Function(v) CStr(v)))
+                Finally
+                    Purge("AutoFileTrip", first, second)
+                    f.cmdFuel.PerformClick()
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub RemindersEditKeepsTheKeyAndTheToolbarAddsAndDeletesThem()
         Run(Sub(f)
                 Dim veh As String = Sedan(f)

@@ -60,13 +60,51 @@ Public Class StartExitTests
         ' The toolbar's Add opens a new fuel record.
         Click("^ToolStrip1$", 34, 10)
         Xdo("windowmove --sync " & w & " 120 90")
+        ' Yes goes back to the record: the program stays, and asks again while the record is open.
         Press(w, "alt+f x")
+        Press(Find("^Changes Not Saved$"), "y")
+        Threading.Thread.Sleep(1000)
+        Assert.False(child.HasExited)
+        ' With no window manager, Mono's menu takes Alt+F again only after a click on it.
+        Click("PC Companion", 28, 10)
+        Press(w, "x")
         Press(Find("^Changes Not Saved$"), "n")
         Assert.True(child.WaitForExit(15000))
         Dim ini As String = IO.Path.Combine(home, "AutoFile", "autofileplus.ini")
         Assert.Equal("120", ReadINI("Form", "Left", "", ini))
         Assert.Equal("90", ReadINI("Form", "Top", "", ini))
         Assert.Equal("Family Sedan", Db("SELECT PrefStr FROM AutoFilePrefs WHERE [Key]='last_vehicle'"))
+    End Sub
+
+    <Fact>
+    Public Sub FirstRunWithTheOldVersionsDataImportsItAndShowsItsVehicle()
+        ' A copy of the program with the older version's files beside it, and a data folder without
+        ' a database; the import dialog opens on the file it last named (kept in the INI file),
+        ' the copy of AutoFileVeh.cdb that the first run puts in the data folder.
+        Prepare("import", "")
+        IO.File.Delete(IO.Path.Combine(home, "AutoFile", "AutoFilePlus.mdb"))
+        Dim app As String = IO.Path.Combine(home, "app")
+        IO.Directory.CreateDirectory(app)
+        For Each f As String In IO.Directory.GetFiles(IO.Path.GetDirectoryName(exe))
+            IO.File.Copy(f, IO.Path.Combine(app, IO.Path.GetFileName(f)))
+        Next
+        For Each t As String In {"Main", "Prefs", "Trip", "SDat", "SRem", "Memo", "STyp", "SVeh", "Oil", "FTyp", "Pmt", "Cat", "Why", "Vend", "For", "Dest"}
+            IO.File.WriteAllText(IO.Path.Combine(app, "AutoFile" & t & ".cdb"), "")
+        Next
+        IO.File.WriteAllText(IO.Path.Combine(app, "AutoFileVeh.cdb"), "0000000001,0x0008,""Test Old Car"",""20240101120000p"",""2010"",""Honda"",""Civic"",5000,""VIN1"",""PL8"",""Regular"",""5W-30"",""All-season"",""Old notes"",""Ins"",""x""" & vbCrLf)
+        IO.File.WriteAllText(IO.Path.Combine(app, "AutoFileFuel.cdb"), "0000000001,0x0008,""20240101120000p-9994999.920240315"",""20240315"",5000,250,1,9.5,30.4,3.2,"""",""Regular"",""Corner Gas"",""Cash"",""Commute"",""Personal"",""Old fuel"",""x""" & vbCrLf)
+        IO.File.WriteAllText(IO.Path.Combine(home, "AutoFile", "autofileplus.ini"), "[Main]" & vbLf & "ImportFile=" & IO.Path.Combine(home, "AutoFile", "AutoFileVeh.cdb") & vbLf)
+        Launch(IO.Path.Combine(app, "AutoFilePlus.exe"))
+        Press(Find("Configuration$"), "Return")
+        Press(Find("^AutoFile - Import Data$"), "y")
+        Click("^&Continue$")
+        Click("^&Import$")
+        Press(Find("^Import$"), "Return")
+        ' The main window takes File > Exit at once: no message stands in front of it.
+        Press(Find("PC Companion"), "alt+f x")
+        Assert.True(child.WaitForExit(15000))
+        Assert.Equal("Test Old Car", Db("SELECT PrefStr FROM AutoFilePrefs WHERE [Key]='last_vehicle'"))
+        Assert.Equal("Old fuel", Db("SELECT Notes FROM AutoFileFuel"))
     End Sub
 
     ' A data folder of the sample database, changed by sql, under this test's own HOME.
@@ -90,10 +128,10 @@ Public Class StartExitTests
         End Using
     End Function
 
-    ' Starts AutoFilePlus.exe under this test's HOME; Find waits for its windows.
-    Private Sub Launch()
+    ' Starts AutoFilePlus.exe (or program) under this test's HOME; Find waits for its windows.
+    Private Sub Launch(Optional ByVal program As String = Nothing)
         before = Xdo("search --name .").Split(CChar(vbLf))
-        Dim si As New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False}
+        Dim si As New ProcessStartInfo("mono", """" & If(program, exe) & """") With {.UseShellExecute = False}
         si.EnvironmentVariables("HOME") = home
         si.EnvironmentVariables("MONO_IOMAP") = "all"
         child = Process.Start(si)
