@@ -68,6 +68,9 @@
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.cmdContinue
+        ' The text comes before the border style: Mono sizes a form without a control box as
+        ' captionless while its text is empty, and takes the caption's height off later.
+        Me.Text = "AutoFile Plus - Evaluation Version"
         Me.ClientSize = New System.Drawing.Size(340, 137)
         Me.ControlBox = False
         Me.Controls.Add(Me.lblInfo)
@@ -81,7 +84,6 @@
         Me.Name = "frmNag"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "AutoFile Plus - Evaluation Version"
         Me.ResumeLayout(False)
 
     End Sub

@@ -60,6 +60,9 @@
         Me.AcceptButton = Me.cmdOK
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        ' The text comes before the border style: Mono sizes a form without a control box as
+        ' captionless while its text is empty, and takes the caption's height off later.
+        Me.Text = "AutoFile Plus - Enter Password"
         Me.ClientSize = New System.Drawing.Size(274, 85)
         Me.ControlBox = False
         Me.Controls.Add(Me.lblPassword)
@@ -72,7 +75,6 @@
         Me.Name = "frmPassword"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "AutoFile Plus - Enter Password"
         Me.TopMost = True
         Me.ResumeLayout(False)
         Me.PerformLayout()

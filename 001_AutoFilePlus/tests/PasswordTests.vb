@@ -10,6 +10,7 @@ Public Class PasswordTests
                    currPW = ""
                    Modal.Drive(Of frmPassword)(Sub() VB6.ShowForm(Global.AutoFilePlus.My.MyProject.Forms.frmPassword, 1, f),
                                                Sub(p)
+                                                   Assert.True(p.cmdOK.Bottom <= p.ClientSize.Height, "OK cut off")
                                                    p.txtPassword.Text = "s3cret"
                                                    p.cmdOK.PerformClick()
                                                End Sub)
