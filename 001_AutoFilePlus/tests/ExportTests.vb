@@ -11,6 +11,7 @@ Public Class ExportTests
         Ui.Run(Sub()
                    Modal.Drive(Of frmExport)(Sub() f.mnuExport.PerformClick(),
                                              Sub(e)
+                                                 Assert.Equal({New Drawing.Size(22, 22), New Drawing.Size(22, 22)}, {e.cmdUp.Size, e.cmdDown.Size})
                                                  e.cboExport.SelectedIndex = 0
                                                  e.cboVehicles.SelectedItem = "Family Sedan"
                                                  For Each field As String In {"Fuel Cost", "Date", "Odometer"}

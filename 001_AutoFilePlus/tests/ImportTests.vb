@@ -46,6 +46,7 @@ Public Class ImportTests
     Private Sub Import(ByVal f As MainForm, ByVal setup As Action(Of frmImport))
         Modal.Drive(Of frmImport)(Sub() f.mnuImport.PerformClick(),
                                   Sub(i)
+                                      Assert.Equal({New Drawing.Size(22, 22), New Drawing.Size(22, 22)}, {i.cmdUp.Size, i.cmdDown.Size})
                                       setup(i)
                                       i.cmdImport.PerformClick()
                                   End Sub)

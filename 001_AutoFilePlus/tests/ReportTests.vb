@@ -7,10 +7,12 @@ Public Class ReportTests
         Dim f As MainForm = Ui.Main()
         Dim pages As List(Of List(Of PageItem)) = Nothing
         Dim chosen As Boolean = False
+        Dim moves As Drawing.Size() = Nothing
         Ui.Handlers("frmPrintOptions") = Sub(d)
                                              If chosen Then Return
                                              chosen = True
                                              Dim o As frmPrintOptions = d
+                                             moves = {o.cmdUp.Size, o.cmdDown.Size}
                                              o.cboPrintData.SelectedIndex = 0
                                              o.cboVehicles.SelectedIndex = o.cboVehicles.FindStringExact("Family Sedan")
                                              o.chkPrintDateRange.CheckState = CheckState.Checked
@@ -36,5 +38,6 @@ Public Class ReportTests
         Assert.Equal({"AutoFile Fuel List", "Vehicle: Family Sedan", "Date | Odometer (miles) | Fuel Cost ($)",
                       "02/02/25 | 22335 | 27.20", "01/19/25 | 22010 | 26.16", "01/05/25 | 21700 | 24.84", "78.20"}, lines.Take(7))
         Assert.EndsWith("| Page 1 of 1", lines.Last())
+        Assert.Equal({New Drawing.Size(22, 22), New Drawing.Size(22, 22)}, moves)
     End Sub
 End Class
