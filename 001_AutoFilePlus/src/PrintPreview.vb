@@ -50,6 +50,12 @@ Public Class PrintPreview
 
 
 
+    ' Centred on its parent after Load; Mono leaves it there past the screen's top or left edge,
+    ' where Windows would have kept it on the screen.
+    Private Sub PrintPreview_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
+        Me.Location = New Point(Math.Max(Me.Left, 0), Math.Max(Me.Top, 0))
+    End Sub
+
     Private Sub PrintPreview_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
