@@ -1318,6 +1318,8 @@ Module CommonMod
         tmp = ReadINI("Form", "State", "", INIfile)
         ' An absent State means no layout was saved, so the form keeps its designed bounds.
         If tmp <> "" Then
+            ' Manual, so that the form's start position does not move it again once shown.
+            f.StartPosition = FormStartPosition.Manual
             f.Left = CInt(ReadINI("Form", "Left", "0", INIfile))
             ' Values down to -10 are kept, so a window saved a few pixels past the edge stays put.
             ' Anything further off is moved to 0.

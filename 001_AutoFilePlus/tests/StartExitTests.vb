@@ -74,6 +74,10 @@ Public Class StartExitTests
         Assert.Equal("120", ReadINI("Form", "Left", "", ini))
         Assert.Equal("90", ReadINI("Form", "Top", "", ini))
         Assert.Equal("Family Sedan", Db("SELECT PrefStr FROM AutoFilePrefs WHERE [Key]='last_vehicle'"))
+        ' The next start puts the window back there.
+        Launch()
+        Click("^&Continue$")
+        Assert.Contains("X=120" & vbLf & "Y=90" & vbLf, Xdo("getwindowgeometry --shell " & Find("PC Companion")))
     End Sub
 
     <Fact>
