@@ -9,11 +9,7 @@ Public Class ImportTests
         Dim f As MainForm = Ui.Main()
         Dim dir As String = IO.Path.Combine(Ui.Home, "cdb") & "/", csv As String = Ui.Home & "/fuel.csv"
         IO.Directory.CreateDirectory(dir)
-        For Each t As String In {"Prefs", "Trip", "SDat", "SRem", "Memo", "STyp", "SVeh", "Oil", "FTyp", "Pmt", "Cat", "Why", "Vend", "For", "Dest"}
-            IO.File.WriteAllText(dir & "AutoFile" & t & ".cdb", "")
-        Next
-        IO.File.WriteAllText(dir & "AutoFileVeh.cdb", "0000000001,0x0008,""Test Old Car"",""20240101120000p"",""2010"",""Honda"",""Civic"",5000,""VIN1"",""PL8"",""Regular"",""5W-30"",""All-season"",""Old notes"",""Ins"",""x""" & vbCrLf)
-        IO.File.WriteAllText(dir & "AutoFileFuel.cdb", "0000000001,0x0008,""20240101120000p-9994999.920240315"",""20240315"",5000,250,1,9.5,30.4,3.2,"""",""Regular"",""Corner Gas"",""Cash"",""Commute"",""Personal"",""Old fuel"",""x""" & vbCrLf)
+        WriteOldVersionData(dir)
         IO.File.WriteAllText(csv, "Odometer,Date,Fuel Qty,Fuel Cost" & vbCrLf & "5300,03/29/2024,10,$32.00" & vbCrLf & "5420,4/5/24,4,13.60" & vbCrLf)
         Ui.Run(Sub()
                    Import(f, Sub(i)

@@ -149,4 +149,16 @@ Friend Module Modal
             Return c.ExecuteScalar()
         End Using
     End Function
+
+    ''' <summary>
+    ''' The older version's .cdb set in dir (AutoFileMain.cdb and a file a table): the vehicle Test
+    ''' Old Car and its fuel record; the other tables are empty.
+    ''' </summary>
+    Sub WriteOldVersionData(ByVal dir As String)
+        For Each t As String In {"Main", "Prefs", "Trip", "SDat", "SRem", "Memo", "STyp", "SVeh", "Oil", "FTyp", "Pmt", "Cat", "Why", "Vend", "For", "Dest"}
+            IO.File.WriteAllText(IO.Path.Combine(dir, "AutoFile" & t & ".cdb"), "")
+        Next
+        IO.File.WriteAllText(IO.Path.Combine(dir, "AutoFileVeh.cdb"), "0000000001,0x0008,""Test Old Car"",""20240101120000p"",""2010"",""Honda"",""Civic"",5000,""VIN1"",""PL8"",""Regular"",""5W-30"",""All-season"",""Old notes"",""Ins"",""x""" & vbCrLf)
+        IO.File.WriteAllText(IO.Path.Combine(dir, "AutoFileFuel.cdb"), "0000000001,0x0008,""20240101120000p-9994999.920240315"",""20240315"",5000,250,1,9.5,30.4,3.2,"""",""Regular"",""Corner Gas"",""Cash"",""Commute"",""Personal"",""Old fuel"",""x""" & vbCrLf)
+    End Sub
 End Module

@@ -92,11 +92,7 @@ Public Class StartExitTests
         For Each f As String In IO.Directory.GetFiles(IO.Path.GetDirectoryName(exe))
             IO.File.Copy(f, IO.Path.Combine(app, IO.Path.GetFileName(f)))
         Next
-        For Each t As String In {"Main", "Prefs", "Trip", "SDat", "SRem", "Memo", "STyp", "SVeh", "Oil", "FTyp", "Pmt", "Cat", "Why", "Vend", "For", "Dest"}
-            IO.File.WriteAllText(IO.Path.Combine(app, "AutoFile" & t & ".cdb"), "")
-        Next
-        IO.File.WriteAllText(IO.Path.Combine(app, "AutoFileVeh.cdb"), "0000000001,0x0008,""Test Old Car"",""20240101120000p"",""2010"",""Honda"",""Civic"",5000,""VIN1"",""PL8"",""Regular"",""5W-30"",""All-season"",""Old notes"",""Ins"",""x""" & vbCrLf)
-        IO.File.WriteAllText(IO.Path.Combine(app, "AutoFileFuel.cdb"), "0000000001,0x0008,""20240101120000p-9994999.920240315"",""20240315"",5000,250,1,9.5,30.4,3.2,"""",""Regular"",""Corner Gas"",""Cash"",""Commute"",""Personal"",""Old fuel"",""x""" & vbCrLf)
+        WriteOldVersionData(app)
         IO.File.WriteAllText(IO.Path.Combine(home, "AutoFile", "autofileplus.ini"), "[Main]" & vbLf & "ImportFile=" & IO.Path.Combine(home, "AutoFile", "AutoFileVeh.cdb") & vbLf)
         Launch(IO.Path.Combine(app, "AutoFilePlus.exe"))
         Press(Find("Configuration$"), "Return")

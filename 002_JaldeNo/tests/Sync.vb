@@ -71,7 +71,7 @@ Friend Module Sync
     End Sub
 
     ''' <summary>
-    ''' Runs Autofile_Sync on the UI thread as MainForm_Load does, from the registry's data_path,
+    ''' Runs Autofile_Sync on the UI thread as MainForm_Shown does, from the registry's data_path,
     ''' and returns what it added to MainForm's log.
     ''' </summary>
     Friend Function AutoFile() As String
