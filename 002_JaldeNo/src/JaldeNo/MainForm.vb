@@ -1,7 +1,7 @@
 Namespace JaldeNo
 Public Class MainForm
 
-    Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub MainForm_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         Try
             Dim ok_to_sync As Boolean = False
             ' Run once the form is shown (Mono puts no form on the screen from inside Load), so
