@@ -492,6 +492,7 @@ Partial Class frmCustomServices
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Control
+        Me.Text = "Setup Custom Services"
         Me.ClientSize = New System.Drawing.Size(455, 346)
         Me.ControlBox = False
         Me.Controls.Add(Me.ToolStrip1)
@@ -514,7 +515,6 @@ Partial Class frmCustomServices
         Me.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "Setup Custom Services"
         Me.frmInfo.ResumeLayout(False)
         Me.fraService.ResumeLayout(False)
         Me.fraService.PerformLayout()

@@ -1119,6 +1119,7 @@ Partial Class frmEditMaster
     Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
     Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
     Me.BackColor = System.Drawing.SystemColors.Control
+    Me.Text = "Edit Master List"
     Me.ClientSize = New System.Drawing.Size(509, 387)
     Me.ControlBox = False
     Me.Controls.Add(Me.txtRECID)
@@ -1142,7 +1143,6 @@ Partial Class frmEditMaster
     Me.RightToLeft = System.Windows.Forms.RightToLeft.No
     Me.ShowInTaskbar = False
     Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-    Me.Text = "Edit Master List"
     Me.frmVehicle.ResumeLayout(False)
     Me.frmVehicle.PerformLayout()
     Me.frmServices.ResumeLayout(False)

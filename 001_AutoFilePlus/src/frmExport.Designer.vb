@@ -538,6 +538,7 @@
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
 		Me.BackColor = System.Drawing.SystemColors.Control
 		Me.CancelButton = Me.cmdCancel
+		Me.Text = "Export Data"
 		Me.ClientSize = New System.Drawing.Size(506, 405)
 		Me.ControlBox = False
 		Me.Controls.Add(Me.Frame1)
@@ -558,7 +559,6 @@
 		Me.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.ShowInTaskbar = False
 		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-		Me.Text = "Export Data"
 		Me.Frame1.ResumeLayout(False)
 		Me.Frame2.ResumeLayout(False)
 		Me.Frame2.PerformLayout()

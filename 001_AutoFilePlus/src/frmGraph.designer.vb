@@ -286,6 +286,7 @@ Partial Class frmGraph
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Control
+        Me.Text = "Data Graph"
         Me.ClientSize = New System.Drawing.Size(694, 474)
         Me.ControlBox = False
         Me.Controls.Add(Me.C1Chart1)
@@ -303,7 +304,6 @@ Partial Class frmGraph
         Me.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "Data Graph"
         Me.TopMost = True
         Me.Frame1.ResumeLayout(False)
         CType(Me.C1Chart1, System.ComponentModel.ISupportInitialize).EndInit()

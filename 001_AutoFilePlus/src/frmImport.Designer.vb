@@ -677,6 +677,7 @@ Option Explicit On
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Control
         Me.CancelButton = Me.cmdCancel
+        Me.Text = "Import Data"
         Me.ClientSize = New System.Drawing.Size(502, 468)
         Me.ControlBox = False
         Me.Controls.Add(Me.Frame3)
@@ -697,7 +698,6 @@ Option Explicit On
         Me.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "Import Data"
         Me.Frame3.ResumeLayout(False)
         Me.Frame1.ResumeLayout(False)
         Me.Frame2.ResumeLayout(False)

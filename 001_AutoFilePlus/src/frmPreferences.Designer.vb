@@ -508,6 +508,7 @@ Partial Class frmPreferences
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Control
+        Me.Text = "Preferences"
         Me.ClientSize = New System.Drawing.Size(635, 284)
         Me.ControlBox = False
         Me.Controls.Add(Me.GroupBox2)
@@ -526,7 +527,6 @@ Partial Class frmPreferences
         Me.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "Preferences"
         Me.GroupBox3.ResumeLayout(False)
         Me.GroupBox1.ResumeLayout(False)
         Me.Frame2.ResumeLayout(False)

@@ -424,6 +424,7 @@ Partial Class frmPrintOptions
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
 		Me.BackColor = System.Drawing.SystemColors.Control
 		Me.CancelButton = Me.Command1
+		Me.Text = "Print Report"
 		Me.ClientSize = New System.Drawing.Size(416, 398)
 		Me.ControlBox = False
 		Me.Controls.Add(Me.Frame3)
@@ -441,7 +442,6 @@ Partial Class frmPrintOptions
 		Me.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.ShowInTaskbar = False
 		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-		Me.Text = "Print Report"
 		Me.Frame3.ResumeLayout(False)
 		Me.Frame3.PerformLayout()
 		Me.Frame1.ResumeLayout(False)

@@ -57,6 +57,7 @@
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Control
+        Me.Text = "AutoFile - Services Due"
         Me.ClientSize = New System.Drawing.Size(434, 366)
         Me.ControlBox = False
         Me.Controls.Add(Me.cmdClose)
@@ -71,7 +72,6 @@
         Me.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "AutoFile - Services Due"
         Me.TopMost = True
         Me.ResumeLayout(False)
 

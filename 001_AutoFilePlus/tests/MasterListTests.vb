@@ -8,6 +8,7 @@ Public Class MasterListTests
         Dim f As MainForm = Ui.Main()
         Ui.Run(Sub()
                    Lists(f, Sub(m)
+                                Assert.True(m.cmdClose.Bottom <= m.ClientSize.Height, "OK cut off")
                                 NewVehicle(m, "Test Van")
                                 ' An edit keeps the fuel grade it is saved with.
                                 m.lstMasterItems.SelectedItem = "Test Van"
