@@ -6,7 +6,6 @@ Public Class MainForm
             Dim ok_to_sync As Boolean = False
             ' Run once the form is shown (Mono puts no form on the screen from inside Load), so
             ' progress and log stay visible while the synchronization calls below run in this handler.
-            Me.Show()
 
             pc_data_path = ""
             Dim reg As Microsoft.Win32.RegistryKey
