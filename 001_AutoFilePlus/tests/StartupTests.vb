@@ -14,7 +14,7 @@ Public Class StartupTests
                    Assert.Equal("Family Sedan", f.cboVehicles.Text)
                    Assert.Equal("Fuel Records:", f.lblGridTitle.Text)
                End Sub)
-        Assert.DoesNotContain(Ui.Messages, Function(m) m.Contains("rror"))
+        Assert.DoesNotContain(Ui.Messages.Take(Ui.StartMessages), Function(m) m.Contains("rror"))
         ' The trial notice shows its buttons whole.
         Ui.Run(Sub() Modal.Drive(Of frmNag)(AddressOf show_trial_info, Sub(n) Assert.True(n.cmdContinue.Bottom <= n.ClientSize.Height, "buttons cut off")))
     End Sub

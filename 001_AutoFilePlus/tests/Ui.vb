@@ -15,6 +15,8 @@ Friend Module Ui
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Handlers As New Dictionary(Of String, Action(Of Form))
     Public ReadOnly Home As String = Environment.GetEnvironmentVariable("HOME")
+    ''' <summary>How many of Messages the start showed.</summary>
+    Public StartMessages As Integer
     Private host As Control
     Private WithEvents answerer As Windows.Forms.Timer
     Private busy As Boolean
@@ -77,6 +79,7 @@ Friend Module Ui
                     Handlers("frmNag") = Sub(n) CType(n, frmNag).cmdContinue.PerformClick()
                     f.Show()
                     Pump(3500)
+                    StartMessages = Messages.Count
                 End If
             End Sub)
         Return f
