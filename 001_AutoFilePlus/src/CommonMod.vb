@@ -195,6 +195,8 @@ Module CommonMod
                 ' connection.
                 rdr3.Close()
                 result = cmdTmp3.ExecuteNonQuery()
+            Else
+                rdr3.Close()
             End If
         Catch ex As Exception
             ShowError(ex, "delete_record")
@@ -227,6 +229,8 @@ Module CommonMod
                 End If
                 rdr3.Close()
                 result = cmdTmp3.ExecuteNonQuery()
+            Else
+                rdr3.Close()
             End If
 
         Catch ex As Exception
@@ -261,6 +265,8 @@ Module CommonMod
                 End If
                 rdr3.Close()
                 result = cmdTmp3.ExecuteNonQuery()
+            Else
+                rdr3.Close()
             End If
         Catch ex As Exception
             ShowError(ex, "delete_record_bynum")
@@ -724,10 +730,10 @@ Module CommonMod
     ''' </summary>
     Public Sub DeleteDSN(ByVal sDSN As String)
 
-        'delete the DSN
-        Dim regKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\ODBC\ODBC.INI\ODBC Data Sources\" & sDSN)
+        'delete the DSN, a value of the data sources key (see MakeDSN)
+        Dim regKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\ODBC\ODBC.INI\ODBC Data Sources", True)
         If Not (regKey Is Nothing) Then
-            Registry.CurrentUser.DeleteSubKeyTree("Software\ODBC\ODBC.INI\ODBC Data Sources\" & sDSN)
+            regKey.DeleteValue(sDSN, False)
         End If
         'delete driver source
         regKey = Registry.CurrentUser.OpenSubKey("Software\ODBC\ODBC.INI\" & sDSN)
@@ -851,12 +857,12 @@ Module CommonMod
 
     ''' <summary>
     ''' Exits at once with End when the named mutex already exists. The mutex is released right
-    ''' after creation.
+    ''' after creation, and kept (Static) for the life of the program.
     ''' </summary>
     Public Sub check_single_instance()
 
         Dim foundFile As Boolean
-        Dim mut As System.Threading.Mutex
+        Static mut As System.Threading.Mutex
 
         mut = New System.Threading.Mutex(True, "QuareNo-AutoFile", foundFile)
         If foundFile Then
@@ -1077,13 +1083,14 @@ Module CommonMod
     End Function
 
     ''' <summary>
-    ''' Builds one RTF line with a bold label. Braces are escaped and line breaks become indented
-    ''' new lines. An empty field gives "", so its label is dropped. fld is ByRef and is changed for
-    ''' the caller.
+    ''' Builds one RTF line with a bold label. Backslashes and braces are escaped and line breaks
+    ''' become indented new lines. An empty field gives "", so its label is dropped. fld is ByRef and
+    ''' is changed for the caller.
     ''' </summary>
     Public Function rtf_field(ByRef lbl As String, ByRef fld As String) As String
 
         If fld <> "" Then
+            fld = Replace(fld, "\", "\\")
             fld = Replace(fld, "}", "\}")
             fld = Replace(fld, "{", "\{")
             fld = Replace(fld, CR, "\line\tab ")
@@ -1109,7 +1116,7 @@ Module CommonMod
         Do
             current = DateAndTime.Timer
             If current < curr_time Then ' Crossed midnight
-                finish = curr_time - 86400
+                finish = curr_time + sngDelay - 86400
             End If
             System.Windows.Forms.Application.DoEvents()
         Loop While current < finish
