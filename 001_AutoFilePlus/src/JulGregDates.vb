@@ -17,7 +17,8 @@ Module JulGregDates
         m = CType(Mid(DateString_Renamed, 5, 2), Short)
         d = CType(Right(DateString_Renamed, 2), Short)
         y = CType(Left(DateString_Renamed, 4), Short)
-        A = Int((m - 14) / 12)
+        ' Fix truncates toward zero: January and February give -1, the other months 0.
+        A = Fix((m - 14) / 12)
         JDNum = Int(1461 * (y + 4800 + A) / 4) + Int(367 * (m - 2 - 12 * A) / 12) - Int(3 * Int((y + 4900 + A) / 100) / 4) + d - 32075
         JDNumFor = JDNum
     End Function

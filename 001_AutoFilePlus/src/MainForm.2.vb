@@ -9,12 +9,12 @@ Partial Friend Class MainForm
     ''' </summary>
     Public Sub ShowFields(ByRef db As String)
 
+        Dim rs As OleDbDataReader
         Try
-            Dim rs As OleDbDataReader
             Dim idx As String
 
-            ' frmReady stays False while the fields are filled. Finally sets it back to True on
-            ' every exit, including after an error.
+            ' frmReady stays False while the fields are filled. Finally sets it back to True and
+            ' closes the reader on every exit, including after an error.
             frmReady = False
 
             If db = "fuel" Then
@@ -265,6 +265,7 @@ Partial Friend Class MainForm
             ShowError(ex, "ShowFields")
         Finally
             frmReady = True
+            If rs IsNot Nothing Then rs.Close()
         End Try
 
     End Sub

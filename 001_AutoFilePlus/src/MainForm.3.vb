@@ -64,10 +64,10 @@ Partial Friend Class MainForm
             cmd.Connection = con
             cmd.CommandText = "SELECT * FROM AutoFileFuel WHERE REC_STATUS <> 2 AND Key like ? ORDER BY Key ASC"
             ' OLE DB binds the ? placeholder by position, so the parameter name is not used. The
-            ' trailing % makes this a prefix match on the vehicle key. lstKeys must stay
+            ' trailing -% makes this a prefix match on the vehicle key and its "-". lstKeys must stay
             ' index-aligned with cboVehicles; with no selection the index is -1, and the lookup
             ' throws into the handler below.
-            cmd.Parameters.AddWithValue("@Key", lstKeys.Items.Item(cboVehicles.SelectedIndex).ToString & "%")
+            cmd.Parameters.AddWithValue("@Key", lstKeys.Items.Item(cboVehicles.SelectedIndex).ToString & "-%")
             rsv = cmd.ExecuteReader
             If rsv.HasRows Then
                 Do While rsv.Read
@@ -83,6 +83,7 @@ Partial Friend Class MainForm
                         TB & rsv.Item(2).ToString)
                 Loop
             End If
+            rsv.Close()
 
             ' calculate trips where the fuel has not been filled-up
             Dim ii, xx, jj As Integer
@@ -192,6 +193,7 @@ Partial Friend Class MainForm
                     gridViewer.AddItem(rsv.Item(2).ToString & TB & tmp & TB & rsv.Item(2).ToString)
                 Loop
             End If
+            rsv.Close()
 
             StatusBar1.Items(0).Text = "Matching Records: " & Str(gridViewer.Rows.Count - 1) & " records"
         Catch ex As Exception

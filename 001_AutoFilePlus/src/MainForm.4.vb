@@ -46,6 +46,7 @@ Partial Friend Class MainForm
                     result = MsgBox("A valid vehicle was not selected." & CR & CR & "Please select a vehicle.")
                     cboFuelVeh.Focus()
                     frmReady = True
+                    rc.Close()
                     Exit Sub
                 End If
                 ' The reader must be closed before the shared command executes again on this
@@ -156,6 +157,7 @@ Partial Friend Class MainForm
                     result = MsgBox("A valid vehicle was not selected." & CR & CR & "Please select a vehicle.")
                     cboTripVeh.Focus()
                     frmReady = True
+                    rc.Close()
                     Exit Sub
                 End If
                 rc.Close()
@@ -267,6 +269,7 @@ Partial Friend Class MainForm
                     result = MsgBox("A valid vehicle was not selected." & CR & CR & "Please select a vehicle.")
                     cboServiceVeh.Focus()
                     frmReady = True
+                    rc.Close()
                     Exit Sub
                 End If
                 rc.Read()
@@ -397,11 +400,11 @@ Partial Friend Class MainForm
                 End If
 
                 ' OleDb parameters are positional, so the two values must be added in the same
-                ' order as the ? marks. The LIKE value is the vehicle ID followed by %, which
-                ' matches any reminder key that starts with that ID.
+                ' order as the ? marks. The LIKE value is the vehicle ID followed by ~%, which
+                ' matches any reminder key that starts with that ID and its "~".
                 rs.CommandText = "SELECT * FROM AutoFileSRem WHERE REC_STATUS <> 2 AND [Key] like ? AND [Service]=?"
                 rs.Parameters.Clear()
-                rs.Parameters.AddWithValue("?", vehID & "%")
+                rs.Parameters.AddWithValue("?", vehID & "~%")
                 rs.Parameters.AddWithValue("?", service)
                 rc = rs.ExecuteReader
                 If rc.HasRows Then
@@ -437,7 +440,7 @@ Partial Friend Class MainForm
                             Dim xx As String = nextDate.Substring(6, 2)
                             Dim xm As String = nextDate.Substring(4, 2)
                             ' Month intervals add to the month digits of a yyyyMMdd string and
-                            ' keep the day digits unchanged.
+                            ' keep the day digits, up to the new month's last day.
                             xm = VB6.Format(Val(xm) + Val(upc), "00")
                             If Val(xm) > 12 Then
                                 ' Whole years are carried out of the month total. Example: month
@@ -447,6 +450,7 @@ Partial Friend Class MainForm
                                 xyr = VB6.Format(Val(xyr) + Int((Val(xm) - 1) / 12), "0000")
                                 xm = VB6.Format((Val(xm) - 1) Mod 12 + 1, "00")
                             End If
+                            xx = VB6.Format(Math.Min(Val(xx), Date.DaysInMonth(Val(xyr), Val(xm))), "00")
                             nextDate = xyr & xm & xx
                         Else
                             If cfondeck = "weeks" Then
@@ -483,6 +487,7 @@ Partial Friend Class MainForm
                     result = MsgBox("A valid vehicle was not selected." & CR & CR & "Please select a vehicle.")
                     cboServiceRemVeh.Focus()
                     frmReady = True
+                    rc.Close()
                     Exit Sub
                 End If
                 rc.Close()
@@ -599,6 +604,7 @@ Partial Friend Class MainForm
 
         Catch ex As Exception
             ShowError(ex, "cmdNewSave_Click")
+            frmReady = True
         End Try
     End Sub
 End Class

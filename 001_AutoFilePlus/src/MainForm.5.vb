@@ -61,8 +61,8 @@ Partial Friend Class MainForm
             cmd.Connection = con
             cmd.CommandText = "SELECT * FROM AutoFileSDat WHERE REC_STATUS <> 2 AND [Key] like ? ORDER BY [Key] ASC"
             ' lstKeys is read with the combo's index, so both lists must stay in the same order.
-            ' The trailing % matches every record whose Key starts with the vehicle key.
-            cmd.Parameters.AddWithValue("?", lstKeys.Items(cboVehicles.SelectedIndex).ToString & "%")
+            ' The trailing -% matches every record whose Key starts with the vehicle key and "-".
+            cmd.Parameters.AddWithValue("?", lstKeys.Items(cboVehicles.SelectedIndex).ToString & "-%")
             rs = cmd.ExecuteReader()
             If rs.HasRows Then
 
@@ -73,6 +73,7 @@ Partial Friend Class MainForm
                     gridViewer.AddItem(fmtDate(rs(4).ToString) & TB & Format(format_distance(CSng(rs.GetValue(5))), "000000") & TB & Format(rs.GetValue(7), "0.00") & TB & rs(3).ToString & TB & rs(11).ToString & TB & rs(2).ToString)
                 Loop
             End If
+            rs.Close()
 
             ' One is subtracted so the header row is not counted.
             StatusBar1.Items(0).Text = "Matching Records: " & Str(gridViewer.Rows.Count - 1) & " records"
@@ -133,7 +134,7 @@ GetOut:
             gridViewer.Cols(2).Visible = True
             gridViewer.Cols(3).Visible = False
             cmd.CommandText = "SELECT * FROM AutoFileSRem WHERE REC_STATUS <> 2 AND [Key] like ? ORDER BY [Key] ASC"
-            cmd.Parameters.AddWithValue("?", Compatibility.VB6.GetItemString(lstKeys, cboVehicles.SelectedIndex) & "%")
+            cmd.Parameters.AddWithValue("?", Compatibility.VB6.GetItemString(lstKeys, cboVehicles.SelectedIndex) & "~%")
 
             rs = cmd.ExecuteReader()
             If rs.HasRows Then
@@ -210,7 +211,7 @@ GetOut:
             cmd = New OleDbCommand
             cmd.Connection = con
             cmd.CommandText = "SELECT * FROM AutoFileTrip WHERE REC_STATUS <> 2 AND [Key] like ? ORDER BY [Key] ASC"
-            cmd.Parameters.AddWithValue("?", lstKeys.Items(cboVehicles.SelectedIndex).ToString & "%")
+            cmd.Parameters.AddWithValue("?", lstKeys.Items(cboVehicles.SelectedIndex).ToString & "-%")
             rs = cmd.ExecuteReader()
             If rs.HasRows Then
 
@@ -222,6 +223,7 @@ GetOut:
 
                 Loop
             End If
+            rs.Close()
 
             StatusBar1.Items(0).Text = "Matching Records: " & Str(gridViewer.Rows.Count - 1) & " records"
 
@@ -360,7 +362,7 @@ GetOut:
                     ' The same command is reused for each vehicle, so the previous vehicle's "?"
                     ' value must be cleared before the next one is added.
                     cmd.Parameters.Clear()
-                    cmd.Parameters.AddWithValue("?", devLock & "%")
+                    cmd.Parameters.AddWithValue("?", devLock & "~%")
                     rs = cmd.ExecuteReader()
                     If rs.HasRows Then
                         pass = 0
@@ -390,6 +392,7 @@ GetOut:
                     rs.Close()
                 Loop
             End If
+            rsOthers.Close()
 
             ' The fuel view opens only when a vehicle is selected, and it opens before the
             ' reminder dialog is shown.

@@ -278,10 +278,12 @@ Partial Friend Class MainForm
 	End Sub
 
 	''' <summary>
-	''' Shared by the parts, labor and tax boxes. Blank boxes count as zero.
+	''' Shared by the parts, labor and tax boxes. Blank boxes count as zero, and so does text that
+	''' is not yet a number, such as a lone minus sign, as in calc_mpg.
 	''' </summary>
 	Private Sub txtServParts_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtServParts.TextChanged
 		If Not frmReady Then Exit Sub
+		On Error Resume Next
 
 
 		Dim total As Double

@@ -230,12 +230,71 @@ Public Class RecordTests
             End Sub)
     End Sub
 
-    ' Runs body on the program's thread; the record jobs show no message box on the way.
+    <Fact>
+    Public Sub AWeekIntervalDatesTheReminderSevenDaysOn()
+        Run(Sub(f)
+                Dim veh As String = Sedan(f)
+                Dim svc As String = veh & "-9977499.920250310rectest wash", due As String = veh & "~00000020250317rectest wash"
+                save_service_veh("add", 0, 0, veh & "~RecTest Wash", "0", "", "1", "1", "weeks", "actual", "")
+                Try
+                    f.cmdService.PerformClick()
+                    f.cmdAdd.PerformClick()
+                    f.cboService.Text = "RecTest Wash"
+                    f.dtServiceDate.Value = New Date(2025, 3, 10)
+                    f.txtServOdo.Text = "022500"
+                    ' An amount that is not a number yet, such as a lone minus sign, counts as zero.
+                    f.txtServParts.Text = "40"
+                    f.txtServLabor.Text = "-"
+                    Assert.Equal("40.00", f.txtServTotal.Text)
+                    f.txtServLabor.Text = ""
+                    SetLists(f.cboServiceCat, "Maintenance", f.cboServiceVend, "Quick Lube", f.cboServicePmt, "Cash")
+                    f.cmdNewSave.PerformClick()
+                    Assert.Single(Recs("AutoFileSDat", svc))
+                    Assert.Equal("20250317", Recs("AutoFileSRem", due).Single()(4))
+                Finally
+                    Purge("AutoFileSDat", svc)
+                    Purge("AutoFileSRem", due)
+                    Purge("AutoFileSVeh", veh & "~RecTest Wash")
+                    f.cmdFuel.PerformClick()
+                End Try
+            End Sub)
+    End Sub
+
+    ' A record that cannot be loaded (a NULL note from the handheld) shows the error and leaves no
+    ' reader open; nor do deletes of a key or record id that is gone.
+    <Fact>
+    Public Sub FailedLoadsAndDeletesOfMissingRowsLeaveNoReaderOpen()
+        Dim f As MainForm = Ui.Main()
+        Ui.Run(Sub()
+                   Dim key As String = Sedan(f) & "-9977579.920250220"
+                   save_fuel("add", 0, 0, key, "20250220", "22420", "85", "1", "3", "9", "3", "", "Regular", "Corner Gas", "Cash", "Commute", "Personal", "")
+                   Modal.Value("UPDATE AutoFileFuel SET Notes=NULL WHERE [Key]=?", key)
+                   Dim open As Integer = con.Readers.Count
+                   Try
+                       f.cmdFuel.PerformClick()
+                       Pick(f, 8, key)
+                       Raise(f.gridViewer, "DoubleClick", EventArgs.Empty)
+                       Assert.StartsWith("Error in: ShowFields", Ui.Messages.Last())
+                       f.cmdNewCancel.PerformClick()
+                       delete_record("RecTest gone", "AutoFileMemo")
+                       delete_index("RecTest gone", "AutoFileCat")
+                       delete_record_bynum("987654", "AutoFileOil")
+                       Assert.Equal(open, con.Readers.Count)
+                   Finally
+                       Purge("AutoFileFuel", key)
+                       f.cmdFuel.PerformClick()
+                   End Try
+               End Sub)
+    End Sub
+
+    ' Runs body on the program's thread; the record jobs show no message box on the way, and close
+    ' the readers they open on the shared connection.
     Private Shared Sub Run(ByVal body As Action(Of MainForm))
         Dim f As MainForm = Ui.Main()
-        Dim seen As Integer = Ui.Messages.Count
+        Dim seen As Integer = Ui.Messages.Count, open As Integer = con.Readers.Count
         Ui.Run(Sub() body(f))
         Assert.Empty(Ui.Messages.Skip(seen))
+        Assert.Equal(open, con.Readers.Count)
     End Sub
 
     ' Shows the sample vehicle and returns its ID, the start of its records' keys.
