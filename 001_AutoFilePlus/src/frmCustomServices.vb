@@ -16,7 +16,7 @@ Friend Class frmCustomServices
             MasterItemsCmd = New OleDb.OleDbCommand
             MasterItemsCmd.Connection = con
             MasterItemsCmd.CommandText = "SELECT * FROM AutoFileSVeh WHERE REC_STATUS <> 2 AND [Key] like ?"
-            MasterItemsCmd.Parameters.AddWithValue("Key", VB6.GetItemString(lstKeys, cboMasterList.SelectedIndex) & "%")
+            MasterItemsCmd.Parameters.AddWithValue("Key", VB6.GetItemString(lstKeys, cboMasterList.SelectedIndex) & "~%")
             MasterItemsRS = MasterItemsCmd.ExecuteReader()
             If MasterItemsRS.HasRows() Then
                 Do While MasterItemsRS.Read
@@ -102,6 +102,8 @@ Friend Class frmCustomServices
                 ' because the command cannot execute while its reader is open.
                 delRS.Close()
                 ExecutionStatus = delCmd.ExecuteNonQuery()
+            Else
+                delRS.Close()
             End If
             ''now remove highlighted record from list
             For i = 0 To lstMasterItems.Items.Count - 1

@@ -267,12 +267,16 @@ Friend Class frmEditMaster
                 ' This second prompt is shown only for vehicles, because their fuel, trip and
                 ' service rows are removed along with them.
                 result = MsgBox("Deleting a vehicle will remove all vehicle data." & CR & CR & "Are you sure?", MsgBoxStyle.YesNo, "Vehicle Delete")
-                If result = MsgBoxResult.No Then Exit Sub
-                ' This one parameter serves all ten statements below, because only CommandText
-                ' changes between them. OLE DB binds "?" by position, so the name "@Key" is never
-                ' used. The trailing % makes LIKE match every row whose Key starts with the
-                ' vehicle's VehID.
-                mycmd.Parameters.AddWithValue("@Key", txtVehID.Text & "%")
+                If result = MsgBoxResult.No Then
+                    frmReady = True
+                    Exit Sub
+                End If
+                ' This one parameter serves the six fuel, trip and service statements below,
+                ' because only CommandText changes between them. OLE DB binds "?" by position, so
+                ' the name "@Key" is never used. The trailing -% makes LIKE match every row whose
+                ' Key starts with the vehicle's VehID and "-"; reminders and intervals follow it
+                ' with "~".
+                mycmd.Parameters.AddWithValue("@Key", txtVehID.Text & "-%")
                 '-----------------------------------------------------------------------
                 'remove vehicle data from AutoFileFuel
                 If InstallType = "Win" Then
@@ -312,6 +316,8 @@ Friend Class frmEditMaster
                 i = mycmd.ExecuteNonQuery
                 '-----------------------------------------------------------------------
                 'remove vehicle data from AutoFileSRem
+                mycmd.Parameters.Clear()
+                mycmd.Parameters.AddWithValue("@Key", txtVehID.Text & "~%")
                 If InstallType = "Win" Then
                     mycmd.CommandText = "DELETE FROM AutoFileSRem WHERE [Key] like ?"
                 Else
@@ -554,6 +560,7 @@ Friend Class frmEditMaster
                         Else
                             result = MsgBox("This vehicle name already exists." & CR & CR & "Please enter unique name.")
                             txtVName.Focus()
+                            myread.Close()
                             Exit Sub
                         End If
                     End If
@@ -1056,6 +1063,9 @@ Friend Class frmEditMaster
             txtVPlate.Text = ""
             txtVTires.Text = ""
             txtVNotes.Text = ""
+            txtVIns.Text = ""
+            cboFuel.Text = ""
+            cboOil.Text = ""
 
         ElseIf cboMasterList.SelectedIndex = 1 Or cboMasterList.SelectedIndex = 2 Or cboMasterList.SelectedIndex = 4 _
            Or cboMasterList.SelectedIndex = 5 Or cboMasterList.SelectedIndex = 8 Then

@@ -10,6 +10,12 @@ Public Class MasterListTests
                    Lists(f, Sub(m)
                                 Assert.True(m.cmdClose.Bottom <= m.ClientSize.Height, "OK cut off")
                                 NewVehicle(m, "Test Van")
+                                ' A second vehicle of that name is refused, and the name lookup closed.
+                                Dim open As Integer = con.Readers.Count
+                                NewVehicle(m, "Test Van")
+                                Assert.StartsWith("This vehicle name already exists.", Ui.Messages.Last())
+                                Assert.Equal(open, con.Readers.Count)
+                                m.cmdCancel.PerformClick()
                                 ' An edit keeps the fuel grade it is saved with.
                                 m.lstMasterItems.SelectedItem = "Test Van"
                                 m.menuEdit.PerformClick()
@@ -32,6 +38,16 @@ Public Class MasterListTests
                    Assert.Contains("Test Garage", Items(f.cboServiceVend))
                    Assert.Equal("555-0199", Value("SELECT Phone FROM AutoFileVend WHERE MasterItem=?", "Test Garage"))
                    Lists(f, Sub(m)
+                                ' No to the second prompt keeps the vehicle, and the list still loads
+                                ' the entry picked next.
+                                m.cboMasterList.SelectedIndex = 0
+                                m.lstMasterItems.SelectedItem = "Test Van"
+                                Ui.Answers.Enqueue("Yes")
+                                Ui.Answers.Enqueue("No")
+                                m.menuDelete.PerformClick()
+                                Assert.Contains("Test Van", m.lstMasterItems.Items.Cast(Of String)())
+                                m.lstMasterItems.SelectedItem = "Family Sedan"
+                                Assert.Equal("Family Sedan", m.txtVName.Text)
                                 Delete(m, 0, "Test Van")
                                 Delete(m, 4, "Test Voucher")
                                 Delete(m, 3, "Test Garage")
@@ -54,6 +70,10 @@ Public Class MasterListTests
                                 NewVehicle(m, "Test Wagon")
                                 m.lstMasterItems.SelectedItem = "Test Wagon"
                                 id = m.txtVehID.Text
+                                ' Rows of another vehicle whose ID begins with this one's.
+                                Value("INSERT INTO AutoFileSVeh ([Key]) VALUES (?)", id & "0~Brakes")
+                                Value("INSERT INTO AutoFileSRem ([Key]) VALUES (?)", id & "0~000000")
+                                Value("INSERT INTO AutoFileFuel ([Key]) VALUES (?)", id & "0-9999999.920250101")
                                 Modal.Drive(Of frmCustomServices)(Sub() m.Command1.PerformClick(),
                                     Sub(c)
                                         Assert.Equal("Test Wagon", c.cboMasterList.Text)
@@ -77,6 +97,10 @@ Public Class MasterListTests
                    f.cmdNewSave.PerformClick()
                    Assert.Equal(2234, CInt(Value("SELECT Odometer FROM AutoFileSRem WHERE [Key] LIKE ?", id & "~%")))
                    Lists(f, Sub(m) Delete(m, 0, "Test Wagon"))
+                   For Each t As String In {"Fuel", "SRem", "SVeh"}
+                       Assert.Equal(1, CInt(Value("SELECT COUNT(*) FROM AutoFile" & t & " WHERE REC_STATUS<>2 AND [Key] LIKE ?", id & "0%")))
+                       Value("DELETE FROM AutoFile" & t & " WHERE [Key] LIKE ?", id & "0%")
+                   Next
                    For Each t As String In {"SDat", "SRem", "SVeh"}
                        Assert.Equal(0, CInt(Value("SELECT COUNT(*) FROM AutoFile" & t & " WHERE REC_STATUS<>2 AND [Key] LIKE ?", id & "%")))
                    Next
