@@ -68,13 +68,14 @@ Friend Class frmExport
 	End Sub
 	
 	Private Sub cmdExport_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExport.Click
+        Dim fn_return As Integer
         Try
 
             ' The check compares against the label's designer text, so changing that placeholder
             ' text also changes this test.
             If lblFilename.Text = "No Filename Selected" Then
-                ' Exit Sub inside Try still runs Finally, so the dialog closes after each of these
-                ' prompts too.
+                ' The dialog stays open after each of these prompts, so the choices can be
+                ' corrected.
                 Dim dummy As Short = VB.MsgBox("Please select a filename.",  , "File Not Selected")
                 Exit Sub
             End If
@@ -128,7 +129,7 @@ Friend Class frmExport
 
             ' The settings above are already written, so they persist even if the export below
             ' fails.
-            Dim fn_return As Integer = FreeFile()
+            fn_return = FreeFile()
 
             ' Output mode creates the file or overwrites what is there, after the prompt above.
             FileOpen(fn_return, fn, OpenMode.Output)
@@ -216,8 +217,9 @@ Friend Class frmExport
             Dim xkey As String = GetItemString(MainForm.lstKeys, cboVehicles.SelectedIndex)
             If cboExport.SelectedIndex = 0 Then
                 cmd.CommandText = "SELECT * FROM AutoFileFuel WHERE REC_STATUS <> 2 AND [Key] like ?"
-                ' LIKE with "%" matches every key that begins with xkey, not only an exact match.
-                cmd.Parameters.AddWithValue("@key", xkey & "%")
+                ' LIKE with "-%" matches every key that begins with xkey and "-", not only an exact
+                ' match.
+                cmd.Parameters.AddWithValue("@key", xkey & "-%")
                 rsSource = cmd.ExecuteReader()
                 Dim odom As Single
                 Dim odomd As Double
@@ -245,7 +247,7 @@ Friend Class frmExport
                                 tripe = CSng(rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i))))
                                 s = format_volume(tripe)
                             Else
-                                s = rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i)))
+                                s = rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i))).ToString
                             End If
                             ' Line breaks marked by CR are written as the two characters \n, so
                             ' each record stays on one output line.
@@ -268,7 +270,7 @@ Friend Class frmExport
                 rsSource.Dispose()
             ElseIf cboExport.SelectedIndex = 1 Then 
                 cmd.CommandText = "SELECT * FROM AutoFileTrip WHERE REC_STATUS <> 2 AND [Key] like ?"
-                cmd.Parameters.AddWithValue("@key", xkey & "%")
+                cmd.Parameters.AddWithValue("@key", xkey & "-%")
                 rsSource = cmd.ExecuteReader()
                 Dim num2 As Single
                 If rsSource.HasRows = True Then
@@ -283,7 +285,7 @@ Friend Class frmExport
                                 num2 = CSng(rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i))))
                                 s = format_distance(num2)
                             Else
-                                s = rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i)))
+                                s = rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i))).ToString
                             End If
                             s = Replace(s, CR, "\n")
                             If InStr(s, del) Then
@@ -301,7 +303,7 @@ Friend Class frmExport
                 rsSource.Dispose()
             ElseIf cboExport.SelectedIndex = 2 Then 
                 cmd.CommandText = "SELECT * FROM AutoFileSDat WHERE REC_STATUS <> 2 AND [Key] like ?"
-                cmd.Parameters.AddWithValue("@key", xkey & "%")
+                cmd.Parameters.AddWithValue("@key", xkey & "-%")
                 rsSource = cmd.ExecuteReader()
                 Dim num3 As Single
                 If rsSource.HasRows = True Then
@@ -315,7 +317,7 @@ Friend Class frmExport
                                 num3 = CSng(rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i))))
                                 s = format_distance(num3)
                             Else
-                                s = rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i)))
+                                s = rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i))).ToString
                             End If
                             s = Replace(s, CR, "\n")
                             If InStr(s, del) Then
@@ -339,7 +341,7 @@ Friend Class frmExport
                     Do While rsSource.Read() = True
                         line = ""
                         For i = 1 To numFields
-                            s = rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i)))
+                            s = rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i))).ToString
                             s = Replace(s, CR, "\n")
                             If InStr(s, del) Then
                                 line = line & """" & s & """" & del
@@ -359,14 +361,16 @@ Friend Class frmExport
             FileClose(fn_return)
 
             VB.MsgBox("Export Complete",  , "Export")
-
+            ' The form closes after success and after an error.
+            Me.Close()
 
             Exit Sub
 
         Catch ex As Exception
             ShowError(ex, "cmdExport_click")
-        Finally
-            ' The form closes after success, after an error and after any early exit above.
+            ' What was written so far is kept, and the file and reader are released.
+            FileClose(fn_return)
+            If rsSource IsNot Nothing Then rsSource.Close()
             Me.Close()
         End Try
 
