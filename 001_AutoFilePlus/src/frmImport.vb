@@ -510,6 +510,7 @@ Friend Class frmImport
                 Else
                     result = CInt(MsgBox("A valid vehicle was not selected." & CR & CR & "Please select a vehicle.", MsgBoxStyle.OkOnly))
                     cboVehicles.Focus()
+                    oleDr.Close()
                     Exit Sub
                 End If
 
@@ -611,8 +612,8 @@ Friend Class frmImport
                     'fuel
                     oleCmd.Parameters.Clear()
                     oleCmd.CommandText = "SELECT * FROM AutoFileFuel WHERE REC_STATUS <> 2 AND Key like ? ORDER BY Key DESC"
-                    ' The % makes LIKE match every key that begins with the vehicle's ID.
-                    oleCmd.Parameters.AddWithValue("@Key", cboVehicles.Tag.ToString & "%")
+                    ' The -% makes LIKE match every key that begins with the vehicle's ID and "-".
+                    oleCmd.Parameters.AddWithValue("@Key", cboVehicles.Tag.ToString & "-%")
 
                     oleDr = oleCmd.ExecuteReader()
 
@@ -861,8 +862,11 @@ Friend Class frmImport
             ' characters stay in the value. A quoted field runs up to a closing quote followed by
             ' a comma, and doubled quotes inside it collapse to one.
             If (Mid(sImportLine, quote_pos + 2, 1) = """" And quote_pos > 0 And sDelim = ",") Or (sImportLine.Substring(0, 1) = """" And quote_pos = 0 And sDelim = ",") Then
+                ' As below, the first column starts at -1, so its opening quote is character 0.
+                If quote_pos = 0 Then quote_pos = -1
                 quote_pos = quote_pos + 1
-                comma_pos = sImportLine.IndexOf("""" & ",", quote_pos)
+                ' The closing quote is looked for after the opening one.
+                comma_pos = sImportLine.IndexOf("""" & ",", quote_pos + 1)
                 While Mid(sImportLine, comma_pos, 1) = """" And Not (Mid(sImportLine, comma_pos - 1, 1) = """")
                     If sImportLine.IndexOf("""" & ",", Len(sImportLine) - comma_pos) < 1 Then Exit While
                     comma_pos = sImportLine.IndexOf("""" & ",", Len(sImportLine) - comma_pos)
