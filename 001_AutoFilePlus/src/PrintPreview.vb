@@ -174,9 +174,9 @@ Public Class PrintPreview
                 'Get the fuel data
                 cmd.CommandText = "SELECT * FROM AutoFileFuel WHERE REC_STATUS <> 2 AND Key like ? ORDER BY [Key] ASC"
                 cmd.Parameters.Clear()
-                ' Records belong to a vehicle when their Key starts with that vehicle's key.
-                ' Adding % turns LIKE into a prefix match.
-                cmd.Parameters.AddWithValue("@key", VB6.GetItemString(MainForm.lstKeys, selected_print_vehicle) & "%")
+                ' Records belong to a vehicle when their Key starts with that vehicle's key and
+                ' "-". Adding -% turns LIKE into a prefix match.
+                cmd.Parameters.AddWithValue("@key", VB6.GetItemString(MainForm.lstKeys, selected_print_vehicle) & "-%")
                 reader = cmd.ExecuteReader()
                 ' cmd is shared with other code, so its parameters are cleared once the reader has
                 ' them, leaving no leftover placeholder values.
@@ -218,7 +218,7 @@ Public Class PrintPreview
                 'Get the trip data
                 cmd.CommandText = "SELECT * FROM AutoFileTrip WHERE REC_STATUS <> 2 AND Key like ? ORDER BY [Key] ASC"
                 cmd.Parameters.Clear()
-                cmd.Parameters.AddWithValue("@key", VB6.GetItemString(MainForm.lstKeys, selected_print_vehicle) & "%")
+                cmd.Parameters.AddWithValue("@key", VB6.GetItemString(MainForm.lstKeys, selected_print_vehicle) & "-%")
                 reader = cmd.ExecuteReader()
                 cmd.Parameters.Clear()
                 If reader.HasRows Then
@@ -257,7 +257,7 @@ Public Class PrintPreview
                 'Get the service data
                 cmd.CommandText = "SELECT * FROM AutoFileSDat WHERE REC_STATUS <> 2 AND Key like ? ORDER BY [Key] ASC"
                 cmd.Parameters.Clear()
-                cmd.Parameters.AddWithValue("@key", VB6.GetItemString(MainForm.lstKeys, selected_print_vehicle) & "%")
+                cmd.Parameters.AddWithValue("@key", VB6.GetItemString(MainForm.lstKeys, selected_print_vehicle) & "-%")
                 reader = cmd.ExecuteReader()
                 cmd.Parameters.Clear()
                 If reader.HasRows Then
@@ -387,6 +387,7 @@ Public Class PrintPreview
 
             ' Any failure while reading or building is reported, and the preview is not generated.
             Call ShowError(ex, "PrintPreview_Load")
+            If reader IsNot Nothing Then reader.Close()
 
         End Try
 
@@ -603,12 +604,8 @@ Public Class PrintPreview
                 item = VB6.Format(CSng(reader.GetValue(reader.GetOrdinal(fields(1, p)))), "0.00")
 
                 'Summations
-                If fields(1, p) = "Cost" Then
-                    ' Service totals only grow for cost columns that are selected. If Cost is not
-                    ' chosen, total_cost stays 0, and so do the Unknown and TOTAL rows of the
-                    ' service summary.
-                    total_cost = total_cost + CSng(reader.GetValue(reader.GetOrdinal(fields(1, p))))
-                ElseIf fields(1, p) = "Labor" Then
+                ' Labor, parts and tax totals only grow for the columns that are selected.
+                If fields(1, p) = "Labor" Then
                     total_labor = total_labor + CSng(reader.GetValue(reader.GetOrdinal(fields(1, p))))
                 ElseIf fields(1, p) = "Parts" Then
                     total_parts = total_parts + CSng(reader.GetValue(reader.GetOrdinal(fields(1, p))))
@@ -622,6 +619,10 @@ Public Class PrintPreview
             table.Cells(record_count, p - 1).Text = item
 
         Next p
+
+        ' As for fuel, the cost is summed whether or not its column is printed, so the service
+        ' summary's Unknown and TOTAL rows cover every printed row.
+        total_cost = total_cost + CSng(reader.GetValue(reader.GetOrdinal("Cost")))
 
     End Sub
 
@@ -721,13 +722,13 @@ Public Class PrintPreview
         ' list's reader is closed. cmd2 does the per-category lookups because this reader stays
         ' open for the whole loop.
         reader = cmd.ExecuteReader()
+        p = 0
         If reader.HasRows Then
 
             'Loop through each master record
             'Subtotal item cost
             'get date for item
 
-            p = 0
 
             While reader.Read
 
@@ -748,7 +749,7 @@ Public Class PrintPreview
                 ' OLE DB placeholders are positional, so the value must be added before the key to
                 ' match the order of the two ? marks.
                 cmd2.Parameters.AddWithValue("@value", reader.GetString(3))
-                cmd2.Parameters.AddWithValue("@key", VB6.GetItemString(MainForm.lstKeys, selected_print_vehicle) & "%")
+                cmd2.Parameters.AddWithValue("@key", VB6.GetItemString(MainForm.lstKeys, selected_print_vehicle) & "-%")
                 reader2 = cmd2.ExecuteReader()
 
                 If reader2.HasRows Then
@@ -859,10 +860,10 @@ Public Class PrintPreview
         cmd.CommandText = "SELECT * FROM " & table & " WHERE REC_STATUS <> 2 ORDER BY [Key] ASC"
 
         reader = cmd.ExecuteReader()
+        p = 0
 
         If reader.HasRows Then
             'Loop through each master record
-            p = 0
 
             While reader.Read
 
@@ -879,7 +880,7 @@ Public Class PrintPreview
                     " AND [Key] like ?"
                 cmd2.Parameters.Clear()
                 cmd2.Parameters.AddWithValue("@value", reader.GetString(3))
-                cmd2.Parameters.AddWithValue("@key", VB6.GetItemString(MainForm.lstKeys, selected_print_vehicle) & "%")
+                cmd2.Parameters.AddWithValue("@key", VB6.GetItemString(MainForm.lstKeys, selected_print_vehicle) & "-%")
                 reader2 = cmd2.ExecuteReader()
 
                 If reader2.HasRows Then
@@ -938,7 +939,7 @@ Public Class PrintPreview
 
     ''' <summary>
     ''' Cost-only summary for service records, with no percentage column. It relies on total_cost,
-    ''' which counts only when the Cost column was printed.
+    ''' which counts every printed row.
     ''' </summary>
     Sub print_summary_service(ByVal type As String, ByVal table As String)
 
@@ -976,10 +977,10 @@ Public Class PrintPreview
         cmd.CommandText = "SELECT * FROM " & table & " WHERE REC_STATUS <> 2 ORDER BY [Key] ASC"
 
         reader = cmd.ExecuteReader()
+        p = 0
 
         If reader.HasRows Then
             'Loop through each master record
-            p = 0
 
             While reader.Read
 
@@ -996,7 +997,7 @@ Public Class PrintPreview
                     " AND [Key] like ?"
                 cmd2.Parameters.Clear()
                 cmd2.Parameters.AddWithValue("@value", reader.GetString(3))
-                cmd2.Parameters.AddWithValue("@key", VB6.GetItemString(MainForm.lstKeys, selected_print_vehicle) & "%")
+                cmd2.Parameters.AddWithValue("@key", VB6.GetItemString(MainForm.lstKeys, selected_print_vehicle) & "-%")
                 reader2 = cmd2.ExecuteReader()
 
                 If reader2.HasRows Then
