@@ -74,10 +74,10 @@ Friend Class frmGraph
         ' cmd is shared, and OleDb parameters are positional, so any earlier parameter must be
         ' cleared before the single ? is bound.
         cmd.Parameters.Clear()
-        ' The key is taken from MainForm.lstKeys at the same index as the vehicle list, with '%'
+        ' The key is taken from MainForm.lstKeys at the same index as the vehicle list, with '-%'
         ' appended for a prefix LIKE. That index matching holds only because Load copies the
         ' vehicles in order.
-        cmd.Parameters.AddWithValue("@Key", VB6.GetItemString(MainForm.lstKeys, cboVehicles.SelectedIndex) & "%")
+        cmd.Parameters.AddWithValue("@Key", VB6.GetItemString(MainForm.lstKeys, cboVehicles.SelectedIndex) & "-%")
     End Sub
 
 	Private Sub cmdGraph_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdGraph.Click
@@ -409,7 +409,7 @@ Friend Class frmGraph
 		Dim CMDResult As System.Windows.Forms.DialogResult
 		Dim CMDFileName As String
 		
-		' Any error while saving ends the handler without a message.
+		' Any error while saving ends the handler with the error shown.
 		On Error GoTo cmdSave_ErrorHandler
 		
 		CommonDialog1Save.Title = "Save Graph to File"
@@ -437,7 +437,7 @@ Friend Class frmGraph
 		Exit Sub
 		
 cmdSave_ErrorHandler: 
-		
+		ShowError(Err.GetException(), "cmdSave_Click")
 	End Sub
 	
     Private Sub DTGraphEnd_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DTGraphEnd.ValueChanged

@@ -15,7 +15,7 @@ Public Class GraphTests
     End Function
 
     <Fact>
-    Public Sub DrawPlotsTheFuelEconomyOfTheRangeAndSaveWritesTheImage()
+    Public Sub DrawPlotsTheFuelEconomyOfTheRangeAndSaveWritesTheImageOrReportsItCannot()
         Dim f As MainForm = Ui.Main()
         Dim file As String = Ui.Home & "/graph-" & Guid.NewGuid().ToString("N") & ".gif"
         ' The save dialog opens on the file name the form holds.
@@ -28,6 +28,10 @@ Public Class GraphTests
                        Assert.Equal({29.3, 28.4, 28.7}, s.Y.Cast(Of Double)())
                        g.CommonDialog1Save.FileName = file
                        g.cmdSave.PerformClick()
+                       ' A file that cannot be written is reported.
+                       g.CommonDialog1Save.FileName = "/proc/graph.gif"
+                       g.cmdSave.PerformClick()
+                       Assert.StartsWith("Error in: cmdSave_Click", Ui.Messages.Last())
                        g.cmdClose.PerformClick()
                    End Sub)
         Finally
