@@ -96,6 +96,7 @@ Friend Class frmPreferences
             ' CreateSubKey opens the key or creates it on first save; Load reads the same path.
             subKey = Registry.CurrentUser.CreateSubKey("Software\QuareNo\AutoFile")
             subKey.SetValue("sync_mode", mode)
+            subKey.Close()
 
 		Catch excep As Exception
 			CommonMod.ShowError(excep, "cmdSave_Click")
@@ -176,6 +177,7 @@ Friend Class frmPreferences
             If Not subKey Is Nothing Then
                 ' A missing value also reads as "normal".
                 currentMode = subKey.GetValue("sync_mode", "normal")
+                subKey.Close()
             End If
             If currentMode = "device_overwrites" Then
                 cboSyncMode.SelectedIndex = 2
