@@ -84,7 +84,7 @@ Partial Friend Class frmPrint
         Me.HelpButton = False
         Me.Name = "frmPrint"
         Me.cmdSaveFile.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.CancelButton = Me.cmdSaveFile
+        Me.CancelButton = Me.cmdCancel
         Me.cmdSaveFile.Text = "&Save to File..."
         Me.cmdSaveFile.Size = New System.Drawing.Size(83, 28)
         Me.cmdSaveFile.Location = New System.Drawing.Point(10, 320)

@@ -41,7 +41,7 @@ Partial Friend Class frmPrint
     Dim EconArray(1, 105) As Single
 
     Public Sub DoDocument()
-        ' Any error jumps to bye, which ends the sub silently without calling EndDoc.
+        ' Any error jumps to bye, which shows it and ends the sub without calling EndDoc.
         On Error GoTo bye
         Dim strTitle As String
 
@@ -138,24 +138,24 @@ Partial Friend Class frmPrint
 
             ' Totals cells are "|"-separated in header column order.
             For I = 1 To FieldCount
-                If PrintFields(1, I) = "Trip" Then
+                If PrintFields(0, I) = "Trip" Then
                     tdata = tdata & VB6.Format(format_distance(ODOM3TOTAL), "0") & "|"
-                ElseIf PrintFields(1, I) = "Distance" Then
+                ElseIf PrintFields(0, I) = "Distance" Then
                     tdata = tdata & VB6.Format(format_distance(DistTotal), "0") & "|"
-                ElseIf PrintFields(1, I) = "Qty" Then
+                ElseIf PrintFields(0, I) = "Qty" Then
                     tdata = tdata & VB6.Format(format_volume(FuelQtyTotal), "0.0") & "|"
-                ElseIf PrintFields(1, I) = "Cost" Then
+                ElseIf PrintFields(0, I) = "Cost" Then
                     tdata = tdata & VB6.Format(CostTotal, "0.00") & "|"
-                ElseIf PrintFields(1, I) = "Total" Then
+                ElseIf PrintFields(0, I) = "Total" Then
                     tdata = tdata & VB6.Format(TotalPaid, "0.00") & "|"
-                ElseIf PrintFields(1, I) = "Parts" Then
+                ElseIf PrintFields(0, I) = "Parts" Then
                     tdata = tdata & VB6.Format(PartsTotal, "0.00") & "|"
-                ElseIf PrintFields(1, I) = "Labor" Then
+                ElseIf PrintFields(0, I) = "Labor" Then
                     tdata = tdata & VB6.Format(LaborTotal, "0.00") & "|"
-                ElseIf PrintFields(1, I) = "Tax" Then
+                ElseIf PrintFields(0, I) = "Tax" Then
                     tdata = tdata & VB6.Format(TaxTotal, "0.00") & "|"
-                ElseIf PrintFields(1, I) = "Economy" Then
-                    tdata = tdata & calc_econ(format_volume(FuelQtyTotal), format_distance(ODOM3TOTAL))
+                ElseIf PrintFields(0, I) = "Economy" Then
+                    tdata = tdata & calc_econ(format_volume(FuelQtyTotal), format_distance(ODOM3TOTAL)) & "|"
                 Else
                     tdata = tdata & "|"
                 End If
@@ -170,6 +170,7 @@ Partial Friend Class frmPrint
         vp.EndDoc()
         Exit Sub
 bye:
+        ShowError(Err.GetException(), "DoDocument")
     End Sub
 
     Public Sub DoRecordLine()
@@ -283,6 +284,7 @@ bye:
         FileCopy(AppPath & "report.rtf", CommonDialog1Save.FileName)
         Exit Sub
 bye5:
+        ShowError(Err.GetException(), "cmdSaveFile_Click")
     End Sub
 
     Private Sub frmPrint_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
