@@ -349,6 +349,7 @@ Partial Module Module1
 
                 myrapi.Disconnect()
                 myrapi.Dispose()
+                myrapi = New RAPI
             Else
                 MainForm.txtLog.Text &= "Could not find " & AppNameStr & " PC data folder, skipping sync." & vbCrLf & vbCrLf
                 Exit Try
