@@ -28,4 +28,14 @@ Public Class ConnectTests
         Assert.Contains("AutoFilePlus.sdf not found on device.", log)
         Assert.Contains("ERROR: Aborting AutoFile data sync...", log)
     End Sub
+
+    <Fact>
+    Public Sub AFailedTableLeavesTheConnectionsClosedForTheNextSync()
+        ' An older handheld database without the last table.
+        Sync.Prepare("normal", "AutoFilePlus_full.mdb", "AutoFilePlus_full.mdb")
+        Sync.Query(Sync.DeviceDb, "DROP TABLE AutoFileWhy")
+        Sync.AutoFile()
+        Assert.Contains("no such table: AutoFileWhy", Assert.Single(Sync.Messages))
+        Assert.Null(con_pc.Db)
+    End Sub
 End Class

@@ -94,9 +94,11 @@ Partial Module Module1
             MessageBox.Show(ex.Message, "Synchronizer Exception Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             MainForm.BringToFront()
         Finally
-            ' The log file opened by init_sync is closed here on every path, including after an
-            ' exception.
+            ' The log file opened by init_sync and both connections are closed here on every path,
+            ' including after an exception.
             FileClose(filenum)
+            con_pc.Close()
+            con_device.Close()
             MainForm.Refresh()
             Application.DoEvents()
         End Try
@@ -138,6 +140,8 @@ Partial Module Module1
             MainForm.BringToFront()
         Finally
             FileClose(filenum)
+            con_pc.Close()
+            con_device.Close()
             MainForm.Refresh()
             Application.DoEvents()
         End Try
@@ -193,6 +197,8 @@ Partial Module Module1
             MainForm.BringToFront()
         Finally
             FileClose(filenum)
+            con_pc.Close()
+            con_device.Close()
             MainForm.Refresh()
             Application.DoEvents()
         End Try
