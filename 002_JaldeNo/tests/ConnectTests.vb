@@ -38,4 +38,14 @@ Public Class ConnectTests
         Assert.Contains("no such table: AutoFileWhy", Assert.Single(Sync.Messages))
         Assert.Null(con_pc.Db)
     End Sub
+
+    <Fact>
+    Public Sub ALockedLogFileIsReportedAndTheSyncSkipped()
+        Sync.Prepare("normal", "AutoFilePlus_full.mdb", "AutoFilePlus_full.mdb")
+        ' Another program holds synclog.txt open.
+        Using File.Open(Path.Combine(Sync.Home, "AutoFile", "synclog.txt"), FileMode.Create, FileAccess.ReadWrite, FileShare.None)
+            Assert.Equal("", Sync.AutoFile())
+        End Using
+        Assert.Contains("Sharing violation", Assert.Single(Sync.Messages))
+    End Sub
 End Class

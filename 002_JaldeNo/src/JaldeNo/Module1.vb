@@ -384,7 +384,8 @@ Partial Module Module1
             MessageBox.Show(ex.Message, "Synchronizer SqlCeException Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             MainForm.BringToFront()
         Catch ex As Exception
-            PrintLine(filenum, "Synchronizer Error: " & ex.Message)
+            ' filenum is still free (no file open under it) when opening the log file is what failed.
+            If FreeFile() <> filenum Then PrintLine(filenum, "Synchronizer Error: " & ex.Message)
             MessageBox.Show(ex.Message, "Synchronizer Exception Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             MainForm.BringToFront()
         Finally
