@@ -303,6 +303,7 @@ Partial Module Module1
                 Catch x As Exception
                     MessageBox.Show("The following error occurred while attempting to connect to your device - " & x.Message, "Connection Error")
                     Application.Exit()
+                    Exit Function
                 End Try
 
                 If myrapi.DeviceFileExists("\Installer.txt") Then
