@@ -22,6 +22,7 @@ Public Class MainForm
                         Autofile_Sync()
                     End If
                 End If
+                reg.Close()
             End If
 
             pc_data_path = ""
@@ -35,6 +36,7 @@ Public Class MainForm
                         InfoSafe_Sync()
                     End If
                 End If
+                reg.Close()
             End If
 
             pc_data_path = ""
@@ -52,6 +54,7 @@ Public Class MainForm
                         End If
                     End If
                 End If
+                reg.Close()
             End If
 
             If ok_to_sync = False Then

@@ -250,6 +250,7 @@ Partial Module Module1
                 If Not mykey Is Nothing Then
                     ' A missing key or value leaves the "normal" default.
                     sync_mode = CStr(mykey.GetValue("sync_mode", "normal"))
+                    mykey.Close()
                 End If
 
                 Dim sync_now As String
@@ -259,6 +260,7 @@ Partial Module Module1
                 mykey = Registry.CurrentUser.OpenSubKey("Software\QuareNo\" & AppNameStr)
                 If Not mykey Is Nothing Then
                     sync_now = CStr(mykey.GetValue("sync_now", "no"))
+                    mykey.Close()
                 End If
 
                 ' A manual request runs even when sync_mode is "disabled". Writing "no" back makes
@@ -270,6 +272,7 @@ Partial Module Module1
                     mykey = Registry.CurrentUser.CreateSubKey("Software\QuareNo\" & AppNameStr)
                     If Not mykey Is Nothing Then
                         mykey.SetValue("sync_now", "no")
+                        mykey.Close()
                     End If
                     MainForm.txtLog.Text &= LogStr & vbCrLf
                     PrintLine(filenum, vbCrLf & LogStr)
@@ -420,6 +423,7 @@ Partial Module Module1
         ' Failed or skipped runs keep the stored mode.
         mykey = Registry.CurrentUser.CreateSubKey("Software\QuareNo\" & AppNameStr)
         mykey.SetValue("sync_mode", "normal")
+        mykey.Close()
 
         ' con_pc is only closed, so the same object is reused by the next app's sync.
         con_pc.Close()
