@@ -13,20 +13,20 @@ Namespace Global.System.Data.OleDb
         Private ReadOnly cmd As SqliteCommand
         Private ReadOnly con As OleDbConnection
         Private ReadOnly r As SqliteDataReader
-        Private ReadOnly rows As Boolean
+        Private ReadOnly hadRows As Boolean
 
         Friend Sub New(ByVal c As SqliteCommand, ByVal connection As OleDbConnection)
             cmd = c
             con = connection
             r = c.ExecuteReader()
             ' OleDb keeps HasRows after the last row is read; SQLite's turns False.
-            rows = r.HasRows
+            hadRows = r.HasRows
             con.Readers.Add(Me)
         End Sub
 
         Public ReadOnly Property HasRows As Boolean
             Get
-                Return rows
+                Return hadRows
             End Get
         End Property
 

@@ -103,12 +103,12 @@ Partial Module Module1
         For Each row As Object() In rows
             If Not replaceAll Then prep(cmd, "DELETE FROM " & TableName & " WHERE [" & names(2) & "]=?", row(2)).ExecuteNonQuery()
         Next
-        DataStr = "INSERT INTO " & TableName & " ([" & String.Join("],[", names) & "]) VALUES (?" & Replace(Space(names.Length - 1), " ", ",?") & ")"
+        InsertSql = "INSERT INTO " & TableName & " ([" & String.Join("],[", names) & "]) VALUES (?" & Replace(Space(names.Length - 1), " ", ",?") & ")"
         For Each row As Object() In rows
             If CInt(row(1)) = REC_DEL Then
                 counts(2) += 1
             Else
-                prep(cmd, DataStr, row).ExecuteNonQuery()
+                prep(cmd, InsertSql, row).ExecuteNonQuery()
                 counts(If(replaceAll Or CInt(row(1)) = REC_NEW, 0, 1)) += 1
             End If
         Next

@@ -27,7 +27,7 @@ Partial Module Module1
     Private devicereader As Primeworks.Data.SqlCe.SqlCeDataReader = Nothing
 
     Private ErrorStr As String
-    Private DataStr As String
+    Private InsertSql As String
     Private ConnectMethod As String
     Private TableName As String
     Private ColNames As Object
