@@ -1,6 +1,6 @@
 -- Sample rows of AutoFilePlus_full.mdb (schema.sql first): one vehicle with fuel, trip, service,
 -- reminder and memo records, and the master list entries they name. Keys are built as the code
--- builds them (MainForm.4.vb cmdNewSave_Click): VehID from assign_ID; fuel VehID-invOdo(odo)+date,
+-- builds them (MainForm.Save.vb cmdNewSave_Click): VehID from assign_ID; fuel VehID-invOdo(odo)+date,
 -- trip adds HH:mm, service adds CreateKey(service); reminder VehID~000000-padded miles+date+
 -- CreateKey(service); master keys CreateKey(text). The reminders are not due yet, so the program
 -- opens without its reminder dialog.
