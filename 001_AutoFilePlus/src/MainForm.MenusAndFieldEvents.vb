@@ -2,19 +2,18 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 Partial Friend Class MainForm
 	Inherits System.Windows.Forms.Form
 
-	Private fx As String
-	Private fy As String
+	Private origMemoTitle As String
+	Private origMemoNotes As String
 	Private origFuelOdo, oldKeyPart, origRemDate, origRemDist As String
 	''' <summary>
 	''' Which of the fuel cost or cost-per-unit fields calc_mpg last computed: "cost" or "costqty".
 	''' </summary>
-	Private fz As String
+	Private lastFuelCostCalc As String
 	''' <summary>
 	''' Which of the trip distance or end-odometer fields calc_trip_dist last computed: "dist" or
 	''' "odo".
 	''' </summary>
-	Private ga As String
-	Private gc As Boolean
+	Private lastTripCalc As String
 
 	''' <summary>
 	''' Finally runs on every Exit Sub too, so the form is cleared and frmReady goes back to True
@@ -46,7 +45,7 @@ Partial Friend Class MainForm
 
 		Finally
 			ChangeMode("Clear")
-			B20AA = ""
+			saveMode = ""
 			frmReady = True
 		End Try
 	End Sub
@@ -78,7 +77,7 @@ Partial Friend Class MainForm
 			cmdFuel_Click(eventSender, eventArgs)
 
 			ChangeMode("Clear")
-			B20AA = ""
+			saveMode = ""
 
 		Catch ex As Exception
 
@@ -188,18 +187,18 @@ Partial Friend Class MainForm
 			End If
 
 			' A new quantity always recomputes cost per unit. A new cost does so unless cost
-			' itself was just computed here. Writing txtFuelCostQty fires calc_mpg(8), and fz =
+			' itself was just computed here. Writing txtFuelCostQty fires calc_mpg(8), and lastFuelCostCalc =
 			' "costqty" keeps that from writing cost back.
 			If Index = 6 Or Index = 7 Then
-				If fz <> "cost" Or Index = 6 Then
-					fz = "costqty"
+				If lastFuelCostCalc <> "cost" Or Index = 6 Then
+					lastFuelCostCalc = "costqty"
 					Me.txtFuelCostQty.Text = calc_cost_qty(CSng(Me.txtFuelQty.Text), CSng(Me.txtFuelCost.Text))
 				End If
 			End If
-			' Once fz is "costqty", edits to cost per unit no longer recompute cost. Only the
-			' quantity and cost paths set fz again.
-			If Index = 8 And fz <> "costqty" Then
-				fz = "cost"
+			' Once lastFuelCostCalc is "costqty", edits to cost per unit no longer recompute cost. Only the
+			' quantity and cost paths set lastFuelCostCalc again.
+			If Index = 8 And lastFuelCostCalc <> "costqty" Then
+				lastFuelCostCalc = "cost"
 				Me.txtFuelCost.Text = calc_cost(CSng(Me.txtFuelQty.Text), CSng(Me.txtFuelCostQty.Text))
 			End If
 
@@ -225,20 +224,20 @@ Partial Friend Class MainForm
 
 			If Index = 4 Or Index = 5 Then
 				' Example: start 12000 and end 12150.5 give distance "150.5". Distances of zero or
-				' less are not written. Writing txtTripDist fires calc_trip_dist(6), which ga =
+				' less are not written. Writing txtTripDist fires calc_trip_dist(6), which lastTripCalc =
 				' "dist" stops.
-				If ga <> "odo" Then
-					ga = "dist"
+				If lastTripCalc <> "odo" Then
+					lastTripCalc = "dist"
 					newOdo = Val(Me.txtTripEndOdo.Text) - Val(Me.txtTripStartOdo.Text)
 					If newOdo > 0 Then Me.txtTripDist.Text = Format(newOdo, "0.0")
 				End If
 			End If
 
-			' End odometer = start + distance. Writing it fires calc_trip_dist(5), which ga =
+			' End odometer = start + distance. Writing it fires calc_trip_dist(5), which lastTripCalc =
 			' "odo" stops. After a distance-driven update, odometer edits no longer recompute
 			' distance until the next trip record is opened.
-			If Index = 6 And ga <> "dist" Then
-				ga = "odo"
+			If Index = 6 And lastTripCalc <> "dist" Then
+				lastTripCalc = "odo"
 				Me.txtTripEndOdo.Text = Format(Val(Me.txtTripStartOdo.Text) + Val(Me.txtTripDist.Text), "")
 			End If
 
@@ -247,11 +246,11 @@ Partial Friend Class MainForm
 	End Sub
 
 	Private Sub txtMemoTitle_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtMemoTitle.TextChanged
-		' Only text different from fx counts as an edit.
-		If fx <> Me.txtMemoTitle.Text Then ChangeMode("Edit")
+		' Only text different from origMemoTitle counts as an edit.
+		If origMemoTitle <> Me.txtMemoTitle.Text Then ChangeMode("Edit")
 	End Sub
 	Private Sub txtMemoNotes_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtMemoNotes.TextChanged
-		If fy <> Me.txtMemoNotes.Text Then ChangeMode("Edit")
+		If origMemoNotes <> Me.txtMemoNotes.Text Then ChangeMode("Edit")
 	End Sub
 
 	Private Sub cboServiceRem_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboServiceRem.SelectedIndexChanged

@@ -140,7 +140,7 @@ Partial Friend Class MainForm
                         Me.txtTripDist.Text = Format(CDbl(rs.GetValue(10)), "0.0")
                     End If
                     oldKeyPart = Me.txtTripStartOdo.Text
-                    ga = ""
+                    lastTripCalc = ""
                     Me.lblTripDistUnits.Text = units_distance
                     Me.lblTripEndOdoUnits.Text = units_distance
                     Me.lblTripStartOdoUnits.Text = units_distance
@@ -255,8 +255,8 @@ Partial Friend Class MainForm
                     Me.txtMemoNotes.Text = rs(3).ToString
                 End If
                 rs.Close()
-                fx = txtMemoTitle.Text
-                fy = txtMemoNotes.Text
+                origMemoTitle = txtMemoTitle.Text
+                origMemoNotes = txtMemoNotes.Text
             End If
 
             Exit Sub

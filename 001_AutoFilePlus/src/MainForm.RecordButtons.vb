@@ -308,7 +308,7 @@ Partial Friend Class MainForm
     Private Sub cmdNewCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNewCancel.Click
         Try
             ChangeMode("Clear")
-            B20AA = ""
+            saveMode = ""
 
             ' The grid title picks which list is reloaded after leaving the mode.
             If lblGridTitle.Text = "Fuel Records:" Then
@@ -332,14 +332,12 @@ Partial Friend Class MainForm
 #End Region
 
 #Region "Status Bar"
-    Private n As System.Windows.Forms.TextBox
-    Private r As System.Windows.Forms.ComboBox
 #End Region
 
 #Region "Forms"
 
 #Region "Forms - Service"
-    Private B20AA As String
+    Private saveMode As String
 
 #End Region
 

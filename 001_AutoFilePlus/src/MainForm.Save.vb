@@ -109,18 +109,18 @@ Partial Friend Class MainForm
                 '----------------------------------------------------------
                 'check to see if odometer changed
                 '------------------------------------------------------------
-                If fu_DATx(3) <> origFuelOdo And B20AA <> "Add" And fu_DATx(3) <> origFuelOdo Then
+                If fu_DATx(3) <> origFuelOdo And saveMode <> "Add" And fu_DATx(3) <> origFuelOdo Then
                     delete_record(txtFuelKey.Text, "AutoFileFuel")
-                    B20AA = "Add"
+                    saveMode = "Add"
                     newstatus = 8
                 End If
                 ' Status stays 8 for added records and 2 for records every query here excludes.
                 ' Any other edited record is marked 4.
-                If B20AA <> "Add" And newstatus <> 8 And newstatus <> 2 Then newstatus = 4
+                If saveMode <> "Add" And newstatus <> 8 And newstatus <> 2 Then newstatus = 4
                 '----------------------------------------------------------------
                 ' New record. Create keyfield
                 '----------------------------------------------------------------
-                If B20AA = "Add" Then
+                If saveMode = "Add" Then
                     rs.CommandText = "SELECT * FROM AutoFileVeh WHERE REC_STATUS <> 2 AND Name='" & Replace(cboFuelVeh.Text, "'", "''") & "'"
                     rc = rs.ExecuteReader
                     If rc.HasRows Then
@@ -133,7 +133,7 @@ Partial Friend Class MainForm
                     rc.Close()
                 End If
                 fu_DATx(1) = keyfield
-                If B20AA = "Add" Then
+                If saveMode = "Add" Then
                     save_fuel("add", 0, newstatus, fu_DATx(1), fu_DATx(2), fu_DATx(3), fu_DATx(4), fu_DATx(5), fu_DATx(6), fu_DATx(7), fu_DATx(8), fu_DATx(9), fu_DATx(10), fu_DATx(11), fu_DATx(12), fu_DATx(13), fu_DATx(14), fu_DATx(15))
                 Else
                     save_fuel("update", 0, newstatus, fu_DATx(1), fu_DATx(2), fu_DATx(3), fu_DATx(4), fu_DATx(5), fu_DATx(6), fu_DATx(7), fu_DATx(8), fu_DATx(9), fu_DATx(10), fu_DATx(11), fu_DATx(12), fu_DATx(13), fu_DATx(14), fu_DATx(15))
@@ -220,16 +220,16 @@ Partial Friend Class MainForm
                 '----------------------------------------------------------
                 'check to see if start odometer changed
                 '------------------------------------------------------------
-                If TR_DATx(4) <> oldKeyPart And B20AA <> "Add" And TR_DATx(4) <> oldKeyPart Then
+                If TR_DATx(4) <> oldKeyPart And saveMode <> "Add" And TR_DATx(4) <> oldKeyPart Then
                     delete_record(txtTripKey.Text, "AutoFileTrip")
-                    B20AA = "Add"
+                    saveMode = "Add"
                     newstatus = 8
                 End If
-                If B20AA <> "Add" And newstatus <> 8 And newstatus <> 2 Then newstatus = 4
+                If saveMode <> "Add" And newstatus <> 8 And newstatus <> 2 Then newstatus = 4
                 '----------------------------------------------------------------
                 ' New record. Create keyfield 
                 '----------------------------------------------------------------
-                If B20AA = "Add" Then
+                If saveMode = "Add" Then
                     rs.CommandText = "SELECT * FROM AutoFileVeh WHERE REC_STATUS <> 2 AND Name='" & Replace(cboTripVeh.Text, "'", "''") & "'"
                     rc = rs.ExecuteReader
                     If rc.HasRows Then
@@ -241,7 +241,7 @@ Partial Friend Class MainForm
                     rc.Close()
                 End If
                 TR_DATx(1) = keyfield
-                If B20AA = "Add" Then
+                If saveMode = "Add" Then
                     save_trip("add", 0, newstatus, TR_DATx(1), TR_DATx(2), TR_DATx(3), TR_DATx(12), TR_DATx(13), TR_DATx(14), TR_DATx(4), TR_DATx(5), TR_DATx(6), TR_DATx(7), TR_DATx(8), TR_DATx(9), TR_DATx(10), TR_DATx(11))
                 Else
                     save_trip("update", 0, newstatus, TR_DATx(1), TR_DATx(2), TR_DATx(3), TR_DATx(12), TR_DATx(13), TR_DATx(14), TR_DATx(4), TR_DATx(5), TR_DATx(6), TR_DATx(7), TR_DATx(8), TR_DATx(9), TR_DATx(10), TR_DATx(11))
@@ -317,16 +317,16 @@ Partial Friend Class MainForm
                 '----------------------------------------------------------
                 'check to see if odometer changed
                 '------------------------------------------------------------
-                If SE_DATx(4) <> oldKeyPart And B20AA <> "Add" And SE_DATx(4) <> oldKeyPart Then
+                If SE_DATx(4) <> oldKeyPart And saveMode <> "Add" And SE_DATx(4) <> oldKeyPart Then
                     delete_record(txtServiceKey.Text, "AutoFileSDat")
-                    B20AA = "Add"
+                    saveMode = "Add"
                     newstatus = 8
                 End If
-                If B20AA <> "Add" And newstatus <> 8 And newstatus <> 2 Then newstatus = 4
+                If saveMode <> "Add" And newstatus <> 8 And newstatus <> 2 Then newstatus = 4
                 '----------------------------------------------------------------
                 ' New record. Create keyfield (vehID-ODO-DATE-SERVICE)
                 '----------------------------------------------------------------
-                If B20AA = "Add" Then
+                If saveMode = "Add" Then
                     rs.CommandText = "SELECT * FROM AutoFileVeh WHERE REC_STATUS <> 2 AND Name='" & Replace(cboServiceVeh.Text, "'", "''") & "'"
                     rc = rs.ExecuteReader
                     If rc.HasRows Then
@@ -341,7 +341,7 @@ Partial Friend Class MainForm
                 '--------------------------------------------------------------------
                 'Save Service file changes
                 '--------------------------------------------------------------------
-                If B20AA = "Add" Then
+                If saveMode = "Add" Then
                     save_service("add", 0, newstatus, keyfield, SE_DATx(2), SE_DATx(3), SE_DATx(4), SE_DATx(5), SE_DATx(6), SE_DATx(7), SE_DATx(8), SE_DATx(9), SE_DATx(10), SE_DATx(11), SE_DATx(12), SE_DATx(13), SE_DATx(14))
                 Else
                     save_service("update", 0, newstatus, keyfield, SE_DATx(2), SE_DATx(3), SE_DATx(4), SE_DATx(5), SE_DATx(6), SE_DATx(7), SE_DATx(8), SE_DATx(9), SE_DATx(10), SE_DATx(11), SE_DATx(12), SE_DATx(13), SE_DATx(14))
@@ -523,16 +523,16 @@ Partial Friend Class MainForm
                 '----------------------------------------------------------
                 'check to see if date or miles changed
                 '------------------------------------------------------------
-                If B20AA <> "Add" And (origRemDate <> RM_DATx(3) Or origRemDist <> RM_DATx(4)) Then
+                If saveMode <> "Add" And (origRemDate <> RM_DATx(3) Or origRemDist <> RM_DATx(4)) Then
                     delete_record(keyfield, "AutoFileSRem")
-                    B20AA = "Add"
+                    saveMode = "Add"
                     newstatus = 8
                 End If
-                If B20AA <> "Add" And newstatus <> 8 And newstatus <> 2 Then newstatus = 4
+                If saveMode <> "Add" And newstatus <> 8 And newstatus <> 2 Then newstatus = 4
                 '----------------------------------------------------------------
                 ' New record. Create keyfield (vehID~odo-date)
                 '----------------------------------------------------------------
-                If B20AA = "Add" Then
+                If saveMode = "Add" Then
                     rs.CommandText = "SELECT * FROM AutoFileVeh WHERE REC_STATUS <> 2 AND Name='" & Replace(cboServiceRemVeh.Text, "'", "''") & "'"
                     rc = rs.ExecuteReader
                     If rc.HasRows Then
@@ -544,7 +544,7 @@ Partial Friend Class MainForm
                     End If
                     rc.Close()
                 End If
-                If B20AA = "Add" Then
+                If saveMode = "Add" Then
                     save_service_rem("add", 0, newstatus, keyfield, RM_DATx(2), RM_DATx(3), RM_DATx(4))
                 Else
                     save_service_rem("update", 0, newstatus, keyfield, RM_DATx(2), RM_DATx(3), RM_DATx(4))
@@ -574,20 +574,20 @@ Partial Friend Class MainForm
                 ' check to see if title changed
                 '------------------------------------------------------------
                 If MM_DATx(1) <> keyfield Then
-                    If B20AA <> "Add" Then
+                    If saveMode <> "Add" Then
                         delete_record(keyfield, "AutoFileMemo")
-                        B20AA = "Add"
+                        saveMode = "Add"
                         newstatus = 8
                     End If
                 End If
-                If B20AA <> "Add" And newstatus <> 8 And newstatus <> 2 Then newstatus = 4
+                If saveMode <> "Add" And newstatus <> 8 And newstatus <> 2 Then newstatus = 4
                 '----------------------------------------------------------------
                 ' New record. Create keyfield (title)
                 '----------------------------------------------------------------
-                If B20AA = "Add" Then
+                If saveMode = "Add" Then
                     keyfield = MM_DATx(1)
                 End If
-                If B20AA = "Add" Then
+                If saveMode = "Add" Then
                     save_memo("add", 0, newstatus, keyfield, MM_DATx(2))
                 Else
                     save_memo("update", 0, newstatus, keyfield, MM_DATx(2))
@@ -597,9 +597,9 @@ Partial Friend Class MainForm
             End If
 
             Call ChangeMode("Clear")
-            ' B20AA is cleared only after a completed save, and the validation exits above leave
+            ' saveMode is cleared only after a completed save, and the validation exits above leave
             ' it unchanged.
-            B20AA = ""
+            saveMode = ""
             frmReady = True
 
         Catch ex As Exception

@@ -528,7 +528,7 @@ GetOut:
         ' The edit mode is cleared after the reload so no edit stays tied to the old list
         ' contents.
         ChangeMode("Clear")
-        B20AA = ""
+        saveMode = ""
     End Sub
 
     Public Sub mnuExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuExit.Click

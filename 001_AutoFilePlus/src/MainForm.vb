@@ -328,7 +328,7 @@ Partial Friend Class MainForm
 			txtTripStatus.Text = "8"
 			txtTripKey.Text = ""
 			' Each trip record starts with both of calc_trip_dist's directions open.
-			ga = ""
+			lastTripCalc = ""
 			lblTripDistUnits.Text = units_distance
 			lblTripEndOdoUnits.Text = units_distance
 			lblTripStartOdoUnits.Text = units_distance
@@ -388,11 +388,11 @@ Partial Friend Class MainForm
 			StatusBar1.Items.Item(0).Text = "EDIT MODE"
 
 			' Add marks the record new for the save; later edits to its fields keep it an add.
-			If Mode = "Add" Then B20AA = "Add"
+			If Mode = "Add" Then saveMode = "Add"
 			' With no vehicles on file, an edit can only be an add.
-			If count_records("AutoFileVeh") < 1 Then B20AA = "Add"
+			If count_records("AutoFileVeh") < 1 Then saveMode = "Add"
 		Else
-			' Any mode other than "Add" or "Edit" returns to browse and clears B20AA.
+			' Any mode other than "Add" or "Edit" returns to browse and clears saveMode.
 			cmdAdd.Enabled = True
 			cmdEdit.Enabled = True
 			cmdDel.Enabled = True
@@ -406,7 +406,7 @@ Partial Friend Class MainForm
 			cboVehicles.Enabled = True
 			StatusBar1.Items.Item(0).Text = ""
 
-			B20AA = ""
+			saveMode = ""
 		End If
 
 	End Sub
