@@ -8,30 +8,26 @@ Module JulGregDates
     ''' Year comes from the first four characters, month from characters five and six, day from the
     ''' last two; non-numeric parts throw.
     ''' </summary>
-    Public Function JDNumFor(ByRef DateString_Renamed As String) As Double
+    Public Function JDNumFor(ByRef yyyymmdd As String) As Double
         Dim m As Short
         Dim d As Short
         Dim y As Short
         Dim A As Single
-        Dim JDNum As Double
-        m = CType(Mid(DateString_Renamed, 5, 2), Short)
-        d = CType(Right(DateString_Renamed, 2), Short)
-        y = CType(Left(DateString_Renamed, 4), Short)
+        m = CType(Mid(yyyymmdd, 5, 2), Short)
+        d = CType(Right(yyyymmdd, 2), Short)
+        y = CType(Left(yyyymmdd, 4), Short)
         ' Fix truncates toward zero: January and February give -1, the other months 0.
         A = Fix((m - 14) / 12)
-        JDNum = Int(1461 * (y + 4800 + A) / 4) + Int(367 * (m - 2 - 12 * A) / 12) - Int(3 * Int((y + 4900 + A) / 100) / 4) + d - 32075
-        JDNumFor = JDNum
+        JDNumFor = Int(1461 * (y + 4800 + A) / 4) + Int(367 * (m - 2 - 12 * A) / 12) - Int(3 * Int((y + 4900 + A) / 100) / 4) + d - 32075
     End Function
     Public Function DateFor(ByRef JD As Single) As String
-        Dim d_Renamed As Integer
-        Dim daystring As String
+        Dim d As Integer
         Dim A As Integer
         Dim ALPHA As Double
         Dim b As Integer
         Dim c As Integer
-        Dim e As Integer
-        Dim M_Renamed As Object
-        Dim Y_Renamed As Short
+        Dim m As Double
+        Dim y As Short
 
         ' Converting to Integer rounds any fractional JD to a whole day.
         A = CType(JD + 68569, Integer)
@@ -43,15 +39,13 @@ Module JulGregDates
         A = CType(A - Int((1461 * c) / 4) + 31, Integer)
 
         ALPHA = Int((80 * A) / 2447)
-        d_Renamed = CType(A - Int((2447 * ALPHA) / 80), Integer)
+        d = CType(A - Int((2447 * ALPHA) / 80), Integer)
 
         A = CType(Int(ALPHA / 11), Integer)
 
-        M_Renamed = ALPHA + 2 - (12 * A)
-        Y_Renamed = CType((100 * (b - 49)) + c + A, Short)
+        m = ALPHA + 2 - (12 * A)
+        y = CType((100 * (b - 49)) + c + A, Short)
         ' Zero-padding returns the same "YYYYMMDD" layout JDNumFor reads.
-        daystring = Format(Y_Renamed, "0000") & Format(CInt(M_Renamed), "00") & Format(d_Renamed, "00")
-
-        DateFor = daystring
+        DateFor = Format(y, "0000") & Format(CInt(m), "00") & Format(d, "00")
     End Function
 End Module

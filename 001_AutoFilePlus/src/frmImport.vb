@@ -734,7 +734,7 @@ Friend Class frmImport
         Dim cmd As Integer
         Dim cmbImport, cmbDateFmt, cmbDistance, cmbVolume As Integer
         Dim DatDel, VehicleImp As String
-        Dim sections, keyname, Default_Renamed As String
+        Dim sections, keyname, default_val As String
 
         Try
             cboVehicles.Items.Clear()
@@ -751,11 +751,11 @@ Friend Class frmImport
 
             sections = "Main"
             keyname = "ImportData"
-            Default_Renamed = "0"
+            default_val = "0"
             ' With Option Strict Off, the text read here converts to Integer implicitly. A
             ' non-numeric or out-of-range stored value throws, which ends the load and leaves
             ' every later setting at its default.
-            cmbImport = ReadINI(sections, keyname, Default_Renamed, INIfile)
+            cmbImport = ReadINI(sections, keyname, default_val, INIfile)
 
             ' Setting the topic fires the list rebuild, which clears the selected fields. The
             ' saved field order must therefore be restored after this line.
@@ -763,15 +763,15 @@ Friend Class frmImport
 
             sections = "Main"
             keyname = "ImportDateFmt"
-            Default_Renamed = "0"
-            cmbDateFmt = ReadINI(sections, keyname, Default_Renamed, INIfile)
+            default_val = "0"
+            cmbDateFmt = ReadINI(sections, keyname, default_val, INIfile)
 
             cboDateFmt.SelectedIndex = cmbDateFmt
 
             sections = "Main"
             keyname = "ImportFile"
-            Default_Renamed = ""
-            VehicleImp = ReadINI(sections, keyname, Default_Renamed, INIfile)
+            default_val = ""
+            VehicleImp = ReadINI(sections, keyname, default_val, INIfile)
 
             If VehicleImp <> "" Then
                 lblFilename.Text = VehicleImp
@@ -780,8 +780,8 @@ Friend Class frmImport
             lstFieldsSelected.Items.Clear()
             sections = "Main"
             keyname = "ImportFields"
-            Default_Renamed = ""
-            s = ReadINI(sections, keyname, Default_Renamed, INIfile)
+            default_val = ""
+            s = ReadINI(sections, keyname, default_val, INIfile)
 
             If s <> "" Then
                 ' The trailing "~~" gives one empty last element, which the loop skips. Example:
@@ -796,27 +796,27 @@ Friend Class frmImport
 
             sections = "Main"
             keyname = "ImportHeaderRow"
-            Default_Renamed = "0"
-            chkHeader.CheckState = CType(CInt(ReadINI(sections, keyname, Default_Renamed, INIfile)), System.Windows.Forms.CheckState)
+            default_val = "0"
+            chkHeader.CheckState = CType(CInt(ReadINI(sections, keyname, default_val, INIfile)), System.Windows.Forms.CheckState)
 
             sections = "Main"
             keyname = "ImportDistance"
-            Default_Renamed = "0"
-            cmbDistance = ReadINI(sections, keyname, Default_Renamed, INIfile)
+            default_val = "0"
+            cmbDistance = ReadINI(sections, keyname, default_val, INIfile)
 
             cboDistance.SelectedIndex = cmbDistance
 
             sections = "Main"
             keyname = "ImportVolume"
-            Default_Renamed = "0"
-            cmbVolume = ReadINI(sections, keyname, Default_Renamed, INIfile)
+            default_val = "0"
+            cmbVolume = ReadINI(sections, keyname, default_val, INIfile)
 
             cboVolume.SelectedIndex = cmbVolume
 
             sections = "Main"
             keyname = "ImportDelim"
-            Default_Renamed = "comma"
-            DatDel = ReadINI(sections, keyname, Default_Renamed, INIfile)
+            default_val = "comma"
+            DatDel = ReadINI(sections, keyname, default_val, INIfile)
 
             If DatDel = "comma" Then
                 optDLcomma.Checked = True
