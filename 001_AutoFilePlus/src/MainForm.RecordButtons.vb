@@ -86,8 +86,8 @@ Partial Friend Class MainForm
             rsv.Close()
 
             ' calculate trips where the fuel has not been filled-up
-            Dim ii, xx, jj As Integer
-            Dim distance, qty As Double
+            Dim ii, groupTop, jj As Integer
+            Dim qty, distance As Double
 
             ' Walks the rows bottom-up so each group of fills is settled in one pass. A row whose
             ' column 7 is not "1" is summed with the rows above it, up to and including the
@@ -102,30 +102,30 @@ Partial Friend Class MainForm
                     Else
                         ' A flagged row with no unflagged row below it uses only its own column 2
                         ' and 3 values.
-                        qty = Val(gridViewer.Item(ii, 2))
-                        distance = Val(gridViewer.Item(ii, 3))
-                        gridViewer.Item(ii, 4) = calc_econ(distance, qty)
+                        distance = Val(gridViewer.Item(ii, 2))
+                        qty = Val(gridViewer.Item(ii, 3))
+                        gridViewer.Item(ii, 4) = calc_econ(qty, distance)
                     End If
                 Else
-                    qty = Val(gridViewer.Item(ii, 2))
-                    distance = Val(gridViewer.Item(ii, 3))
-                    xx = ii
-                    Do Until gridViewer.Item(xx, 7).ToString = "1" Or xx = 1
-                        xx = xx - 1
-                        qty = qty + Val(gridViewer.Item(xx, 2))
-                        distance = distance + Val(gridViewer.Item(xx, 3))
+                    distance = Val(gridViewer.Item(ii, 2))
+                    qty = Val(gridViewer.Item(ii, 3))
+                    groupTop = ii
+                    Do Until gridViewer.Item(groupTop, 7).ToString = "1" Or groupTop = 1
+                        groupTop = groupTop - 1
+                        distance = distance + Val(gridViewer.Item(groupTop, 2))
+                        qty = qty + Val(gridViewer.Item(groupTop, 3))
                     Loop
 
                     ' Example: rows 2, 3 and 4 flagged "1", "0", "0", with column 2 values 200,
                     ' 250, 300 and column 3 values 20, 25, 30, give sums 750 and 75. calc_econ
                     ' receives the column 3 sum first and the column 2 sum second, and rows 4, 3
                     ' and 2 all show the result.
-                    For jj = ii To xx Step -1
-                        gridViewer.Item(jj, 4) = calc_econ(distance, qty)
+                    For jj = ii To groupTop Step -1
+                        gridViewer.Item(jj, 4) = calc_econ(qty, distance)
                     Next
-                    ' Setting ii to xx makes the For's Step -1 resume at the row above the group,
+                    ' Setting ii to groupTop makes the For's Step -1 resume at the row above the group,
                     ' so no row is counted in two groups.
-                    ii = xx
+                    ii = groupTop
                 End If
             Next
 

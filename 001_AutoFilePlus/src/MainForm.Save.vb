@@ -17,19 +17,17 @@ Partial Friend Class MainForm
 
             Dim newstatus As Short
 
-            Dim vendor As String
-            Dim parts As String
-            Dim labor As String
-            Dim upc As String
-            Dim cfondeck As String
-            Dim cquan As String
+            Dim repeatDistOn As String
+            Dim repeatDist As String
+            Dim repeatTimeOn As String
+            Dim repeatTime As String
+            Dim repeatUnits As String
+            Dim fromLast As String
             Dim reminder_key As String
             Dim nextDate As String
             Dim nextMiles As Single
             Dim vehID As String
-            Dim DuplicateMod As String
 
-            DuplicateMod = ""
             Dim rs As New OleDbCommand
             rs.Connection = con
             ' The record type is chosen by the grid title, so these captions must match the label
@@ -109,7 +107,7 @@ Partial Friend Class MainForm
                 '----------------------------------------------------------
                 'check to see if odometer changed
                 '------------------------------------------------------------
-                If fu_DATx(3) <> origFuelOdo And saveMode <> "Add" And fu_DATx(3) <> origFuelOdo Then
+                If fu_DATx(3) <> origFuelOdo And saveMode <> "Add" Then
                     delete_record(txtFuelKey.Text, "AutoFileFuel")
                     saveMode = "Add"
                     newstatus = 8
@@ -220,7 +218,7 @@ Partial Friend Class MainForm
                 '----------------------------------------------------------
                 'check to see if start odometer changed
                 '------------------------------------------------------------
-                If TR_DATx(4) <> oldKeyPart And saveMode <> "Add" And TR_DATx(4) <> oldKeyPart Then
+                If TR_DATx(4) <> oldKeyPart And saveMode <> "Add" Then
                     delete_record(txtTripKey.Text, "AutoFileTrip")
                     saveMode = "Add"
                     newstatus = 8
@@ -317,7 +315,7 @@ Partial Friend Class MainForm
                 '----------------------------------------------------------
                 'check to see if odometer changed
                 '------------------------------------------------------------
-                If SE_DATx(4) <> oldKeyPart And saveMode <> "Add" And SE_DATx(4) <> oldKeyPart Then
+                If SE_DATx(4) <> oldKeyPart And saveMode <> "Add" Then
                     delete_record(txtServiceKey.Text, "AutoFileSDat")
                     saveMode = "Add"
                     newstatus = 8
@@ -370,12 +368,12 @@ Partial Friend Class MainForm
                 If rc.HasRows Then   'If service key has vehicle assignment, then set has service flag
                     rc.Read()
                     svRow = 1
-                    vendor = rc(3).ToString
-                    parts = rc(4).ToString
-                    labor = rc(5).ToString
-                    upc = rc(6).ToString
-                    cfondeck = rc(7).ToString
-                    cquan = rc(8).ToString
+                    repeatDistOn = rc(3).ToString
+                    repeatDist = rc(4).ToString
+                    repeatTimeOn = rc(5).ToString
+                    repeatTime = rc(6).ToString
+                    repeatUnits = rc(7).ToString
+                    fromLast = rc(8).ToString
                     rc.Close()
                 Else
                     rc.Close()
@@ -389,12 +387,12 @@ Partial Friend Class MainForm
                         ' The default service type row holds the same interval fields one column
                         ' later than the vehicle assignment row, so its indexes run from 4 to 9
                         ' instead of 3 to 8.
-                        vendor = rc(4).ToString
-                        parts = rc(5).ToString
-                        labor = rc(6).ToString
-                        upc = rc(7).ToString
-                        cfondeck = rc(8).ToString
-                        cquan = rc(9).ToString
+                        repeatDistOn = rc(4).ToString
+                        repeatDist = rc(5).ToString
+                        repeatTimeOn = rc(6).ToString
+                        repeatTime = rc(7).ToString
+                        repeatUnits = rc(8).ToString
+                        fromLast = rc(9).ToString
                     End If
                     rc.Close()
                 End If
@@ -417,31 +415,31 @@ Partial Friend Class MainForm
                     delete_record(rc(2).ToString, "AutoFileSRem")
                 End If
                 rc.Close()
-                ' The next due point is rebuilt from the interval settings read above: vendor "1"
-                ' with a positive parts value enables a mileage interval, and labor "1" with a
-                ' positive upc value enables a time interval.
+                ' The next due point is rebuilt from the interval settings read above: repeatDistOn "1"
+                ' with a positive repeatDist value enables a mileage interval, and repeatTimeOn "1" with a
+                ' positive repeatTime value enables a time interval.
                 If svRow = 1 Then    'update nextmiles and nextdate variables
-                    If vendor = "1" And Val(parts) > 0 Then  ' calc next miles
-                        ' With cquan "scheduled" and a previous due mileage, the interval is added
+                    If repeatDistOn = "1" And Val(repeatDist) > 0 Then  ' calc next miles
+                        ' With fromLast "scheduled" and a previous due mileage, the interval is added
                         ' to that due point. Otherwise it is added to this service's odometer.
                         ' Example: previous due 30000, serviced at 29500, interval 5000 gives
                         ' 35000 when scheduled and 34500 otherwise.
-                        If cquan <> "scheduled" Or nextMiles = 0 Then nextMiles = SE_DATx(4)
-                        nextMiles += CSng(parts)
+                        If fromLast <> "scheduled" Or nextMiles = 0 Then nextMiles = SE_DATx(4)
+                        nextMiles += CSng(repeatDist)
                     Else
                         nextMiles = 0
                     End If
-                    If labor = "1" And Val(upc) > 0 Then  'calc next date
+                    If repeatTimeOn = "1" And Val(repeatTime) > 0 Then  'calc next date
                         ' Same rule for the date: scheduled reminders advance from the previous
                         ' due date, others from this service's date.
-                        If cquan <> "scheduled" Or nextDate = "" Then nextDate = SE_DATx(3)
-                        If cfondeck = "months" Then
+                        If fromLast <> "scheduled" Or nextDate = "" Then nextDate = SE_DATx(3)
+                        If repeatUnits = "months" Then
                             Dim xyr As String = nextDate.Substring(0, 4)
                             Dim xx As String = nextDate.Substring(6, 2)
                             Dim xm As String = nextDate.Substring(4, 2)
                             ' Month intervals add to the month digits of a yyyyMMdd string and
                             ' keep the day digits, up to the new month's last day.
-                            xm = VB6.Format(Val(xm) + Val(upc), "00")
+                            xm = VB6.Format(Val(xm) + Val(repeatTime), "00")
                             If Val(xm) > 12 Then
                                 ' Whole years are carried out of the month total. Example: month
                                 ' 11 plus 3 gives 14, so the year goes up by Int(13 / 12) = 1 and
@@ -453,13 +451,13 @@ Partial Friend Class MainForm
                             xx = VB6.Format(Math.Min(Val(xx), Date.DaysInMonth(Val(xyr), Val(xm))), "00")
                             nextDate = xyr & xm & xx
                         Else
-                            If cfondeck = "weeks" Then
+                            If repeatUnits = "weeks" Then
                                 ' Weeks are multiplied by 7, for example 2 becomes 14, so the
                                 ' single addition below covers both days and weeks.
-                                upc = VB6.Format(Val(upc) * 7, "0")
+                                repeatTime = VB6.Format(Val(repeatTime) * 7, "0")
                             End If
                             Dim newDateJDN As Single
-                            newDateJDN = JDNumFor(nextDate) + Val(upc)
+                            newDateJDN = JDNumFor(nextDate) + Val(repeatTime)
                             nextDate = DateFor(newDateJDN)
                         End If
                     Else
