@@ -66,8 +66,8 @@ Partial Friend Class MainForm
                     If units_distance = "km" Then
                         ' Distances are stored in miles and converted at 1.609344 km per mile. For
                         ' example, 12345 mi becomes 19867.6 km and is shown as "019868".
-                        Me.txtFuelOdo.Text = Format(CDbl(rs(4)) * 1.609344, "000000")
-                        Me.txtFuelTrip.Text = Format(CDbl(rs(5)) * 1.609344, "0.0")
+                        Me.txtFuelOdo.Text = Format(CDbl(rs(4)) * m2km, "000000")
+                        Me.txtFuelTrip.Text = Format(CDbl(rs(5)) * m2km, "0.0")
                     Else
                         Me.txtFuelOdo.Text = Format(CDbl(rs(4)), "000000")
                         Me.txtFuelTrip.Text = Format(CDbl(rs(5)), "0.0")
@@ -76,9 +76,9 @@ Partial Friend Class MainForm
                     If units_volume = "UK gal" Then
                         ' Volumes are stored in US gallons. One US gallon is 0.832674184629 UK
                         ' gallons or 3.785411784 liters, so 10 US gal shows as 37.85 liters.
-                        Me.txtFuelQty.Text = Format(CDbl(rs(7)) * 0.832674184629, "0.000")
+                        Me.txtFuelQty.Text = Format(CDbl(rs(7)) * usg2ukg, "0.000")
                     ElseIf units_volume = "Liters" Then
-                        Me.txtFuelQty.Text = Format(CDbl(rs(7)) * 3.785411784, "0.00")
+                        Me.txtFuelQty.Text = Format(CDbl(rs(7)) * usg2l, "0.00")
                     Else
                         Me.txtFuelQty.Text = Format(CDbl(rs(7)), "0.000")
                     End If
@@ -131,9 +131,9 @@ Partial Friend Class MainForm
                     Me.txtTripNotes.Text = rs.GetString(15)
 
                     If units_distance = "km" Then
-                        Me.txtTripStartOdo.Text = Format(CDbl(rs.GetValue(8)) * 1.609344, "000000.0")
-                        Me.txtTripEndOdo.Text = Format(CDbl(rs.GetValue(9)) * 1.609344, "000000.0")
-                        Me.txtTripDist.Text = Format(CDbl(rs.GetValue(10)) * 1.609344, "0.0")
+                        Me.txtTripStartOdo.Text = Format(CDbl(rs.GetValue(8)) * m2km, "000000.0")
+                        Me.txtTripEndOdo.Text = Format(CDbl(rs.GetValue(9)) * m2km, "000000.0")
+                        Me.txtTripDist.Text = Format(CDbl(rs.GetValue(10)) * m2km, "0.0")
                     Else
                         Me.txtTripStartOdo.Text = Format(CDbl(rs.GetValue(8)), "000000.0")
                         Me.txtTripEndOdo.Text = Format(CDbl(rs.GetValue(9)), "000000.0")
@@ -167,7 +167,7 @@ Partial Friend Class MainForm
                         Me.dtServiceDate.Value = New DateTime(CInt(dt.Substring(0, 4)), CInt(dt.Substring(4, 2)), CInt(dt.Substring(6, 2)))
                     End If
                     If units_distance = "km" Then
-                        Me.txtServOdo.Text = Format(CDbl(rs(5)) * 1.609344, "000000")
+                        Me.txtServOdo.Text = Format(CDbl(rs(5)) * m2km, "000000")
                     Else
                         Me.txtServOdo.Text = Format(CDbl(rs(5)), "000000")
                     End If
@@ -213,7 +213,7 @@ Partial Friend Class MainForm
                     End If
                     Me.cboServiceRem.Text = rs.GetString(3)
                     If units_distance = "km" Then
-                        Me.txtRemDist.Text = VB6.Format(CDbl(rs(5)) * 1.609344, "000000")
+                        Me.txtRemDist.Text = VB6.Format(CDbl(rs(5)) * m2km, "000000")
                     Else
                         Me.txtRemDist.Text = VB6.Format(CDbl(rs(5)), "000000")
                     End If
@@ -346,7 +346,7 @@ Partial Friend Class MainForm
                 If CSng(rs(7)) > 0 Then
                     odometer = rs(7)
                     If units_distance = "km" Then
-                        odometer = odometer * 1.609344
+                        odometer = odometer * m2km
                     End If
                     ' Only the first three digits of the six-digit zero-padded odometer are
                     ' prefilled, so the user types just the last three. For example, 45678 becomes
@@ -422,7 +422,7 @@ Partial Friend Class MainForm
                 If CSng(rs(7)) > 0 Then
                     odometer = rs(7)
                     If units_distance = "km" Then
-                        odometer = odometer * 1.609344
+                        odometer = odometer * m2km
                     End If
                     Me.txtServOdo.Text = Format(odometer, "000000")
                 End If
@@ -443,7 +443,7 @@ Partial Friend Class MainForm
                 If CSng(rs(7)) > 0 Then
                     odometer = rs(7)
                     If units_distance = "km" Then
-                        odometer = odometer * 1.609344
+                        odometer = odometer * m2km
                     End If
                     Me.txtRemDist.Text = Format(odometer, "000000")
                 End If

@@ -93,16 +93,16 @@ Partial Friend Class MainForm
                 If units_distance = "km" Then
                     ' Stored distances are in miles. Example: 160.9344 km / 1.609344 gives 100
                     ' miles.
-                    fu_DATx(3) = CStr(CDbl(fu_DATx(3)) / 1.609344)
-                    If fu_DATx(4) <> "" Then fu_DATx(4) = CStr(CDbl(fu_DATx(4)) / 1.609344)
+                    fu_DATx(3) = CStr(CDbl(fu_DATx(3)) / m2km)
+                    If fu_DATx(4) <> "" Then fu_DATx(4) = CStr(CDbl(fu_DATx(4)) / m2km)
                 End If
                 If units_volume = "UK gal" Then
                     ' Stored volumes are in US gallons. Example: 10 UK gal / 0.832674184629 gives
                     ' about 12.01 US gal.
-                    fu_DATx(6) = CStr(CDbl(fu_DATx(6)) / 0.832674184629)
+                    fu_DATx(6) = CStr(CDbl(fu_DATx(6)) / usg2ukg)
                 ElseIf units_volume = "Liters" Then
                     ' Example: 37.85411784 L / 3.785411784 gives 10 US gal.
-                    fu_DATx(6) = CStr(CDbl(fu_DATx(6)) / 3.785411784)
+                    fu_DATx(6) = CStr(CDbl(fu_DATx(6)) / usg2l)
                 End If
                 '----------------------------------------------------------
                 'check to see if odometer changed
@@ -210,9 +210,9 @@ Partial Friend Class MainForm
                 ' Conversion on variables from 'edit status' to database storage settings
                 '-------------------------------------------------------------------------
                 If units_distance = "km" Then
-                    If TR_DATx(4) <> "" Then TR_DATx(4) = CStr(CDbl(TR_DATx(4)) / 1.609344)
-                    If TR_DATx(5) <> "" Then TR_DATx(5) = CStr(CDbl(TR_DATx(5)) / 1.609344)
-                    If TR_DATx(6) <> "" Then TR_DATx(6) = CStr(CDbl(TR_DATx(6)) / 1.609344)
+                    If TR_DATx(4) <> "" Then TR_DATx(4) = CStr(CDbl(TR_DATx(4)) / m2km)
+                    If TR_DATx(5) <> "" Then TR_DATx(5) = CStr(CDbl(TR_DATx(5)) / m2km)
+                    If TR_DATx(6) <> "" Then TR_DATx(6) = CStr(CDbl(TR_DATx(6)) / m2km)
                 End If
 
                 '----------------------------------------------------------
@@ -309,7 +309,7 @@ Partial Friend Class MainForm
                 ' Conversion on variables from 'edit status' to database storage settings
                 '-------------------------------------------------------------------------
                 If units_distance = "km" Then
-                    SE_DATx(4) = CStr(CDbl(SE_DATx(4)) / 1.609344)
+                    SE_DATx(4) = CStr(CDbl(SE_DATx(4)) / m2km)
                 End If
 
                 '----------------------------------------------------------
@@ -516,7 +516,7 @@ Partial Friend Class MainForm
                 ' key valid for date-only reminders.
                 If RM_DATx(4) = "" Then RM_DATx(4) = "0"
                 If units_distance = "km" Then
-                    RM_DATx(4) = CStr(CDbl(RM_DATx(4)) / 1.609344)
+                    RM_DATx(4) = CStr(CDbl(RM_DATx(4)) / m2km)
                 End If
                 '----------------------------------------------------------
                 'check to see if date or miles changed

@@ -258,7 +258,7 @@ GetOut:
             frmSplash.Show()
             frmSplash.lblSplashStatus.Text = "Registry configured OK..."
             frmSplash.Refresh()
-            HelpProvider1.HelpNamespace = AppPath & "AutoFile Help.chm"
+            HelpProvider1.HelpNamespace = AppPath & HelpFileName
             frmSplash.lblSplashStatus.Text = "Configuring database connection..."
             frmSplash.Refresh()
             setup_conn()
@@ -432,7 +432,7 @@ GetOut:
         ' The unsaved-changes prompt is skipped after a restore or a detected hotsync.
         If justRestored = False And hotsync = False Then
             If cmdNewSave.Visible = True Then
-                result = MsgBox("You have made changes that have not been saved." & CR & CR & "Do you want to go back and save changes?", 4, "Changes Not Saved")
+                result = MsgBox("You have made changes that have not been saved." & CR & CR & "Do you want to go back and save changes?", MsgBoxStyle.YesNo, "Changes Not Saved")
                 If result = MsgBoxResult.Yes Then eventArgs.Cancel = True
             End If
         End If
@@ -445,7 +445,7 @@ GetOut:
 
             ' The last vehicle is saved before the form is disabled and the process ends in
             ' Finally.
-            save_pref("AutoFilePrefs", "last_vehicle", last_vehicle, cboVehicles.Text)
+            save_pref(prefs_table, "last_vehicle", last_vehicle, cboVehicles.Text)
 
             Cursor.Current = Cursors.WaitCursor
 

@@ -474,24 +474,24 @@ Friend Class frmEditMaster
             If cboMasterList.SelectedIndex = 0 Then
                 ' The count comes from the visible list, which excludes rows flagged 2. Limits are
                 ' 200 vehicles, 20 entries for the single-field lists, and 100 for the rest.
-                If lstMasterItems.Items.Count >= 200 Then
-                    result = MsgBox("The maximum number of Vehicles is " & VB6.Format(200, "#") & ".", , "Maximum Items")
+                If lstMasterItems.Items.Count >= maxVehicle Then
+                    result = MsgBox("The maximum number of Vehicles is " & VB6.Format(maxVehicle, "#") & ".", , "Maximum Items")
                     '-----------------------------------------------------------------------
                     cmdCancel_Click(cmdCancel, New System.EventArgs())
                     Exit Sub
                 End If
             ElseIf cboMasterList.SelectedIndex = 1 Or cboMasterList.SelectedIndex = 2 Or cboMasterList.SelectedIndex = 4 _
             Or cboMasterList.SelectedIndex = 5 Or cboMasterList.SelectedIndex = 8 Then
-                If lstMasterItems.Items.Count >= 20 Then
-                    result = MsgBox("The maximum number of items is " & VB6.Format(20, "#") & ".", , "Maximum Items")
+                If lstMasterItems.Items.Count >= maxMaster2 Then
+                    result = MsgBox("The maximum number of items is " & VB6.Format(maxMaster2, "#") & ".", , "Maximum Items")
                     '-----------------------------------------------------------------------
                     cmdCancel_Click(cmdCancel, New System.EventArgs())
                     Exit Sub
                 End If
             ElseIf cboMasterList.SelectedIndex = 3 Or cboMasterList.SelectedIndex = 6 Or cboMasterList.SelectedIndex = 7 _
             Or cboMasterList.SelectedIndex = 9 Then
-                If lstMasterItems.Items.Count >= 100 Then
-                    result = MsgBox("The maximum number of items is " & VB6.Format(100, "#") & ".", , "Maximum Items")
+                If lstMasterItems.Items.Count >= maxMaster1 Then
+                    result = MsgBox("The maximum number of items is " & VB6.Format(maxMaster1, "#") & ".", , "Maximum Items")
                     '-----------------------------------------------------------------------
                     cmdCancel_Click(cmdCancel, New System.EventArgs())
                     Exit Sub
@@ -537,7 +537,7 @@ Friend Class frmEditMaster
                 ' The table holds miles, so a km entry is divided by 1.609344. For example, 160 km
                 ' is saved as about 99.42.
                 If units_distance = "km" Then
-                    vehArr(5) = Val(vehArr(5)) / 1.609344
+                    vehArr(5) = Val(vehArr(5)) / m2km
                 End If
 
                 ' A vehicle without an ID gets one at save time. clear_fields already assigns one
@@ -882,7 +882,7 @@ Friend Class frmEditMaster
                     ' This reverses the save conversion and rounds to whole units. For example,
                     ' 99.42 × 1.609344 shows as 160.
                     If units_distance = "km" Then
-                        txtVOdo.Text = Format$(CDbl(myread(7)) * 1.609344, "0")
+                        txtVOdo.Text = Format$(CDbl(myread(7)) * m2km, "0")
                     Else
                         txtVOdo.Text = Format$(myread(7), "0")
                     End If

@@ -127,16 +127,16 @@ Friend Class frmImport
                     ' Distances are stored in miles, so 100 km / 1.609344 gives 62.137 miles. The
                     ' Double result is turned back into text when it is assigned.
                     If cboDistance.Text = "km" Then
-                        imp_data(3) = Val(imp_data(3)) / 1.609344
-                        imp_data(4) = Val(imp_data(4)) / 1.609344
+                        imp_data(3) = Val(imp_data(3)) / m2km
+                        imp_data(4) = Val(imp_data(4)) / m2km
                     End If
 
                     ' Volumes are stored in US gallons. 10 UK gal / 0.832674184629 gives 12.009 US
                     ' gal, and 37.854 L / 3.785411784 gives 10 US gal.
                     If cboVolume.Text = "UK gal" Then
-                        imp_data(6) = Val(imp_data(6)) / 0.832674184629
+                        imp_data(6) = Val(imp_data(6)) / usg2ukg
                     ElseIf cboVolume.Text = "Liters" Then
-                        imp_data(6) = Val(imp_data(6)) / 3.785411784
+                        imp_data(6) = Val(imp_data(6)) / usg2l
                     End If
 
                     ' CSng throws on non-numeric text. The Catch below then reports the row, and
@@ -171,9 +171,9 @@ Friend Class frmImport
                     ' row is then reported and skipped. In the miles branch, the CStr(CDbl())
                     ' round trip normalizes the text, so "012000.50" becomes "12000.5".
                     If cboDistance.Text = "km" Then
-                        imp_data(4) = imp_data(4) / 1.609344
-                        imp_data(5) = imp_data(5) / 1.609344
-                        imp_data(6) = imp_data(6) / 1.609344
+                        imp_data(4) = imp_data(4) / m2km
+                        imp_data(5) = imp_data(5) / m2km
+                        imp_data(6) = imp_data(6) / m2km
                     Else
                         imp_data(4) = CStr(CDbl(imp_data(4)))
                         imp_data(5) = CStr(CDbl(imp_data(5)))
@@ -203,7 +203,7 @@ Friend Class frmImport
                     imp_data(3) = import_fmt_date(imp_data(3))
 
                     If cboDistance.Text = "km" Then
-                        imp_data(4) = imp_data(4) / 1.609344
+                        imp_data(4) = imp_data(4) / m2km
                     End If
 
                     odo = CSng(imp_data(4))
@@ -1551,7 +1551,7 @@ Friend Class frmImport
                     If imp_data(x) Is Nothing Then imp_data(x) = ""
                 Next x
 
-                save_pref("AutoFilePrefs", imp_data(1), "", imp_data(2))
+                save_pref(prefs_table, imp_data(1), "", imp_data(2))
 
                 rec_count = rec_count + 1
                 lblNum.Text = Str(rec_count)

@@ -32,20 +32,20 @@ Friend Class frmPreferences
 		Try
 			' Checkboxes are stored as their CheckState number ("0" or "1"), with the value read
 			' at load passed alongside.
-			CommonMod.save_pref("AutoFilePrefs", "confirm_del", old_confirm_del, VB6.Format(chkDelete.CheckState, "0"))
-			CommonMod.save_pref("AutoFilePrefs", "backup_DBs", old_backup_DBs, VB6.Format(chkBackup.CheckState, "0"))
-			CommonMod.save_pref("AutoFilePrefs", "currency_symbol", old_currency_symbol, txtCurrency.Text)
-			CommonMod.save_pref("AutoFilePrefs", "date_format", old_date_format, cboDateFmt.Text)
-			CommonMod.save_pref("AutoFilePrefs", "date_sep", old_date_sep, cboDateSep.Text)
-			CommonMod.save_pref("AutoFilePrefs", "units_distance", old_units_distance, cboDistance.Text)
-			CommonMod.save_pref("AutoFilePrefs", "units_volume", old_units_volume, cboVolume.Text)
-			CommonMod.save_pref("AutoFilePrefs", "units_economy", old_units_economy, cboEconomy.Text)
-			CommonMod.save_pref("AutoFilePrefs", "remind_time", old_remind_time, txtRemindTime.Text)
-			CommonMod.save_pref("AutoFilePrefs", "remind_units", old_remind_units, cboRemindUnits.Text)
-			CommonMod.save_pref("AutoFilePrefs", "remind_distance", old_remind_distance, txtRemindDistance.Text)
-			CommonMod.save_pref("AutoFilePrefs", "auto_add", old_auto_add, VB6.Format(chkAutoAdd.CheckState, "0"))
-			CommonMod.save_pref("AutoFilePrefs", "remind_time_on", old_remind_time_on, VB6.Format(chkRemindTime.CheckState, "0"))
-			CommonMod.save_pref("AutoFilePrefs", "remind_dist_on", old_remind_dist_on, VB6.Format(chkRemindDistance.CheckState, "0"))
+			CommonMod.save_pref(prefs_table, "confirm_del", old_confirm_del, VB6.Format(chkDelete.CheckState, "0"))
+			CommonMod.save_pref(prefs_table, "backup_DBs", old_backup_DBs, VB6.Format(chkBackup.CheckState, "0"))
+			CommonMod.save_pref(prefs_table, "currency_symbol", old_currency_symbol, txtCurrency.Text)
+			CommonMod.save_pref(prefs_table, "date_format", old_date_format, cboDateFmt.Text)
+			CommonMod.save_pref(prefs_table, "date_sep", old_date_sep, cboDateSep.Text)
+			CommonMod.save_pref(prefs_table, "units_distance", old_units_distance, cboDistance.Text)
+			CommonMod.save_pref(prefs_table, "units_volume", old_units_volume, cboVolume.Text)
+			CommonMod.save_pref(prefs_table, "units_economy", old_units_economy, cboEconomy.Text)
+			CommonMod.save_pref(prefs_table, "remind_time", old_remind_time, txtRemindTime.Text)
+			CommonMod.save_pref(prefs_table, "remind_units", old_remind_units, cboRemindUnits.Text)
+			CommonMod.save_pref(prefs_table, "remind_distance", old_remind_distance, txtRemindDistance.Text)
+			CommonMod.save_pref(prefs_table, "auto_add", old_auto_add, VB6.Format(chkAutoAdd.CheckState, "0"))
+			CommonMod.save_pref(prefs_table, "remind_time_on", old_remind_time_on, VB6.Format(chkRemindTime.CheckState, "0"))
+			CommonMod.save_pref(prefs_table, "remind_dist_on", old_remind_dist_on, VB6.Format(chkRemindDistance.CheckState, "0"))
 			' The program's current values are set only after every pref call has returned without
 			' an error.
 			confirm_del = VB6.Format(chkDelete.CheckState, "0")
@@ -119,35 +119,35 @@ Friend Class frmPreferences
 			cboRemindUnits.SelectedIndex = 0
 			
 			Dim rstemp As String = ""
-            rstemp = CommonMod.get_pref("AutoFilePrefs", "currency_symbol")
+            rstemp = CommonMod.get_pref(prefs_table, "currency_symbol")
             If rstemp <> "" Then txtCurrency.Text = rstemp
-            rstemp = CommonMod.get_pref("AutoFilePrefs", "date_format")
+            rstemp = CommonMod.get_pref(prefs_table, "date_format")
             If rstemp <> "" Then cboDateFmt.Text = rstemp
-            rstemp = CommonMod.get_pref("AutoFilePrefs", "date_sep")
+            rstemp = CommonMod.get_pref(prefs_table, "date_sep")
             If rstemp <> "" Then cboDateSep.Text = rstemp
-            rstemp = CommonMod.get_pref("AutoFilePrefs", "units_distance")
+            rstemp = CommonMod.get_pref(prefs_table, "units_distance")
             If rstemp <> "" Then cboDistance.Text = rstemp
-            rstemp = CommonMod.get_pref("AutoFilePrefs", "units_volume")
+            rstemp = CommonMod.get_pref(prefs_table, "units_volume")
             If rstemp <> "" Then cboVolume.Text = rstemp
-            rstemp = CommonMod.get_pref("AutoFilePrefs", "units_economy")
+            rstemp = CommonMod.get_pref(prefs_table, "units_economy")
             If rstemp <> "" Then cboEconomy.Text = rstemp
-            rstemp = CommonMod.get_pref("AutoFilePrefs", "remind_distance")
+            rstemp = CommonMod.get_pref(prefs_table, "remind_distance")
             If rstemp <> "" Then txtRemindDistance.Text = rstemp
-            rstemp = CommonMod.get_pref("AutoFilePrefs", "remind_time")
+            rstemp = CommonMod.get_pref(prefs_table, "remind_time")
             If rstemp <> "" Then txtRemindTime.Text = rstemp
-            rstemp = CommonMod.get_pref("AutoFilePrefs", "remind_units")
+            rstemp = CommonMod.get_pref(prefs_table, "remind_units")
             If rstemp <> "" Then cboRemindUnits.Text = rstemp
-            rstemp = CommonMod.get_pref("AutoFilePrefs", "remind_time_on")
+            rstemp = CommonMod.get_pref(prefs_table, "remind_time_on")
             ' With Option Strict Off the stored string converts to Boolean, so "1" checks the box
             ' and "0" clears it.
             If rstemp <> "" Then chkRemindTime.Checked = rstemp
-            rstemp = CommonMod.get_pref("AutoFilePrefs", "remind_dist_on")
+            rstemp = CommonMod.get_pref(prefs_table, "remind_dist_on")
             If rstemp <> "" Then chkRemindDistance.Checked = rstemp
-            rstemp = CommonMod.get_pref("AutoFilePrefs", "auto_add")
+            rstemp = CommonMod.get_pref(prefs_table, "auto_add")
             If rstemp <> "" Then chkAutoAdd.Checked = rstemp
-            rstemp = CommonMod.get_pref("AutoFilePrefs", "confirm_del")
+            rstemp = CommonMod.get_pref(prefs_table, "confirm_del")
             If rstemp <> "" Then chkDelete.Checked = rstemp
-            rstemp = CommonMod.get_pref("AutoFilePrefs", "backup_DBs")
+            rstemp = CommonMod.get_pref(prefs_table, "backup_DBs")
             If rstemp <> "" Then chkBackup.Checked = rstemp
 
             ' Taken after the stored prefs are applied, so these are the baseline that Save passes

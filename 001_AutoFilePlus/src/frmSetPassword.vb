@@ -14,7 +14,7 @@ Friend Class frmSetPassword
 			' Both new boxes match at this point, so saving an empty entry stores an empty
 			' password, which clears it. It is the current password from now on.
 			password = txtNewPW(1).Text
-			save_pref("AutoFilePrefs", "password", "quareno", txtNewPW(1).Text)
+			save_pref(prefs_table, "password", "quareno", txtNewPW(1).Text)
 			If txtNewPW(1).Text = "" Then
 				result = MsgBox("The password has been CLEARED.", MsgBoxStyle.OkOnly, "Password Cleared")
 			Else

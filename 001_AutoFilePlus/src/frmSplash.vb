@@ -5,7 +5,7 @@ Friend Class frmSplash
 	
 	
 	Private Sub frmSplash_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        lblVersion.Text = "Version: 5.1.1"
+        lblVersion.Text = "Version: " & swVersion
         lblCopyright.Text = "Copyright " & Chr(169) & " 2001-2010, QuareNo, LLC."
 
 		'enable splash screen timer
