@@ -149,9 +149,9 @@ Partial Friend Class MainForm
 	''' when one exists. The timer is stopped before Close so no later tick runs Close again.
 	''' </summary>
 	Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
-		Dim a As Integer
-		a = FindWindow(vbNullString, "Hotsync Progress")
-		If a Then
+		Dim hWnd As Integer
+		hWnd = FindWindow(vbNullString, "Hotsync Progress")
+		If hWnd Then
 			hotsync = True
 			Timer1.Enabled = False
 			Me.Close()
@@ -164,7 +164,7 @@ Partial Friend Class MainForm
 	''' </summary>
 	Private Sub calc_mpg(ByVal Index As Integer)
 
-		Dim as_num As Double
+		Dim tripDist As Double
 
 		'UPGRADE_WARNING: On Error Resume Next causes statements to be ignored Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="219C6F6C-A66E-4EE1-88C9-00739A95E0C2"'
 		On Error Resume Next
@@ -177,9 +177,9 @@ Partial Friend Class MainForm
 			' works out economy again.
 			If Index = 3 Then
 				If CDbl(Me.txtFuelOdo.Text) > 0 Then
-					as_num = CDbl(Me.txtFuelOdo.Text) - last_odometer
+					tripDist = CDbl(Me.txtFuelOdo.Text) - last_odometer
 				End If
-				If as_num > 0 And last_odometer > 0 Then Me.txtFuelTrip.Text = Format(as_num, "0")
+				If tripDist > 0 And last_odometer > 0 Then Me.txtFuelTrip.Text = Format(tripDist, "0")
 			End If
 
 			If Index = 4 Or Index = 6 Or Index = 3 Then
@@ -215,7 +215,7 @@ Partial Friend Class MainForm
 	''' for blank or non-numeric text and does not throw.
 	''' </summary>
 	Private Sub calc_trip_dist(ByVal Index As Integer)
-		Dim newOdo As Double
+		Dim tripDist As Double
 		'UPGRADE_WARNING: On Error Resume Next causes statements to be ignored Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="219C6F6C-A66E-4EE1-88C9-00739A95E0C2"'
 		On Error Resume Next
 
@@ -228,8 +228,8 @@ Partial Friend Class MainForm
 				' "dist" stops.
 				If lastTripCalc <> "odo" Then
 					lastTripCalc = "dist"
-					newOdo = Val(Me.txtTripEndOdo.Text) - Val(Me.txtTripStartOdo.Text)
-					If newOdo > 0 Then Me.txtTripDist.Text = Format(newOdo, "0.0")
+					tripDist = Val(Me.txtTripEndOdo.Text) - Val(Me.txtTripStartOdo.Text)
+					If tripDist > 0 Then Me.txtTripDist.Text = Format(tripDist, "0.0")
 				End If
 			End If
 

@@ -11,7 +11,7 @@ Partial Friend Class MainForm
 
         Dim rs As OleDbDataReader
         Try
-            Dim idx As String
+            Dim recordKey As String
 
             ' frmReady stays False while the fields are filled. Finally sets it back to True and
             ' closes the reader on every exit, including after an error.
@@ -29,9 +29,9 @@ Partial Friend Class MainForm
 
                 ' The key column differs by grid: 8 for fuel, 6 for trip, 5 for service and 3 for
                 ' reminders.
-                idx = gridViewer(gridViewer.RowSel, 8)
+                recordKey = gridViewer(gridViewer.RowSel, 8)
                 ' Single quotes are doubled so the grid value stays inside the SQL string literal.
-                cmd.CommandText = "SELECT * FROM AutoFileFuel WHERE [Key]='" & Replace(idx, "'", "''") & "'"
+                cmd.CommandText = "SELECT * FROM AutoFileFuel WHERE [Key]='" & Replace(recordKey, "'", "''") & "'"
                 rs = cmd.ExecuteReader()
 
                 If rs.HasRows Then
@@ -94,8 +94,8 @@ Partial Friend Class MainForm
 
             ElseIf db = "trip" Then
 
-                idx = gridViewer(gridViewer.RowSel, 6)
-                cmd.CommandText = "SELECT * FROM AutoFileTrip WHERE [Key]='" & Replace(idx, "'", "''") & "'"
+                recordKey = gridViewer(gridViewer.RowSel, 6)
+                cmd.CommandText = "SELECT * FROM AutoFileTrip WHERE [Key]='" & Replace(recordKey, "'", "''") & "'"
                 rs = cmd.ExecuteReader()
 
                 If rs.HasRows Then
@@ -149,8 +149,8 @@ Partial Friend Class MainForm
 
             ElseIf db = "service" Then
 
-                idx = gridViewer(gridViewer.RowSel, 5)
-                cmd.CommandText = "SELECT * FROM AutoFileSDat WHERE [Key]='" & Replace(idx, "'", "''") & "'"
+                recordKey = gridViewer(gridViewer.RowSel, 5)
+                cmd.CommandText = "SELECT * FROM AutoFileSDat WHERE [Key]='" & Replace(recordKey, "'", "''") & "'"
                 rs = cmd.ExecuteReader()
 
                 If rs.HasRows Then
@@ -193,8 +193,8 @@ Partial Friend Class MainForm
 
             ElseIf db = "service_rem" Then
 
-                idx = gridViewer(gridViewer.RowSel, 3)
-                cmd.CommandText = "SELECT * FROM AutoFileSRem WHERE [Key]='" & Replace(idx, "'", "''") & "'"
+                recordKey = gridViewer(gridViewer.RowSel, 3)
+                cmd.CommandText = "SELECT * FROM AutoFileSRem WHERE [Key]='" & Replace(recordKey, "'", "''") & "'"
                 rs = cmd.ExecuteReader()
 
                 If rs.HasRows Then
@@ -240,10 +240,10 @@ Partial Friend Class MainForm
 
             ElseIf db = "memo" Then
 
-                idx = gridViewer(gridViewer.RowSel, 2)
+                recordKey = gridViewer(gridViewer.RowSel, 2)
                 ' Memos are looked up by title, not key. When several memos share a title, the
                 ' first row returned is loaded.
-                cmd.CommandText = "SELECT * FROM AutoFileMemo WHERE [Title]='" & Replace(idx, "'", "''") & "'"
+                cmd.CommandText = "SELECT * FROM AutoFileMemo WHERE [Title]='" & Replace(recordKey, "'", "''") & "'"
                 rs = cmd.ExecuteReader()
 
                 If rs.HasRows Then

@@ -150,7 +150,7 @@ Partial Friend Class MainForm
         Try
             Dim cmd As OleDbCommand
             Dim rsv As OleDbDataReader
-            Dim tmp As String
+            Dim memoPreview As String
 
             lblGridTitle.Text = "Memo Records:"
 
@@ -179,18 +179,18 @@ Partial Friend Class MainForm
             rsv = cmd.ExecuteReader
             If rsv.HasRows Then
                 Do While rsv.Read
-                    tmp = rsv.Item(3).ToString
+                    memoPreview = rsv.Item(3).ToString
                     ' Line breaks become spaces so the preview stays on one grid row.
-                    tmp = Replace(tmp, Chr(13), " ")
-                    tmp = Replace(tmp, Chr(10), " ")
+                    memoPreview = Replace(memoPreview, Chr(13), " ")
+                    memoPreview = Replace(memoPreview, Chr(10), " ")
                     ' Comparing with Nothing treats an empty string as Nothing, so only non-empty
                     ' text is cut to its first 75 characters.
-                    If tmp <> Nothing Then
-                        If tmp.Length > 75 Then tmp = tmp.Substring(0, 75)
+                    If memoPreview <> Nothing Then
+                        If memoPreview.Length > 75 Then memoPreview = memoPreview.Substring(0, 75)
                     End If
                     ' Field 2 fills both the visible title and hidden column 2, which delete reads
                     ' as the record id.
-                    gridViewer.AddItem(rsv.Item(2).ToString & TB & tmp & TB & rsv.Item(2).ToString)
+                    gridViewer.AddItem(rsv.Item(2).ToString & TB & memoPreview & TB & rsv.Item(2).ToString)
                 Loop
             End If
             rsv.Close()
@@ -207,7 +207,7 @@ Partial Friend Class MainForm
 #Region "Edit => Delete"
     Private Sub cmdDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDel.Click
         Try
-            Dim tmp As String
+            Dim recordKey As String
             Dim i, cnt, row As Integer
 
             ' Row 0 is the header, so fewer than two rows means there is nothing to delete.
@@ -227,20 +227,20 @@ Partial Friend Class MainForm
 
             For i = 0 To cnt Step 1
                 If lblGridTitle.Text = "Fuel Records:" Then
-                    tmp = gridViewer.Item(row - i, 8)
-                    CommonMod.delete_record(tmp, "AutoFileFuel")
+                    recordKey = gridViewer.Item(row - i, 8)
+                    CommonMod.delete_record(recordKey, "AutoFileFuel")
                 ElseIf lblGridTitle.Text = "Trip Records:" Then
-                    tmp = gridViewer.Item(row - i, 6)
-                    CommonMod.delete_record(tmp, "AutoFileTrip")
+                    recordKey = gridViewer.Item(row - i, 6)
+                    CommonMod.delete_record(recordKey, "AutoFileTrip")
                 ElseIf lblGridTitle.Text = "Service / Expense Records:" Then
-                    tmp = gridViewer.Item(row - i, 5)
-                    CommonMod.delete_record(tmp, "AutoFileSDat")
+                    recordKey = gridViewer.Item(row - i, 5)
+                    CommonMod.delete_record(recordKey, "AutoFileSDat")
                 ElseIf lblGridTitle.Text = "Service Reminders:" Then
-                    tmp = gridViewer.Item(row - i, 3)
-                    CommonMod.delete_record(tmp, "AutoFileSRem")
+                    recordKey = gridViewer.Item(row - i, 3)
+                    CommonMod.delete_record(recordKey, "AutoFileSRem")
                 ElseIf lblGridTitle.Text = "Memo Records:" Then
-                    tmp = gridViewer.Item(row - i, 2)
-                    CommonMod.delete_record(tmp, "AutoFileMemo")
+                    recordKey = gridViewer.Item(row - i, 2)
+                    CommonMod.delete_record(recordKey, "AutoFileMemo")
                 End If
             Next
 

@@ -95,7 +95,7 @@ GetOut:
 
         Dim rs As OleDbDataReader
         Dim cmd As OleDbCommand
-        Dim myDate As String
+        Dim odoText As String
         Dim myDist As Single
         Dim myRoutine As String
 
@@ -141,14 +141,14 @@ GetOut:
 
                 Do While rs.Read()
 
-                    ' The odometer is stored in myDate only as a display string.
+                    ' The odometer is stored in odoText only as a display string.
                     myDist = CSng(rs.GetValue(5))
-                    myDate = Microsoft.VisualBasic.Format(format_distance(myDist), "000000")
+                    odoText = Microsoft.VisualBasic.Format(format_distance(myDist), "000000")
                     ' An all-zero reading means no mileage is set, so the cell is left blank.
-                    If myDate = "000000" Then
-                        myDate = ""
+                    If odoText = "000000" Then
+                        odoText = ""
                     End If
-                    gridViewer.AddItem(fmtDate(rs(4).ToString) & TB & myDate & TB & rs(3).ToString & TB & rs(2).ToString)
+                    gridViewer.AddItem(fmtDate(rs(4).ToString) & TB & odoText & TB & rs(3).ToString & TB & rs(2).ToString)
                 Loop
             End If
 
@@ -246,7 +246,7 @@ GetOut:
 
             Dim aox As Short, sReminder As String, jdCurrDate As Single, myOdom As Single
             Dim jval As Double
-            Dim devLock As String
+            Dim vehID As String
 
             check_single_instance()
             frmReady = False
@@ -354,7 +354,7 @@ GetOut:
             If rsOthers.HasRows Then
                 Do While rsOthers.Read()
                     vname = rsOthers(2).ToString
-                    devLock = rsOthers(3).ToString
+                    vehID = rsOthers(3).ToString
                     ' The due limit is the vehicle's field 7 plus remind_distance. For example,
                     ' 45000 plus "300" means every reminder at or below 45300 is due.
                     myOdom = CSng(rsOthers.GetValue(7)) + CSng(remind_distance)
@@ -362,7 +362,7 @@ GetOut:
                     ' The same command is reused for each vehicle, so the previous vehicle's "?"
                     ' value must be cleared before the next one is added.
                     cmd.Parameters.Clear()
-                    cmd.Parameters.AddWithValue("?", devLock & "~%")
+                    cmd.Parameters.AddWithValue("?", vehID & "~%")
                     rs = cmd.ExecuteReader()
                     If rs.HasRows Then
                         pass = 0

@@ -47,7 +47,7 @@ Partial Friend Class MainForm
 
 	Public Sub load_vehicles()
 		Dim cmd As New System.Data.OleDb.OleDbCommand
-		Dim result As OleDbDataReader
+		Dim rs As OleDbDataReader
 		Dim XX As Integer
 		Try
 			' The list stays hidden while it is refilled and is shown again only after a full
@@ -66,16 +66,16 @@ Partial Friend Class MainForm
 			cmd.Connection = con
 			' Rows with REC_STATUS 2 are left out, as in every loader below.
 			cmd.CommandText = "SELECT * FROM AutoFileVeh WHERE REC_STATUS <> 2 ORDER BY [Name] Asc"
-			result = cmd.ExecuteReader
+			rs = cmd.ExecuteReader
 
-			If result.HasRows Then
-				While result.Read()
-					cboVehicles.Items.Add(result.Item(2))
-					cboFuelVeh.Items.Add(result.Item(2))
-					cboTripVeh.Items.Add(result.Item(2))
-					cboServiceVeh.Items.Add(result.Item(2))
-					cboServiceRemVeh.Items.Add(result.Item(2))
-					lstKeys.Items.Add(result.Item(3))
+			If rs.HasRows Then
+				While rs.Read()
+					cboVehicles.Items.Add(rs.Item(2))
+					cboFuelVeh.Items.Add(rs.Item(2))
+					cboTripVeh.Items.Add(rs.Item(2))
+					cboServiceVeh.Items.Add(rs.Item(2))
+					cboServiceRemVeh.Items.Add(rs.Item(2))
+					lstKeys.Items.Add(rs.Item(3))
 				End While
 
 				For XX = 0 To cboVehicles.Items.Count - 1
@@ -102,7 +102,7 @@ Partial Friend Class MainForm
 				End If
 			End If
 
-			result.Close()
+			rs.Close()
 			cboVehicles.Visible = True
 		Catch ex As Exception
 			ShowError(ex, "load_vehicles")
@@ -111,23 +111,23 @@ Partial Friend Class MainForm
 
 	Public Sub load_fuel()
 		Dim cmd As New System.Data.OleDb.OleDbCommand
-		Dim result As OleDbDataReader
+		Dim rs As OleDbDataReader
 		Try
 			cboFuelGrade.Items.Clear()
 
 			cmd.Connection = con
 			cmd.CommandText = "SELECT * FROM AutoFileFTyp WHERE REC_STATUS <> 2 ORDER BY [Key] Asc"
-			result = cmd.ExecuteReader
+			rs = cmd.ExecuteReader
 
-			If result.HasRows Then
-				While result.Read()
+			If rs.HasRows Then
+				While rs.Read()
 					' Column 3 supplies the display text in this and the following loaders,
 					' ordered by Key. Combos filled from the same table get identical item lists.
-					cboFuelGrade.Items.Add(result.Item(3))
+					cboFuelGrade.Items.Add(rs.Item(3))
 				End While
 			End If
 
-			result.Close()
+			rs.Close()
 		Catch ex As Exception
 			ShowError(ex, "load_fuel")
 		End Try
@@ -135,23 +135,23 @@ Partial Friend Class MainForm
 
 	Public Sub load_vendor()
 		Dim cmd As New System.Data.OleDb.OleDbCommand
-		Dim result As OleDbDataReader
+		Dim rs As OleDbDataReader
 		Try
 			cboFuelVendor.Items.Clear()
 			cboServiceVend.Items.Clear()
 
 			cmd.Connection = con
 			cmd.CommandText = "SELECT * FROM AutoFileVend WHERE REC_STATUS <> 2 ORDER BY [Key] Asc"
-			result = cmd.ExecuteReader
+			rs = cmd.ExecuteReader
 
-			If result.HasRows Then
-				While result.Read()
-					cboFuelVendor.Items.Add(result.Item(3))
-					cboServiceVend.Items.Add(result.Item(3))
+			If rs.HasRows Then
+				While rs.Read()
+					cboFuelVendor.Items.Add(rs.Item(3))
+					cboServiceVend.Items.Add(rs.Item(3))
 				End While
 			End If
 
-			result.Close()
+			rs.Close()
 		Catch ex As Exception
 			ShowError(ex, "load_vendor")
 		End Try
@@ -159,23 +159,23 @@ Partial Friend Class MainForm
 
 	Public Sub load_pmt()
 		Dim cmd As New System.Data.OleDb.OleDbCommand
-		Dim result As OleDbDataReader
+		Dim rs As OleDbDataReader
 		Try
 			cboFuelPmtType.Items.Clear()
 			cboServicePmt.Items.Clear()
 
 			cmd.Connection = con
 			cmd.CommandText = "SELECT * FROM AutoFilePmt WHERE REC_STATUS <> 2 ORDER BY [Key] Asc"
-			result = cmd.ExecuteReader
+			rs = cmd.ExecuteReader
 
-			If result.HasRows Then
-				While result.Read()
-					cboFuelPmtType.Items.Add(result.Item(3))
-					cboServicePmt.Items.Add(result.Item(3))
+			If rs.HasRows Then
+				While rs.Read()
+					cboFuelPmtType.Items.Add(rs.Item(3))
+					cboServicePmt.Items.Add(rs.Item(3))
 				End While
 			End If
 
-			result.Close()
+			rs.Close()
 		Catch ex As Exception
 			ShowError(ex, "load_pmt")
 		End Try
@@ -183,7 +183,7 @@ Partial Friend Class MainForm
 
 	Public Sub load_cat()
 		Dim cmd As New System.Data.OleDb.OleDbCommand
-		Dim result As OleDbDataReader
+		Dim rs As OleDbDataReader
 		Try
 			cboFuelCategory.Items.Clear()
 			cboTripCat.Items.Clear()
@@ -191,17 +191,17 @@ Partial Friend Class MainForm
 
 			cmd.Connection = con
 			cmd.CommandText = "SELECT * FROM AutoFileCat WHERE REC_STATUS <> 2 ORDER BY [Key] Asc"
-			result = cmd.ExecuteReader
+			rs = cmd.ExecuteReader
 
-			If result.HasRows Then
-				While result.Read()
-					cboFuelCategory.Items.Add(result.Item(3))
-					cboTripCat.Items.Add(result.Item(3))
-					cboServiceCat.Items.Add(result.Item(3))
+			If rs.HasRows Then
+				While rs.Read()
+					cboFuelCategory.Items.Add(rs.Item(3))
+					cboTripCat.Items.Add(rs.Item(3))
+					cboServiceCat.Items.Add(rs.Item(3))
 				End While
 			End If
 
-			result.Close()
+			rs.Close()
 		Catch ex As Exception
 			ShowError(ex, "load_cat")
 		End Try
@@ -209,23 +209,23 @@ Partial Friend Class MainForm
 
 	Public Sub load_for()
 		Dim cmd As New System.Data.OleDb.OleDbCommand
-		Dim result As OleDbDataReader
+		Dim rs As OleDbDataReader
 		Try
 			cboFuelFor.Items.Clear()
 			cboTripFor.Items.Clear()
 
 			cmd.Connection = con
 			cmd.CommandText = "SELECT * FROM AutoFileFor WHERE REC_STATUS <> 2 ORDER BY [Key] Asc"
-			result = cmd.ExecuteReader
+			rs = cmd.ExecuteReader
 
-			If result.HasRows Then
-				While result.Read()
-					cboFuelFor.Items.Add(result.Item(3))
-					cboTripFor.Items.Add(result.Item(3))
+			If rs.HasRows Then
+				While rs.Read()
+					cboFuelFor.Items.Add(rs.Item(3))
+					cboTripFor.Items.Add(rs.Item(3))
 				End While
 			End If
 
-			result.Close()
+			rs.Close()
 		Catch ex As Exception
 			ShowError(ex, "load_for")
 		End Try
@@ -233,21 +233,21 @@ Partial Friend Class MainForm
 
 	Public Sub load_dest()
 		Dim cmd As New System.Data.OleDb.OleDbCommand
-		Dim result As OleDbDataReader
+		Dim rs As OleDbDataReader
 		Try
 			cboTripDest.Items.Clear()
 
 			cmd.Connection = con
 			cmd.CommandText = "SELECT * FROM AutoFileDest WHERE REC_STATUS <> 2 ORDER BY [Key] Asc"
-			result = cmd.ExecuteReader
+			rs = cmd.ExecuteReader
 
-			If result.HasRows Then
-				While result.Read()
-					cboTripDest.Items.Add(result.Item(3))
+			If rs.HasRows Then
+				While rs.Read()
+					cboTripDest.Items.Add(rs.Item(3))
 				End While
 			End If
 
-			result.Close()
+			rs.Close()
 		Catch ex As Exception
 			ShowError(ex, "load_dest")
 		End Try
@@ -255,21 +255,21 @@ Partial Friend Class MainForm
 
 	Public Sub load_why()
 		Dim cmd As New System.Data.OleDb.OleDbCommand
-		Dim result As OleDbDataReader
+		Dim rs As OleDbDataReader
 		Try
 			cboTripWhy.Items.Clear()
 
 			cmd.Connection = con
 			cmd.CommandText = "SELECT * FROM AutoFileWhy WHERE REC_STATUS <> 2 ORDER BY [Key] Asc"
-			result = cmd.ExecuteReader
+			rs = cmd.ExecuteReader
 
-			If result.HasRows Then
-				While result.Read()
-					cboTripWhy.Items.Add(result.Item(3))
+			If rs.HasRows Then
+				While rs.Read()
+					cboTripWhy.Items.Add(rs.Item(3))
 				End While
 			End If
 
-			result.Close()
+			rs.Close()
 		Catch ex As Exception
 			ShowError(ex, "load_why")
 		End Try
