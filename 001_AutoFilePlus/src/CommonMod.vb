@@ -75,8 +75,8 @@ Module CommonMod
     Public Sub ShellAndWait(ByVal JobToDo As String, Optional ByRef ExecMode As Object = AppWinStyle.MinimizedNoFocus, Optional ByRef TimeOut As Object = -1)
 
         ' Runs JobToDo and blocks until it exits or TimeOut milliseconds pass; -1 means no limit.
-        ' Callers pass 1, the normal-focus window style.
-        Const PROCESS_WAITFOR As Integer = &H100000
+        ' Callers pass AppWinStyle.NormalFocus.
+        Const SYNCHRONIZE As Integer = &H100000
         Dim ProcessID As Integer ' The value that shell function returns.
         Dim ProcessHandle As Integer ' Handle to the process.
         Dim Ret As Integer ' The return value.
@@ -84,8 +84,8 @@ Module CommonMod
         ' Shell the process with the ProcessID (default is minimized)
         ProcessID = Shell(JobToDo, ExecMode, False, -1)
 
-        ' Retrieve the process handle (the PROCESS_WAITFOR accesss value includes SYNCHRONIZE).
-        ProcessHandle = OpenProcess(PROCESS_WAITFOR, False, ProcessID)
+        ' Retrieve the process handle with the SYNCHRONIZE access that the wait needs.
+        ProcessHandle = OpenProcess(SYNCHRONIZE, False, ProcessID)
 
         ' Wait for the exe to quit (default TimeOut is NONE)
         Ret = WaitForSingleObject(ProcessHandle, TimeOut)
@@ -751,7 +751,7 @@ Module CommonMod
     Public Sub setup_install_type(ByVal install_type As String)
 
         Dim app_name As String
-        Dim cmd As String
+        Dim commandLine As String
         Dim dbPath As String
         Dim Msg As String
 
@@ -770,9 +770,9 @@ Module CommonMod
                     ' The data folder is passed without its trailing backslash, because a
                     ' backslash just before the closing quote would escape the quote on the
                     ' command line.
-                    cmd = CStr("""" & dataPath & "CondReg.exe"" """ & dataPath.TrimEnd("\"c) & """ -AppName ""AutoFile"" -CreatorID WAFL -Directory ""AutoFile""")
+                    commandLine = """" & dataPath & "CondReg.exe"" """ & dataPath.TrimEnd("\"c) & """ -AppName ""AutoFile"" -CreatorID WAFL -Directory ""AutoFile"""
                     ' This blocks without limit until the utility exits.
-                    ShellAndWait(cmd, 1, -1)
+                    ShellAndWait(commandLine, AppWinStyle.NormalFocus, -1)
                 Else
                     MsgBox("The conduit setup utility was not found." & vbCrLf & vbCrLf & "Please install again or contact support.", MsgBoxStyle.OkOnly, "AutoFile - Missing File")
                 End If
@@ -782,8 +782,8 @@ Module CommonMod
                 My.Computer.FileSystem.CopyFile(AppPath & "Instaide.dll", dataPath & "Instaide.dll", True)
                 My.Computer.FileSystem.CopyFile(AppPath & "AutoFile_Installer.prc", dataPath & "AutoFile_Installer.prc", True)
                 If My.Computer.FileSystem.FileExists(dataPath & "CASLCopy.exe") Then
-                    cmd = CStr("""" & dataPath & "CASLCopy.exe"" -Progress -ApplicationPath """ & dataPath & "*.prc"" -RestartHotSync -HotSyncDir ""AutoFile""")
-                    ShellAndWait(cmd, 1, -1) 'wait forever
+                    commandLine = """" & dataPath & "CASLCopy.exe"" -Progress -ApplicationPath """ & dataPath & "*.prc"" -RestartHotSync -HotSyncDir ""AutoFile"""
+                    ShellAndWait(commandLine, AppWinStyle.NormalFocus, -1) 'wait forever
                 Else
                     MsgBox("The Palm installer utility was not found." & vbCrLf & vbCrLf & "Please install again or contact support.", MsgBoxStyle.OkOnly, "AutoFile - Missing File")
                 End If
@@ -798,10 +798,10 @@ Module CommonMod
             ElseIf install_type = "WM" Then
                 MsgBox("The Windows Mobile handheld software is about to be installed." & vbCrLf & vbCrLf & "Please connect your handheld, let it synchronize, then click OK." & vbCrLf & vbCrLf & "After the installation completes, you will need to disconnect and" & vbCrLf & "reconnect the handheld in order to transfer the data over.", MsgBoxStyle.OkOnly, "AutoFile - Connect Handheld")
                 If My.Computer.FileSystem.FileExists(AppPath & "winmobile_desktop.exe") Then
-                    cmd = dataPath & "winmobile_desktop.exe"
-                    My.Computer.FileSystem.CopyFile(AppPath & "winmobile_desktop.exe", cmd, True)
-                    ShellAndWait(cmd, 1, -1)
-                    My.Computer.FileSystem.DeleteFile(cmd)
+                    commandLine = dataPath & "winmobile_desktop.exe"
+                    My.Computer.FileSystem.CopyFile(AppPath & "winmobile_desktop.exe", commandLine, True)
+                    ShellAndWait(commandLine, AppWinStyle.NormalFocus, -1)
+                    My.Computer.FileSystem.DeleteFile(commandLine)
                 Else
                     MsgBox("The Windows Mobile installer was not found." & vbCrLf & vbCrLf & "Please install again or contact support.", MsgBoxStyle.OkOnly, "AutoFile - Missing File")
                 End If
@@ -834,21 +834,21 @@ Module CommonMod
     Public Sub sync_wm_now()
 
         Dim regKey As RegistryKey
-        Dim rootkey As String
+        Dim syncExePath As String
 
-        rootkey = ""
+        syncExePath = ""
         regKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows CE Services\AutoStartOnConnect")
         If Not (regKey Is Nothing) Then
-            rootkey = regKey.GetValue("QuareNo Sync", "")
+            syncExePath = regKey.GetValue("QuareNo Sync", "")
         End If
 
-        If My.Computer.FileSystem.FileExists(rootkey) Then
+        If My.Computer.FileSystem.FileExists(syncExePath) Then
             MsgBox("The Windows Mobile synchronizer is about to run." & vbCrLf & vbCrLf & "Please connect your handheld, then click OK.", MsgBoxStyle.OkOnly, "Connect Handheld")
             regKey = Registry.CurrentUser.CreateSubKey("Software\QuareNo\AutoFile")
             If Not (regKey Is Nothing) Then
                 regKey.SetValue("sync_now", "yes")
             End If
-            ShellAndWait(rootkey, 1, -1)
+            ShellAndWait(syncExePath, AppWinStyle.NormalFocus, -1)
         Else
             MsgBox("The Windows Mobile synchronizer was not found." & vbCrLf & vbCrLf & "Please install again or contact support.", MsgBoxStyle.OkOnly, "AutoFile - Missing File")
         End If
@@ -861,11 +861,11 @@ Module CommonMod
     ''' </summary>
     Public Sub check_single_instance()
 
-        Dim foundFile As Boolean
+        Dim createdNew As Boolean
         Static mut As System.Threading.Mutex
 
-        mut = New System.Threading.Mutex(True, "QuareNo-AutoFile", foundFile)
-        If foundFile Then
+        mut = New System.Threading.Mutex(True, "QuareNo-AutoFile", createdNew)
+        If createdNew Then
             mut.ReleaseMutex()
         Else
             MessageBox.Show("A previous instance of AutoFile Plus is already running.")
@@ -1198,11 +1198,11 @@ Module CommonMod
         If Trace.Listeners.Count < 2 Then
 
             ' Create a trace listener that writes errors to errorlog.txt in the data folder.
-            Dim fs As New System.Diagnostics.TextWriterTraceListener(File.Create(dataPath & "errorlog.txt"))
+            Dim listener As New System.Diagnostics.TextWriterTraceListener(File.Create(dataPath & "errorlog.txt"))
 
             ' Add the listener to the Trace's Listeners collection.
             Trace.AutoFlush = True
-            Trace.Listeners.Add(fs)
+            Trace.Listeners.Add(listener)
 
             ' Write headers to the new log.
             Trace.WriteLine("Application: AutoFile Plus" & vbCrLf)
@@ -1319,12 +1319,12 @@ Module CommonMod
 
     Public Sub RestoreFormPosition(ByRef f As System.Windows.Forms.Form)
 
-        Dim tmp As String
+        Dim stWinState As String
 
         ' restore and check if the form is even opened yet, if not do nothing
-        tmp = ReadINI("Form", "State", "", INIfile)
+        stWinState = ReadINI("Form", "State", "", INIfile)
         ' An absent State means no layout was saved, so the form keeps its designed bounds.
-        If tmp <> "" Then
+        If stWinState <> "" Then
             ' Manual, so that the form's start position does not move it again once shown.
             f.StartPosition = FormStartPosition.Manual
             f.Left = CInt(ReadINI("Form", "Left", "0", INIfile))
@@ -1335,7 +1335,7 @@ Module CommonMod
             If f.Top < -10 Then f.Top = 0
             f.Width = CInt(ReadINI("Form", "Width", "800", INIfile))
             f.Height = CInt(ReadINI("Form", "Height", "600", INIfile))
-            If tmp = "max" Then
+            If stWinState = "max" Then
                 f.WindowState = FormWindowState.Maximized
             Else
                 f.WindowState = FormWindowState.Normal
