@@ -16,7 +16,7 @@ Public Class PrintPreview
 
     ''' <summary>
     ''' Row 0 holds the field names as shown in the list and row 1 the matching database column
-    ''' names; entries run from index 1 to g, and index 0 is not used, so at most 100 fields fit.
+    ''' names; entries run from index 1 to field_count, and index 0 is not used, so at most 100 fields fit.
     ''' </summary>
     Dim fields(1, 100) As String
     Dim display As String
@@ -24,7 +24,7 @@ Public Class PrintPreview
     Dim selected_print_vehicle As Short
     Dim selected_print_option As Short
 
-    Dim g As Integer
+    Dim field_count As Integer
 
     Dim label As String
 
@@ -137,17 +137,17 @@ Public Class PrintPreview
 
             'List the selected fields (up to 100)
 
-            g = frmPrintOptions.lstFieldsSelected.Items.Count
+            field_count = frmPrintOptions.lstFieldsSelected.Items.Count
 
             ' Options 0 to 3 select fuel, trip, service and memo records. Any other value leaves
             ' the document with just the title.
             If selected_print_option = 0 Then
-                For p = 1 To g
+                For p = 1 To field_count
                     fields(0, p) = frmPrintOptions.lstFieldsSelected.Items(p - 1).ToString
 
                 Next
                 'Get relationship for fuel fields
-                For v = 1 To g
+                For v = 1 To field_count
                     'get name of fuel field
                     For p = 0 To dbFuel(0, 0)
                         'compare with fuel table
@@ -191,12 +191,12 @@ Public Class PrintPreview
 
             ElseIf selected_print_option = 1 Then
 
-                For p = 1 To g
+                For p = 1 To field_count
                     fields(0, p) = frmPrintOptions.lstFieldsSelected.Items(p - 1).ToString
 
                 Next
                 'Get relationship for trip fields
-                For v = 1 To g
+                For v = 1 To field_count
                     'get name of trip field
                     For p = 0 To dbTrip(0, 0)
                         'compare with trip table
@@ -231,12 +231,12 @@ Public Class PrintPreview
 
             ElseIf selected_print_option = 2 Then
 
-                For p = 1 To g
+                For p = 1 To field_count
                     fields(0, p) = frmPrintOptions.lstFieldsSelected.Items(p - 1).ToString
 
                 Next
                 'Get relationship for service fields
-                For v = 1 To g
+                For v = 1 To field_count
                     'get name of service field
                     For p = 0 To dbSDat(0, 0)
                         'compare with service table
@@ -273,12 +273,12 @@ Public Class PrintPreview
                 '--------------------------------
                 'Create headers
                 '--------------------------------
-                For p = 1 To g
+                For p = 1 To field_count
                     fields(0, p) = frmPrintOptions.lstFieldsSelected.Items(p - 1).ToString
 
                 Next
                 'Get relationship for memo fields
-                For v = 1 To g
+                For v = 1 To field_count
                     'get name of memo field
                     For p = 0 To dbMemo(0, 0)
                         'compare with memo table
@@ -320,7 +320,7 @@ Public Class PrintPreview
 
             'add totals for fields
 
-            For p = 1 To g
+            For p = 1 To field_count
                 ' Totals are keyed on the database column name. Columns without a total get an
                 ' empty cell so the row stays aligned.
                 If fields(1, p) = "Trip" Then
@@ -403,7 +403,7 @@ Public Class PrintPreview
         Me.C1PrintDocument1.Body.Children.Add(table)
 
         'Enter the data units into header
-        For p = 1 To g
+        For p = 1 To field_count
 
             table.Cols(p - 1).Style.TextAlignHorz = AlignHorzEnum.Right
 
@@ -467,7 +467,7 @@ Public Class PrintPreview
 
         item = ""
 
-        For p = 1 To g
+        For p = 1 To field_count
             Dim fval As Single
             If fields(1, p) = "Odometer" Or fields(1, p) = "Trip" Or fields(1, p) = "Fillup" Then
                 If fields(1, p) = "Fillup" Then
@@ -493,12 +493,12 @@ Public Class PrintPreview
                 user_date = reader.GetString(reader.GetOrdinal(fields(1, p)))
                 item = fmtDate(user_date)
             ElseIf fields(1, p) = "Economy" Then
-                Dim f1 As Single '(trip)
+                Dim trip_dist As Single '(trip)
                 ' Economy reads Qty and Trip directly, so it works even when neither column is
                 ' selected.
                 fval = reader.GetValue(reader.GetOrdinal("Qty"))
-                f1 = reader.GetValue(reader.GetOrdinal("Trip"))
-                item = calc_econ(format_volume(fval), format_distance(f1))
+                trip_dist = reader.GetValue(reader.GetOrdinal("Trip"))
+                item = calc_econ(format_volume(fval), format_distance(trip_dist))
             Else
                 item = reader.GetString(reader.GetOrdinal(fields(1, p)))
             End If
@@ -545,7 +545,7 @@ Public Class PrintPreview
 
         item = ""
 
-        For p = 1 To g
+        For p = 1 To field_count
             If fields(1, p) = "StartOdometer" Or fields(1, p) = "EndOdometer" Or fields(1, p) = "Distance" Then
                 Dim fval As Single
                 fval = reader.GetValue(reader.GetOrdinal(fields(1, p)))
@@ -591,7 +591,7 @@ Public Class PrintPreview
 
         item = ""
 
-        For p = 1 To g
+        For p = 1 To field_count
             If fields(1, p) = "Odometer" Then
                 Dim fval As Single
                 fval = reader.GetValue(reader.GetOrdinal(fields(1, p)))
@@ -638,7 +638,7 @@ Public Class PrintPreview
 
         item = ""
 
-        For p = 1 To g
+        For p = 1 To field_count
             item = reader.GetString(reader.GetOrdinal(fields(1, p)))
             table.Cells(record_count, p - 1).Text = item
 
@@ -674,7 +674,7 @@ Public Class PrintPreview
     ''' Unknown and row p + 2 TOTAL. Date filtering matches the record list, so the rows add up to
     ''' the totals gathered there.
     ''' </summary>
-    Sub print_summary_fuel(ByVal type As String, ByVal table As String)
+    Sub print_summary_fuel(ByVal type As String, ByVal category_table As String)
 
         'cost, distance
 
@@ -685,7 +685,7 @@ Public Class PrintPreview
         Dim fuel_summary(1, 105) As Single
 
         Dim paragraph1 As C1.C1Preview.RenderParagraph
-        Dim cell As C1.C1Preview.RenderTable
+        Dim summary_table As C1.C1Preview.RenderTable
 
         paragraph1 = New C1.C1Preview.RenderParagraph(AlignHorzEnum.Center)
         paragraph1.Content.AddText(vbCrLf & "Summary by " & type & vbCrLf)
@@ -693,30 +693,29 @@ Public Class PrintPreview
         Me.C1PrintDocument1.Body.Children.Add(paragraph1)
 
         Dim reader2 As OleDbDataReader
-        cell = New C1.C1Preview.RenderTable()
-        Me.C1PrintDocument1.Body.Children.Add(cell)
-        cell.Cells(0, 0).Text = "Total (" & currency_symbol & ")"
-        cell.Cells(0, 1).Text = "Distance (" & units_distance & ")"
-        cell.Cells(0, 2).Text = "Distance (%)"
-        cell.Cells(0, 3).Text = type
+        summary_table = New C1.C1Preview.RenderTable()
+        Me.C1PrintDocument1.Body.Children.Add(summary_table)
+        summary_table.Cells(0, 0).Text = "Total (" & currency_symbol & ")"
+        summary_table.Cells(0, 1).Text = "Distance (" & units_distance & ")"
+        summary_table.Cells(0, 2).Text = "Distance (%)"
+        summary_table.Cells(0, 3).Text = type
 
         'Draw under column headings
-        cell.Rows(0).Style.GridLines.Bottom = New C1.C1Preview.LineDef("0.5mm", System.Drawing.Color.Black)
+        summary_table.Rows(0).Style.GridLines.Bottom = New C1.C1Preview.LineDef("0.5mm", System.Drawing.Color.Black)
         'Align columns
-        cell.Cols(0).Style.TextAlignHorz = AlignHorzEnum.Right
-        cell.Cols(1).Style.TextAlignHorz = AlignHorzEnum.Right
-        cell.Cols(2).Style.TextAlignHorz = AlignHorzEnum.Right
-        cell.Cols(3).Style.TextAlignHorz = AlignHorzEnum.Center
+        summary_table.Cols(0).Style.TextAlignHorz = AlignHorzEnum.Right
+        summary_table.Cols(1).Style.TextAlignHorz = AlignHorzEnum.Right
+        summary_table.Cols(2).Style.TextAlignHorz = AlignHorzEnum.Right
+        summary_table.Cols(3).Style.TextAlignHorz = AlignHorzEnum.Center
 
 
         'init remainder
         remainder_cost = total_cost
         remainder_dist = total_dist
 
-        ' Here table is the string parameter naming the category table, which hides the
-        ' RenderTable field. Each category row's fourth column, GetString(3), is the name compared
+        ' Each row of category_table has in its fourth column, GetString(3), the name compared
         ' against the record column named by type.
-        cmd.CommandText = "SELECT * FROM " & table & " WHERE REC_STATUS <> 2 ORDER BY [Key] ASC"
+        cmd.CommandText = "SELECT * FROM " & category_table & " WHERE REC_STATUS <> 2 ORDER BY [Key] ASC"
 
         ' This reuses the class-level reader and p. The summaries must run only after the record
         ' list's reader is closed. cmd2 does the per-category lookups because this reader stays
@@ -776,13 +775,13 @@ Public Class PrintPreview
 
                 reader2.Close()
 
-                cell.Cells(p, 0).Text = Format(fuel_summary(0, p), "0.00")
-                cell.Cells(p, 1).Text = Format(format_distance(fuel_summary(1, p)), "0")
-                cell.Cells(p, 3).Text = reader.GetString(3)
+                summary_table.Cells(p, 0).Text = Format(fuel_summary(0, p), "0.00")
+                summary_table.Cells(p, 1).Text = Format(format_distance(fuel_summary(1, p)), "0")
+                summary_table.Cells(p, 3).Text = reader.GetString(3)
                 If total_dist > 0 Then
                     ' The percentage is left blank when no distance was recorded, which avoids
                     ' dividing by zero. Otherwise 250 out of 1000 shows as "25.0".
-                    cell.Cells(p, 2).Text = Format((fuel_summary(1, p) * 100 / total_dist), "0.0")
+                    summary_table.Cells(p, 2).Text = Format((fuel_summary(1, p) * 100 / total_dist), "0.0")
                 End If
 
                 ' Unknown holds whatever no listed category claimed. For example, a total cost of
@@ -798,22 +797,22 @@ Public Class PrintPreview
         reader.Close()
 
         'add undefined item 
-        cell.Cells(p + 1, 0).Text = Format(remainder_cost, "0.00")
-        cell.Cells(p + 1, 1).Text = Format(format_distance(remainder_dist), "0")
-        cell.Cells(p + 1, 3).Text = "Unknown"
+        summary_table.Cells(p + 1, 0).Text = Format(remainder_cost, "0.00")
+        summary_table.Cells(p + 1, 1).Text = Format(format_distance(remainder_dist), "0")
+        summary_table.Cells(p + 1, 3).Text = "Unknown"
         If total_dist > 0 Then
-            cell.Cells(p + 1, 2).Text = Format((remainder_dist * 100 / total_dist), "0.0")
+            summary_table.Cells(p + 1, 2).Text = Format((remainder_dist * 100 / total_dist), "0.0")
         End If
 
         'Draw a line under this row
-        cell.Rows(p + 1).Style.GridLines.Bottom = New C1.C1Preview.LineDef("0.5mm", System.Drawing.Color.Black)
+        summary_table.Rows(p + 1).Style.GridLines.Bottom = New C1.C1Preview.LineDef("0.5mm", System.Drawing.Color.Black)
 
 
         'and print out totals
-        cell.Cells(p + 2, 0).Text = Format(total_cost, "0.00")
-        cell.Cells(p + 2, 1).Text = Format(format_distance(total_dist), "0")
-        cell.Cells(p + 2, 2).Text = "100.0"
-        cell.Cells(p + 2, 3).Text = "TOTAL"
+        summary_table.Cells(p + 2, 0).Text = Format(total_cost, "0.00")
+        summary_table.Cells(p + 2, 1).Text = Format(format_distance(total_dist), "0")
+        summary_table.Cells(p + 2, 2).Text = "100.0"
+        summary_table.Cells(p + 2, 3).Text = "TOTAL"
 
 
     End Sub
@@ -822,7 +821,7 @@ Public Class PrintPreview
     ''' Distance-only summary for trips. It filters on StartDate and uses the same row layout and
     ''' 105-category limit as the fuel summary.
     ''' </summary>
-    Sub print_summary_trips(ByVal type As String, ByVal table As String)
+    Sub print_summary_trips(ByVal type As String, ByVal category_table As String)
 
         'distance
 
@@ -833,7 +832,7 @@ Public Class PrintPreview
         Dim summary(1, 105) As Single
 
         Dim paragraph1 As C1.C1Preview.RenderParagraph
-        Dim cell As C1.C1Preview.RenderTable
+        Dim summary_table As C1.C1Preview.RenderTable
 
         paragraph1 = New C1.C1Preview.RenderParagraph(AlignHorzEnum.Center)
         paragraph1.Content.AddText(vbCrLf & "Summary by " & type & vbCrLf)
@@ -841,23 +840,23 @@ Public Class PrintPreview
         Me.C1PrintDocument1.Body.Children.Add(paragraph1)
 
         Dim reader2 As OleDbDataReader
-        cell = New C1.C1Preview.RenderTable()
-        Me.C1PrintDocument1.Body.Children.Add(cell)
-        cell.Cells(0, 0).Text = "Distance (" & units_distance & ")"
-        cell.Cells(0, 1).Text = "Distance (%)"
-        cell.Cells(0, 2).Text = type
+        summary_table = New C1.C1Preview.RenderTable()
+        Me.C1PrintDocument1.Body.Children.Add(summary_table)
+        summary_table.Cells(0, 0).Text = "Distance (" & units_distance & ")"
+        summary_table.Cells(0, 1).Text = "Distance (%)"
+        summary_table.Cells(0, 2).Text = type
 
         'Draw under column headings
-        cell.Rows(0).Style.GridLines.Bottom = New C1.C1Preview.LineDef("0.5mm", System.Drawing.Color.Black)
+        summary_table.Rows(0).Style.GridLines.Bottom = New C1.C1Preview.LineDef("0.5mm", System.Drawing.Color.Black)
         'Align columns
-        cell.Cols(0).Style.TextAlignHorz = AlignHorzEnum.Right
-        cell.Cols(1).Style.TextAlignHorz = AlignHorzEnum.Right
-        cell.Cols(2).Style.TextAlignHorz = AlignHorzEnum.Center
+        summary_table.Cols(0).Style.TextAlignHorz = AlignHorzEnum.Right
+        summary_table.Cols(1).Style.TextAlignHorz = AlignHorzEnum.Right
+        summary_table.Cols(2).Style.TextAlignHorz = AlignHorzEnum.Center
 
         'init remainder
         remainder_dist = total_dist
 
-        cmd.CommandText = "SELECT * FROM " & table & " WHERE REC_STATUS <> 2 ORDER BY [Key] ASC"
+        cmd.CommandText = "SELECT * FROM " & category_table & " WHERE REC_STATUS <> 2 ORDER BY [Key] ASC"
 
         reader = cmd.ExecuteReader()
         p = 0
@@ -905,10 +904,10 @@ Public Class PrintPreview
 
                 reader2.Close()
 
-                cell.Cells(p, 0).Text = Format(format_distance(summary(1, p)), "0")
-                cell.Cells(p, 2).Text = reader.GetString(3)
+                summary_table.Cells(p, 0).Text = Format(format_distance(summary(1, p)), "0")
+                summary_table.Cells(p, 2).Text = reader.GetString(3)
                 If total_dist > 0 Then
-                    cell.Cells(p, 1).Text = Format((summary(1, p) * 100 / total_dist), "0.0")
+                    summary_table.Cells(p, 1).Text = Format((summary(1, p) * 100 / total_dist), "0.0")
                 End If
 
                 remainder_dist = remainder_dist - summary(1, p)
@@ -920,19 +919,19 @@ Public Class PrintPreview
         reader.Close()
 
         'and undefined item 
-        cell.Cells(p + 1, 0).Text = Format(format_distance(remainder_dist), "0")
-        cell.Cells(p + 1, 2).Text = "Unknown"
+        summary_table.Cells(p + 1, 0).Text = Format(format_distance(remainder_dist), "0")
+        summary_table.Cells(p + 1, 2).Text = "Unknown"
         If total_dist > 0 Then
-            cell.Cells(p + 1, 1).Text = Format((remainder_dist * 100 / total_dist), "0.0")
+            summary_table.Cells(p + 1, 1).Text = Format((remainder_dist * 100 / total_dist), "0.0")
         End If
 
         'Draw a line under this row
-        cell.Rows(p + 1).Style.GridLines.Bottom = New C1.C1Preview.LineDef("0.5mm", System.Drawing.Color.Black)
+        summary_table.Rows(p + 1).Style.GridLines.Bottom = New C1.C1Preview.LineDef("0.5mm", System.Drawing.Color.Black)
 
         'and print out totals
-        cell.Cells(p + 2, 0).Text = Format(format_distance(total_dist), "0")
-        cell.Cells(p + 2, 1).Text = "100.0"
-        cell.Cells(p + 2, 2).Text = "TOTAL"
+        summary_table.Cells(p + 2, 0).Text = Format(format_distance(total_dist), "0")
+        summary_table.Cells(p + 2, 1).Text = "100.0"
+        summary_table.Cells(p + 2, 2).Text = "TOTAL"
 
 
     End Sub
@@ -941,7 +940,7 @@ Public Class PrintPreview
     ''' Cost-only summary for service records, with no percentage column. It relies on total_cost,
     ''' which counts every printed row.
     ''' </summary>
-    Sub print_summary_service(ByVal type As String, ByVal table As String)
+    Sub print_summary_service(ByVal type As String, ByVal category_table As String)
 
         'cost
 
@@ -952,7 +951,7 @@ Public Class PrintPreview
         Dim summary(1, 105) As Single
 
         Dim paragraph1 As C1.C1Preview.RenderParagraph
-        Dim cell As C1.C1Preview.RenderTable
+        Dim summary_table As C1.C1Preview.RenderTable
 
         paragraph1 = New C1.C1Preview.RenderParagraph(AlignHorzEnum.Center)
         paragraph1.Content.AddText(vbCrLf & "Summary by " & type & vbCrLf)
@@ -960,21 +959,21 @@ Public Class PrintPreview
         Me.C1PrintDocument1.Body.Children.Add(paragraph1)
 
         Dim reader2 As OleDbDataReader
-        cell = New C1.C1Preview.RenderTable()
-        Me.C1PrintDocument1.Body.Children.Add(cell)
-        cell.Cells(0, 0).Text = "Total (" & currency_symbol & ")"
-        cell.Cells(0, 1).Text = type
+        summary_table = New C1.C1Preview.RenderTable()
+        Me.C1PrintDocument1.Body.Children.Add(summary_table)
+        summary_table.Cells(0, 0).Text = "Total (" & currency_symbol & ")"
+        summary_table.Cells(0, 1).Text = type
 
         'Draw under column headings
-        cell.Rows(0).Style.GridLines.Bottom = New C1.C1Preview.LineDef("0.5mm", System.Drawing.Color.Black)
+        summary_table.Rows(0).Style.GridLines.Bottom = New C1.C1Preview.LineDef("0.5mm", System.Drawing.Color.Black)
         'Align columns
-        cell.Cols(0).Style.TextAlignHorz = AlignHorzEnum.Right
-        cell.Cols(1).Style.TextAlignHorz = AlignHorzEnum.Center
+        summary_table.Cols(0).Style.TextAlignHorz = AlignHorzEnum.Right
+        summary_table.Cols(1).Style.TextAlignHorz = AlignHorzEnum.Center
 
         'init remainder
         remainder_cost = total_cost
 
-        cmd.CommandText = "SELECT * FROM " & table & " WHERE REC_STATUS <> 2 ORDER BY [Key] ASC"
+        cmd.CommandText = "SELECT * FROM " & category_table & " WHERE REC_STATUS <> 2 ORDER BY [Key] ASC"
 
         reader = cmd.ExecuteReader()
         p = 0
@@ -1022,8 +1021,8 @@ Public Class PrintPreview
 
                 reader2.Close()
 
-                cell.Cells(p, 0).Text = Format(summary(0, p), "0.00")
-                cell.Cells(p, 1).Text = reader.GetString(3)
+                summary_table.Cells(p, 0).Text = Format(summary(0, p), "0.00")
+                summary_table.Cells(p, 1).Text = reader.GetString(3)
 
                 remainder_cost = remainder_cost - summary(0, p)
 
@@ -1034,16 +1033,16 @@ Public Class PrintPreview
         reader.Close()
 
         'and undefined item 
-        cell.Cells(p + 1, 0).Text = Format(remainder_cost, "0.00")
-        cell.Cells(p + 1, 1).Text = "Unknown"
+        summary_table.Cells(p + 1, 0).Text = Format(remainder_cost, "0.00")
+        summary_table.Cells(p + 1, 1).Text = "Unknown"
 
         'Draw a line under this row
-        cell.Rows(p + 1).Style.GridLines.Bottom = New C1.C1Preview.LineDef("0.5mm", System.Drawing.Color.Black)
+        summary_table.Rows(p + 1).Style.GridLines.Bottom = New C1.C1Preview.LineDef("0.5mm", System.Drawing.Color.Black)
 
 
         'and print out totals
-        cell.Cells(p + 2, 0).Text = Format(total_cost, "0.00")
-        cell.Cells(p + 2, 1).Text = "TOTAL"
+        summary_table.Cells(p + 2, 0).Text = Format(total_cost, "0.00")
+        summary_table.Cells(p + 2, 1).Text = "TOTAL"
 
 
     End Sub
