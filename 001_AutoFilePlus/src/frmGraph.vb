@@ -8,7 +8,7 @@ Friend Class frmGraph
 	''' <summary>
 	''' A single reader is shared by every query, and each one is closed before cmd runs the next.
 	''' </summary>
-	Private SQLKey As System.Data.OleDb.OleDbDataReader
+	Private reader As System.Data.OleDb.OleDbDataReader
 	
     Private Sub cboRange_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboRange.TextChanged
         Dim X As Short
@@ -89,9 +89,9 @@ Friend Class frmGraph
         Dim strTextDef As String
         Dim ini As String
         Dim SQL As String
-        Dim tmpstart As Object
-        Dim tmpend As Object
-        Dim tmpcounter As Integer
+        Dim startYmd As Object
+        Dim endYmd As Object
+        Dim yearMonth As Integer
         Dim avedate As Object
         Dim firstFuel As Short
         Dim qty As Single
@@ -100,10 +100,10 @@ Friend Class frmGraph
         Dim distance As Double
         Dim tmpdate As Object
         Dim tmpeconomy As String
-        Dim Total As Single
+        Dim prevEndReading As Single
         Dim Var1 As Single
-        Dim Var2 As Single
-        Dim distart As Integer
+        Dim endReading As Single
+        Dim plotMonth As Integer
 
         strKey = "Main"
         strRecord = "GraphDateStart"
@@ -145,12 +145,12 @@ Friend Class frmGraph
         ini = ReadINI(strKey, strRecord, strTextDef, INIfile)
         ' The date is stored as a yyyymmdd integer (year*10000 + month*100 + day), so integer
         ' order matches date order and it can be compared with column 3 below.
-        tmpstart = Year(CDate(ini)) * 10000 + Month(CDate(ini)) * 100 + DateAndTime.Day(CDate(ini))
+        startYmd = Year(CDate(ini)) * 10000 + Month(CDate(ini)) * 100 + DateAndTime.Day(CDate(ini))
         strKey = "Main"
         strRecord = "GraphDateEnd"
         strTextDef = Now
         ini = ReadINI(strKey, strRecord, strTextDef, INIfile)
-        tmpend = Year(CDate(ini)) * 10000 + Month(CDate(ini)) * 100 + DateAndTime.Day(CDate(ini))
+        endYmd = Year(CDate(ini)) * 10000 + Month(CDate(ini)) * 100 + DateAndTime.Day(CDate(ini))
         'Fix dates to have begin and end times
         DTGraphStart.Value = New Date(DTGraphStart.Value.Year, DTGraphStart.Value.Month, DTGraphStart.Value.Day, 0, 0, 0)
         ' Only the pickers get these times, since the query bounds already came from the settings
@@ -169,18 +169,18 @@ Friend Class frmGraph
             SetVehicleKeyParameter()
             SQL = "SELECT * FROM AutoFileFuel WHERE REC_STATUS <> 2 AND " & "Key like ? " & "ORDER BY [Key] ASC"
             cmd.CommandText = SQL
-            SQLKey = cmd.ExecuteReader
+            reader = cmd.ExecuteReader
 
-            If SQLKey.HasRows Then
-                Do While SQLKey.Read
+            If reader.HasRows Then
+                Do While reader.Read
                     ' All rows for the vehicle are fetched, and the date range is applied here by
                     ' comparing yyyymmdd integers.
-                    If (CInt(SQLKey.Item(3)) >= tmpstart) And (CInt(SQLKey.Item(3)) <= tmpend) Then
-                        tmpstr = SQLKey.Item(3)
+                    If (CInt(reader.Item(3)) >= startYmd) And (CInt(reader.Item(3)) <= endYmd) Then
+                        tmpstr = reader.Item(3)
                         tmpdate = DateValue(Replace(fmtDate4Y(tmpstr), ".", "/"))
-                        qty = SQLKey.GetValue(SQLKey.GetOrdinal("Qty"))
+                        qty = reader.GetValue(reader.GetOrdinal("Qty"))
                         volume = format_volume(qty)
-                        dist = SQLKey.GetValue(SQLKey.GetOrdinal("Trip"))
+                        dist = reader.GetValue(reader.GetOrdinal("Trip"))
                         distance = format_distance(dist)
                         tmpeconomy = calc_econ(volume, distance)
                         ' A "-" result from calc_econ is plotted as zero, because CDbl cannot
@@ -197,7 +197,7 @@ Friend Class frmGraph
                     End If
                 Loop
             End If
-            SQLKey.Close()
+            reader.Close()
             With C1Chart1
                 .ChartGroups.Group0.ChartType = C1.Win.C1Chart.Chart2DTypeEnum.XYPlot
                 .Text = "Fuel Economy"
@@ -210,33 +210,33 @@ Friend Class frmGraph
             C1Chart1.ChartArea.AxisX.AnnoFormatString = "MMM yy"
             ' The first six digits of the zero-padded yyyymmdd give the yyyymm counter. The loop
             ' includes the end month.
-            tmpcounter = CDbl(VB.Left(VB6.Format(tmpstart, "00000000"), 6))
-            Do While tmpcounter <= CDbl(VB.Left(VB6.Format(tmpend, "00000000"), 6))
+            yearMonth = CDbl(VB.Left(VB6.Format(startYmd, "00000000"), 6))
+            Do While yearMonth <= CDbl(VB.Left(VB6.Format(endYmd, "00000000"), 6))
                 Var1 = 0
                 If cboVehicles.Text = "All Vehicles" Then
                     cmd.Parameters.Clear()
                     ' LIKE 'yyyymm%' matches every day of that month. The All Vehicles entry has
                     ' no key in lstKeys, so it runs without the key parameter.
-                    cmd.CommandText = "SELECT Cost FROM AutoFileFuel WHERE REC_STATUS <> 2 AND Date like '" & VB6.Format(tmpcounter, "000000") & "%'"
+                    cmd.CommandText = "SELECT Cost FROM AutoFileFuel WHERE REC_STATUS <> 2 AND Date like '" & VB6.Format(yearMonth, "000000") & "%'"
                 Else
                     SetVehicleKeyParameter()
-                    cmd.CommandText = "SELECT Cost FROM AutoFileFuel WHERE REC_STATUS <> 2 AND " & "Key like ? " & "AND Date like '" & VB6.Format(tmpcounter, "000000") & "%'"
+                    cmd.CommandText = "SELECT Cost FROM AutoFileFuel WHERE REC_STATUS <> 2 AND " & "Key like ? " & "AND Date like '" & VB6.Format(yearMonth, "000000") & "%'"
                 End If
-                SQLKey = cmd.ExecuteReader
-                If SQLKey.HasRows Then
-                    Do While SQLKey.Read
-                        Var1 = Var1 + SQLKey.Item(0)
+                reader = cmd.ExecuteReader
+                If reader.HasRows Then
+                    Do While reader.Read
+                        Var1 = Var1 + reader.Item(0)
                     Loop
                 End If
                 ' Each monthly total is plotted on the first day of its month. A month with no
                 ' rows gets a zero bar.
-                C1Chart1.ChartGroups.ChartGroupsCollection(0).ChartData.SeriesList(0).X.Add(DateValue(Replace(fmtDate4Y(VB6.Format(tmpcounter, "000000") & "01"), ".", "/")))
+                C1Chart1.ChartGroups.ChartGroupsCollection(0).ChartData.SeriesList(0).X.Add(DateValue(Replace(fmtDate4Y(VB6.Format(yearMonth, "000000") & "01"), ".", "/")))
                 C1Chart1.ChartGroups.ChartGroupsCollection(0).ChartData.SeriesList(0).Y.Add(CDbl(Var1))
-                tmpcounter = tmpcounter + 1
+                yearMonth = yearMonth + 1
                 ' The counter is yyyymm, so adding 1 to a December value gives a month of 13, and
                 ' adding 88 more rolls it to January of the next year (13 + 88 = 101).
-                If VB.Right(VB6.Format(tmpcounter, "000000"), 2) = "13" Then tmpcounter = tmpcounter + 88
-                SQLKey.Close()
+                If VB.Right(VB6.Format(yearMonth, "000000"), 2) = "13" Then yearMonth = yearMonth + 88
+                reader.Close()
             Loop
             With C1Chart1
                 .ChartGroups.Group0.ChartType = C1.Win.C1Chart.Chart2DTypeEnum.Bar
@@ -248,27 +248,27 @@ Friend Class frmGraph
         ElseIf lstTopics.Text = "Service Cost by Month" Then
             C1Chart1.ChartArea.AxisX.AnnoFormat = CType(7, C1.Win.C1Chart.FormatEnum)
             C1Chart1.ChartArea.AxisX.AnnoFormatString = "MMM yy"
-            tmpcounter = CDbl(VB.Left(VB6.Format(tmpstart, "00000000"), 6))
-            Do While tmpcounter <= CDbl(VB.Left(VB6.Format(tmpend, "00000000"), 6))
+            yearMonth = CDbl(VB.Left(VB6.Format(startYmd, "00000000"), 6))
+            Do While yearMonth <= CDbl(VB.Left(VB6.Format(endYmd, "00000000"), 6))
                 Var1 = 0
                 If cboVehicles.Text = "All Vehicles" Then
                     cmd.Parameters.Clear()
-                    cmd.CommandText = "SELECT Cost FROM AutoFileSDat WHERE REC_STATUS <> 2 AND Date like '" & VB6.Format(tmpcounter, "000000") & "%'"
+                    cmd.CommandText = "SELECT Cost FROM AutoFileSDat WHERE REC_STATUS <> 2 AND Date like '" & VB6.Format(yearMonth, "000000") & "%'"
                 Else
                     SetVehicleKeyParameter()
-                    cmd.CommandText = "SELECT Cost FROM AutoFileSDat WHERE REC_STATUS <> 2 AND " & "Key like ? " & "AND Date like '" & VB6.Format(tmpcounter, "000000") & "%'"
+                    cmd.CommandText = "SELECT Cost FROM AutoFileSDat WHERE REC_STATUS <> 2 AND " & "Key like ? " & "AND Date like '" & VB6.Format(yearMonth, "000000") & "%'"
                 End If
-                SQLKey = cmd.ExecuteReader
-                If SQLKey.HasRows Then
-                    Do While SQLKey.Read
-                        Var1 = Var1 + SQLKey.Item(0)
+                reader = cmd.ExecuteReader
+                If reader.HasRows Then
+                    Do While reader.Read
+                        Var1 = Var1 + reader.Item(0)
                     Loop
                 End If
-                C1Chart1.ChartGroups.ChartGroupsCollection(0).ChartData.SeriesList(0).X.Add(DateValue(Replace(fmtDate4Y(VB6.Format(tmpcounter, "000000") & "01"), ".", "/")))
+                C1Chart1.ChartGroups.ChartGroupsCollection(0).ChartData.SeriesList(0).X.Add(DateValue(Replace(fmtDate4Y(VB6.Format(yearMonth, "000000") & "01"), ".", "/")))
                 C1Chart1.ChartGroups.ChartGroupsCollection(0).ChartData.SeriesList(0).Y.Add(CDbl(Var1))
-                tmpcounter = tmpcounter + 1
-                If VB.Right(VB6.Format(tmpcounter, "000000"), 2) = "13" Then tmpcounter = tmpcounter + 88
-                SQLKey.Close()
+                yearMonth = yearMonth + 1
+                If VB.Right(VB6.Format(yearMonth, "000000"), 2) = "13" Then yearMonth = yearMonth + 88
+                reader.Close()
             Loop
             With C1Chart1
                 .ChartGroups.Group0.ChartType = C1.Win.C1Chart.Chart2DTypeEnum.Bar
@@ -281,109 +281,109 @@ Friend Class frmGraph
             C1Chart1.ChartArea.AxisX.AnnoFormat = CType(7, C1.Win.C1Chart.FormatEnum)
             C1Chart1.ChartArea.AxisX.AnnoFormatString = "MMM yy"
             C1Chart1.ChartArea.AxisX.AnnotationRotation = 90
-            tmpcounter = CDbl(VB.Left(VB6.Format(tmpstart, "00000000"), 6))
-            Do While tmpcounter <= CDbl(VB.Left(VB6.Format(tmpend, "00000000"), 6))
+            yearMonth = CDbl(VB.Left(VB6.Format(startYmd, "00000000"), 6))
+            Do While yearMonth <= CDbl(VB.Left(VB6.Format(endYmd, "00000000"), 6))
                 ' The distance for month M is the reading at the start of M+1 minus the reading at
                 ' the start of M.
-                Var1 = 0 : Var2 = 0
+                Var1 = 0 : endReading = 0
                 SetVehicleKeyParameter()
                 cmd.CommandText = "SELECT StartOdometer FROM AutoFileTrip WHERE REC_STATUS <> 2 AND " & _
-                    "Key like ? " & "AND StartDate like '" & VB6.Format(tmpcounter, "000000") & "%' ORDER BY StartDate ASC"
-                SQLKey = cmd.ExecuteReader
-                If SQLKey.HasRows Then
-                    Do While SQLKey.Read
+                    "Key like ? " & "AND StartDate like '" & VB6.Format(yearMonth, "000000") & "%' ORDER BY StartDate ASC"
+                reader = cmd.ExecuteReader
+                If reader.HasRows Then
+                    Do While reader.Read
                         ' The loop keeps the last row, so with ascending order Var1 is the start
                         ' odometer of the latest trip in the month.
-                        Var1 = SQLKey.Item(0)
+                        Var1 = reader.Item(0)
                     Loop
                 End If
-                SQLKey.Close()
+                reader.Close()
 
 
                 SetVehicleKeyParameter()
                 cmd.CommandText = "SELECT Odometer FROM AutoFileFuel WHERE REC_STATUS <> 2 AND " & _
-                    "Key like ? " & "AND Date like '" & VB6.Format(tmpcounter, "000000") & "%' ORDER BY Date ASC"
-                SQLKey = cmd.ExecuteReader
-                If SQLKey.HasRows Then
-                    Do While SQLKey.Read
-                        If Var1 = 0 Then Var1 = SQLKey.Item(0)
+                    "Key like ? " & "AND Date like '" & VB6.Format(yearMonth, "000000") & "%' ORDER BY Date ASC"
+                reader = cmd.ExecuteReader
+                If reader.HasRows Then
+                    Do While reader.Read
+                        If Var1 = 0 Then Var1 = reader.Item(0)
                         ' Var1 is lowered to the smallest fuel odometer in the month. If there
                         ' were no trips, the first fuel reading seeds it.
-                        If SQLKey.Item(0) < Var1 Then Var1 = SQLKey.Item(0)
+                        If reader.Item(0) < Var1 Then Var1 = reader.Item(0)
                     Loop
                 End If
-                SQLKey.Close()
-                ' Total holds the previous month's end reading, which starts at 0. A higher
+                reader.Close()
+                ' prevEndReading holds the previous month's end reading, which starts at 0. A higher
                 ' carried reading replaces this month's start.
-                If Total > Var1 Then
-                    Var1 = Total
+                If prevEndReading > Var1 Then
+                    Var1 = prevEndReading
                 End If
                 ' The month is kept for plotting before the counter moves on.
-                distart = tmpcounter
-                tmpcounter = tmpcounter + 1
-                If VB.Right(VB6.Format(tmpcounter, "000000"), 2) = "13" Then tmpcounter = tmpcounter + 88
+                plotMonth = yearMonth
+                yearMonth = yearMonth + 1
+                If VB.Right(VB6.Format(yearMonth, "000000"), 2) = "13" Then yearMonth = yearMonth + 88
                 '------------------------------------------------------------------------------------
                 SetVehicleKeyParameter()
                 cmd.CommandText = "SELECT StartOdometer FROM AutoFileTrip WHERE REC_STATUS <> 2 AND " & _
                     "Key like ? " & _
-                    "AND StartDate like '" & VB6.Format(tmpcounter, "000000") & "%' ORDER BY StartDate ASC"
-                SQLKey = cmd.ExecuteReader
-                If SQLKey.HasRows Then
-                    Do While SQLKey.Read
-                        Var2 = SQLKey.Item(0)
+                    "AND StartDate like '" & VB6.Format(yearMonth, "000000") & "%' ORDER BY StartDate ASC"
+                reader = cmd.ExecuteReader
+                If reader.HasRows Then
+                    Do While reader.Read
+                        endReading = reader.Item(0)
                     Loop
                 End If
-                SQLKey.Close()
+                reader.Close()
                 SetVehicleKeyParameter()
-                cmd.CommandText = "SELECT Odometer FROM AutoFileFuel WHERE REC_STATUS <> 2 AND " & "Key like ? " & "AND Date like '" & VB6.Format(tmpcounter, "000000") & "%' ORDER BY Date ASC"
-                SQLKey = cmd.ExecuteReader
-                If SQLKey.HasRows Then
-                    Do While SQLKey.Read
-                        If SQLKey.Item(0) < Var2 Then Var2 = SQLKey.Item(0)
+                cmd.CommandText = "SELECT Odometer FROM AutoFileFuel WHERE REC_STATUS <> 2 AND " & "Key like ? " & "AND Date like '" & VB6.Format(yearMonth, "000000") & "%' ORDER BY Date ASC"
+                reader = cmd.ExecuteReader
+                If reader.HasRows Then
+                    Do While reader.Read
+                        If reader.Item(0) < endReading Then endReading = reader.Item(0)
                     Loop
                 End If
-                SQLKey.Close()
-                ' When the next month yields no reading above the start, Var2 is taken instead
+                reader.Close()
+                ' When the next month yields no reading above the start, endReading is taken instead
                 ' from that month's trip end readings and its highest fuel odometer.
-                If Var2 <= Var1 Then
+                If endReading <= Var1 Then
                     SetVehicleKeyParameter()
                     cmd.CommandText = "SELECT EndOdometer FROM AutoFileTrip WHERE REC_STATUS <> 2 AND " & _
                         "Key like ? " & _
-                        "AND StartDate like '" & VB6.Format(tmpcounter, "000000") & "%' ORDER BY StartDate DESC"
-                    SQLKey = cmd.ExecuteReader
-                    If SQLKey.HasRows Then
-                        Do While SQLKey.Read
-                            Var2 = SQLKey.Item(0)
+                        "AND StartDate like '" & VB6.Format(yearMonth, "000000") & "%' ORDER BY StartDate DESC"
+                    reader = cmd.ExecuteReader
+                    If reader.HasRows Then
+                        Do While reader.Read
+                            endReading = reader.Item(0)
                         Loop
                     End If
-                    SQLKey.Close()
+                    reader.Close()
                     SetVehicleKeyParameter()
                     cmd.CommandText = "SELECT Odometer FROM AutoFileFuel WHERE REC_STATUS <> 2 AND " & _
-                        "Key like ? " & "AND Date like '" & VB6.Format(tmpcounter, "000000") & "%' ORDER BY Date DESC"
-                    SQLKey = cmd.ExecuteReader
-                    If SQLKey.HasRows Then
-                        Do While SQLKey.Read
-                            If SQLKey.Item(0) > Var2 Then Var2 = SQLKey.Item(0)
+                        "Key like ? " & "AND Date like '" & VB6.Format(yearMonth, "000000") & "%' ORDER BY Date DESC"
+                    reader = cmd.ExecuteReader
+                    If reader.HasRows Then
+                        Do While reader.Read
+                            If reader.Item(0) > endReading Then endReading = reader.Item(0)
                         Loop
                     End If
-                    SQLKey.Close()
+                    reader.Close()
                 End If
 
                 ' The end reading carries forward as the floor for the next month's start.
-                Total = Var2
+                prevEndReading = endReading
                 ' A month with no reading of its own or carried from before has no start, so it
                 ' gets no distance rather than the whole next reading.
-                If Var1 = 0 Then Var2 = 0
+                If Var1 = 0 Then endReading = 0
                 ' For example, a start of 1000 and an end of 1500 gives 500 before unit
                 ' conversion. Any drop or difference below 1 is plotted as 0.
-                Var1 = Var2 - Var1
+                Var1 = endReading - Var1
                 If Var1 < 1 Then
                     Var1 = 0
                 End If
                 Var1 = format_distance(Var1)
 
                 ' Distance bars are placed on day 20 of their month.
-                C1Chart1.ChartGroups.ChartGroupsCollection(0).ChartData.SeriesList(0).X.Add(DateValue(Replace(fmtDate4Y(VB6.Format(distart, "000000") & "20"), ".", "/")))
+                C1Chart1.ChartGroups.ChartGroupsCollection(0).ChartData.SeriesList(0).X.Add(DateValue(Replace(fmtDate4Y(VB6.Format(plotMonth, "000000") & "20"), ".", "/")))
                 C1Chart1.ChartGroups.ChartGroupsCollection(0).ChartData.SeriesList(0).Y.Add(CDbl(Var1))
             Loop
             With C1Chart1

@@ -9,11 +9,11 @@ Partial Friend Class frmPrint
 
     ' BASIC VARIABLES
 
-    Dim tmp As String
-    Dim tstr As String
+    Dim tableFormat As String
+    Dim tableHeader As String
     Dim PageNum As Short
     Dim PrintFields(1, 100) As String
-    Dim tdata As String
+    Dim tableBody As String
     Dim PrintVehicle As Short
     Dim PrintData As Short
     Dim FieldCount As Short
@@ -77,8 +77,8 @@ Partial Friend Class frmPrint
             ' example, a width of 9360 over 4 fields gives 2340 each. With no fields selected the
             ' division fails and the sub leaves through bye.
             wid = CShort(wid / FieldCount)
-            tstr = ""
-            tmp = ""
+            tableHeader = ""
+            tableFormat = ""
             ' Names are stored at indices 1 to FieldCount and index 0 is unused, so at most 100
             ' fields fit.
             For I = 1 To FieldCount
@@ -90,33 +90,33 @@ Partial Friend Class frmPrint
             ' comparisons case-insensitive.
             For I = 1 To FieldCount
                 If InStr(1, PrintFields(0, I), "Odometer") > 0 Or InStr(1, PrintFields(0, I), "End Odometer") > 0 Or PrintFields(0, I) = "Trip" Or PrintFields(0, I) = "Distance" Then
-                    tstr = tstr & PrintFields(0, I) & " (" & units_distance & ")|"
-                    tmp = tmp & ">" & VB6.Format(wid) & "|"
+                    tableHeader = tableHeader & PrintFields(0, I) & " (" & units_distance & ")|"
+                    tableFormat = tableFormat & ">" & VB6.Format(wid) & "|"
                 ElseIf PrintFields(0, I) = "Fuel Qty" Then
-                    tstr = tstr & PrintFields(0, I) & " (" & units_volume & ")|"
-                    tmp = tmp & ">" & VB6.Format(wid) & "|"
+                    tableHeader = tableHeader & PrintFields(0, I) & " (" & units_volume & ")|"
+                    tableFormat = tableFormat & ">" & VB6.Format(wid) & "|"
                 ElseIf PrintFields(0, I) = "Economy" Then
-                    tstr = tstr & PrintFields(0, I) & " (" & units_economy & ")|"
-                    tmp = tmp & ">" & VB6.Format(wid) & "|"
+                    tableHeader = tableHeader & PrintFields(0, I) & " (" & units_economy & ")|"
+                    tableFormat = tableFormat & ">" & VB6.Format(wid) & "|"
                 ElseIf PrintFields(0, I) = "Cost / Qty" Then
-                    tstr = tstr & PrintFields(0, I) & "|"
-                    tmp = tmp & ">" & VB6.Format(wid) & "|"
+                    tableHeader = tableHeader & PrintFields(0, I) & "|"
+                    tableFormat = tableFormat & ">" & VB6.Format(wid) & "|"
                 ElseIf PrintFields(0, I) = "Fuel Cost" Or PrintFields(0, I) = "Total" Or PrintFields(0, I) = "Parts" Or PrintFields(0, I) = "Labor" Or PrintFields(0, I) = "Tax" Then
-                    tstr = tstr & PrintFields(0, I) & " (" & currency_symbol & ")|"
-                    tmp = tmp & ">" & VB6.Format(wid) & "|"
+                    tableHeader = tableHeader & PrintFields(0, I) & " (" & currency_symbol & ")|"
+                    tableFormat = tableFormat & ">" & VB6.Format(wid) & "|"
                 Else
 
-                    tstr = tstr & PrintFields(0, I) & "|"
-                    tmp = tmp & "*<" & VB6.Format(wid) & "|"
+                    tableHeader = tableHeader & PrintFields(0, I) & "|"
+                    tableFormat = tableFormat & "*<" & VB6.Format(wid) & "|"
 
                 End If
             Next
 
             ' Remove last |
-            tstr = VB.Left(tstr, Len(tstr) - 1) & "~"
-            tmp = VB.Left(tmp, Len(tmp) - 1) & "~"
+            tableHeader = VB.Left(tableHeader, Len(tableHeader) - 1) & "~"
+            tableFormat = VB.Left(tableFormat, Len(tableFormat) - 1) & "~"
             ' Add the table.
-            vp.AddTable(tmp, tstr, "")
+            vp.AddTable(tableFormat, tableHeader, "")
 
             PageNum = 1
             StartDate = Val(Format(frmPrintOptions.DTPrintStart.Value, "yyyyMMdd"))
@@ -134,36 +134,36 @@ Partial Friend Class frmPrint
             EconTotal = 0
             LastOdom = 999999
             FuelTotal = 0
-            tdata = ""
+            tableBody = ""
 
             ' Totals cells are "|"-separated in header column order.
             For I = 1 To FieldCount
                 If PrintFields(0, I) = "Trip" Then
-                    tdata = tdata & VB6.Format(format_distance(ODOM3TOTAL), "0") & "|"
+                    tableBody = tableBody & VB6.Format(format_distance(ODOM3TOTAL), "0") & "|"
                 ElseIf PrintFields(0, I) = "Distance" Then
-                    tdata = tdata & VB6.Format(format_distance(DistTotal), "0") & "|"
+                    tableBody = tableBody & VB6.Format(format_distance(DistTotal), "0") & "|"
                 ElseIf PrintFields(0, I) = "Qty" Then
-                    tdata = tdata & VB6.Format(format_volume(FuelQtyTotal), "0.0") & "|"
+                    tableBody = tableBody & VB6.Format(format_volume(FuelQtyTotal), "0.0") & "|"
                 ElseIf PrintFields(0, I) = "Cost" Then
-                    tdata = tdata & VB6.Format(CostTotal, "0.00") & "|"
+                    tableBody = tableBody & VB6.Format(CostTotal, "0.00") & "|"
                 ElseIf PrintFields(0, I) = "Total" Then
-                    tdata = tdata & VB6.Format(TotalPaid, "0.00") & "|"
+                    tableBody = tableBody & VB6.Format(TotalPaid, "0.00") & "|"
                 ElseIf PrintFields(0, I) = "Parts" Then
-                    tdata = tdata & VB6.Format(PartsTotal, "0.00") & "|"
+                    tableBody = tableBody & VB6.Format(PartsTotal, "0.00") & "|"
                 ElseIf PrintFields(0, I) = "Labor" Then
-                    tdata = tdata & VB6.Format(LaborTotal, "0.00") & "|"
+                    tableBody = tableBody & VB6.Format(LaborTotal, "0.00") & "|"
                 ElseIf PrintFields(0, I) = "Tax" Then
-                    tdata = tdata & VB6.Format(TaxTotal, "0.00") & "|"
+                    tableBody = tableBody & VB6.Format(TaxTotal, "0.00") & "|"
                 ElseIf PrintFields(0, I) = "Economy" Then
-                    tdata = tdata & calc_econ(format_volume(FuelQtyTotal), format_distance(ODOM3TOTAL)) & "|"
+                    tableBody = tableBody & calc_econ(format_volume(FuelQtyTotal), format_distance(ODOM3TOTAL)) & "|"
                 Else
-                    tdata = tdata & "|"
+                    tableBody = tableBody & "|"
                 End If
 
             Next I
             ' Now add the totals row to the table.
             vp.TableBorder = CType(2, TableBorderSettings)
-            vp.AddTable(tmp, "", tdata, 0, 0, False)
+            vp.AddTable(tableFormat, "", tableBody, 0, 0, False)
         End With
 
         ' Finish generating the document.
@@ -174,8 +174,8 @@ bye:
     End Sub
 
     Public Sub DoRecordLine()
-        tdata = ""
-        vp.AddTable(tmp, tstr, tdata, 0, 0, True)
+        tableBody = ""
+        vp.AddTable(tableFormat, tableHeader, tableBody, 0, 0, True)
     End Sub
 
     Public Sub UpdateScroller()
