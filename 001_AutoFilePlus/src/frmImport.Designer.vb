@@ -5,7 +5,7 @@ Option Explicit On
 	<System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
 		MyBase.New()
 		'This call is required by the Windows Form Designer.
-		InitializeComponents()
+		InitializeComponent()
 	End Sub
 	'Form overrides dispose to clean up the component list.
 	<System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
@@ -51,7 +51,7 @@ Option Explicit On
 	'NOTE: The following procedure is required by the Windows Form Designer
 	'It can be modified using the Windows Form Designer.
 	'Do not modify it using the code editor.
-	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponents()
+	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmImport))
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)

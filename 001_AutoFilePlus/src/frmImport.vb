@@ -339,11 +339,11 @@ Friend Class frmImport
         Dim fNumber As Integer
         Dim iSel As Integer
         Dim cSel() As String = New String(24) {}
-        Dim cmd As Integer
+        Dim field_idx As Integer
         Dim i As Integer
         Dim fName As String
         Dim DatDel As String
-        Dim quote_string As Boolean
+        Dim date_selected As Boolean
         Dim header_read As Boolean
         Dim oleCmd As System.Data.OleDb.OleDbCommand
         Dim oleDr As System.Data.OleDb.OleDbDataReader
@@ -372,11 +372,11 @@ Friend Class frmImport
 
             sFields = ""
             iSel = lstFieldsSelected.Items.Count
-            For cmd = 0 To iSel - 1
+            For field_idx = 0 To iSel - 1
                 ' Each field is followed by "~~", and frmImport_Load relies on that trailing
                 ' separator.
-                sFields = sFields & VB6.GetItemString(lstFieldsSelected, cmd) & "~~"
-            Next cmd
+                sFields = sFields & VB6.GetItemString(lstFieldsSelected, field_idx) & "~~"
+            Next field_idx
 
             sections = "Main"
             keyname = "ImportFields"
@@ -475,17 +475,17 @@ Friend Class frmImport
                     Exit Sub
                 End If
 
-                quote_string = False
+                date_selected = False
                 ' The flag is set when "Date" or "Start Date" is among the selected fields. Every
                 ' topic except memo requires it.
-                For cmd = 0 To iSel - 1
-                    If VB6.GetItemString(lstFieldsSelected, cmd) = "Date" Or VB6.GetItemString(lstFieldsSelected, cmd) = "Start Date" Then
-                        quote_string = True
+                For field_idx = 0 To iSel - 1
+                    If VB6.GetItemString(lstFieldsSelected, field_idx) = "Date" Or VB6.GetItemString(lstFieldsSelected, field_idx) = "Start Date" Then
+                        date_selected = True
                         Exit For
                     End If
-                Next cmd
+                Next field_idx
 
-                If Not quote_string And cboImport.SelectedIndex <> 3 Then
+                If Not date_selected And cboImport.SelectedIndex <> 3 Then
                     MsgBox("The Date field must be one of the fields imported.  Please check the fields to be imported and try again.", MsgBoxStyle.OkOnly, "Required Field")
                     Exit Sub
                 End If
@@ -540,64 +540,64 @@ Friend Class frmImport
                             ' length in column 2 of that row is cut to that length. If a field is
                             ' selected twice, the later column wins. The two-character text \n
                             ' becomes CR.
-                            For cmd = 0 To iSel - 1
+                            For field_idx = 0 To iSel - 1
                                 For i = 1 To dbFuel(0, 0)
-                                    If dbFuel(i, 0) = VB6.GetItemString(lstFieldsSelected, cmd) Then
-                                        If cSel(cmd).Length > CInt(dbFuel(i, 2)) Then
-                                            imp_data(i) = cSel(cmd).Substring(0, CInt(dbFuel(i, 2)))
+                                    If dbFuel(i, 0) = VB6.GetItemString(lstFieldsSelected, field_idx) Then
+                                        If cSel(field_idx).Length > CInt(dbFuel(i, 2)) Then
+                                            imp_data(i) = cSel(field_idx).Substring(0, CInt(dbFuel(i, 2)))
                                         Else
-                                            imp_data(i) = cSel(cmd)
+                                            imp_data(i) = cSel(field_idx)
                                         End If
                                         imp_data(i) = Replace(imp_data(i), "\n", CR)
                                         Exit For
                                     End If
                                 Next i
-                            Next cmd
+                            Next field_idx
                         ElseIf cboImport.SelectedIndex = 1 Then
                             ' Trip
-                            For cmd = 0 To iSel - 1
+                            For field_idx = 0 To iSel - 1
                                 For i = 1 To dbTrip(0, 0)
-                                    If dbTrip(i, 0) = VB6.GetItemString(lstFieldsSelected, cmd) Then
-                                        If cSel(cmd).Length > CInt(dbTrip(i, 2)) Then
-                                            imp_data(i) = cSel(cmd).Substring(0, CInt(dbTrip(i, 2)))
+                                    If dbTrip(i, 0) = VB6.GetItemString(lstFieldsSelected, field_idx) Then
+                                        If cSel(field_idx).Length > CInt(dbTrip(i, 2)) Then
+                                            imp_data(i) = cSel(field_idx).Substring(0, CInt(dbTrip(i, 2)))
                                         Else
-                                            imp_data(i) = cSel(cmd)
+                                            imp_data(i) = cSel(field_idx)
                                         End If
                                         imp_data(i) = Replace(imp_data(i), "\n", CR)
                                         Exit For
                                     End If
                                 Next i
-                            Next cmd
+                            Next field_idx
                         ElseIf cboImport.SelectedIndex = 2 Then
                             ' Service
-                            For cmd = 0 To iSel - 1
+                            For field_idx = 0 To iSel - 1
                                 For i = 1 To dbSDat(0, 0)
-                                    If dbSDat(i, 0) = VB6.GetItemString(lstFieldsSelected, cmd) Then
-                                        If cSel(cmd).Length > CInt(dbSDat(i, 2)) Then
-                                            imp_data(i) = cSel(cmd).Substring(0, CInt(dbSDat(i, 2)))
+                                    If dbSDat(i, 0) = VB6.GetItemString(lstFieldsSelected, field_idx) Then
+                                        If cSel(field_idx).Length > CInt(dbSDat(i, 2)) Then
+                                            imp_data(i) = cSel(field_idx).Substring(0, CInt(dbSDat(i, 2)))
                                         Else
-                                            imp_data(i) = cSel(cmd)
+                                            imp_data(i) = cSel(field_idx)
                                         End If
                                         imp_data(i) = Replace(imp_data(i), "\n", CR)
                                         Exit For
                                     End If
                                 Next i
-                            Next cmd
+                            Next field_idx
                         ElseIf cboImport.SelectedIndex = 3 Then
                             ' Memo
-                            For cmd = 0 To iSel - 1
+                            For field_idx = 0 To iSel - 1
                                 For i = 1 To dbMemo(0, 0)
-                                    If dbMemo(i, 0) = VB6.GetItemString(lstFieldsSelected, cmd) Then
-                                        If cSel(cmd).Length > CInt(dbMemo(i, 2)) Then
-                                            imp_data(i) = cSel(cmd).Substring(0, CInt(dbMemo(i, 2)))
+                                    If dbMemo(i, 0) = VB6.GetItemString(lstFieldsSelected, field_idx) Then
+                                        If cSel(field_idx).Length > CInt(dbMemo(i, 2)) Then
+                                            imp_data(i) = cSel(field_idx).Substring(0, CInt(dbMemo(i, 2)))
                                         Else
-                                            imp_data(i) = cSel(cmd)
+                                            imp_data(i) = cSel(field_idx)
                                         End If
                                         imp_data(i) = Replace(imp_data(i), "\n", CR)
                                         Exit For
                                     End If
                                 Next i
-                            Next cmd
+                            Next field_idx
                         End If
                         Call EndAddCSV()
                         ' Lets the form repaint and the count update during long files.
@@ -628,12 +628,12 @@ Friend Class frmImport
                         While oleDr.Read()
                             If CDbl(oleDr.Item(5)) = 0 AndAlso last_odo > 0 Then
                                 Dim trip_dist As Double = CDbl(oleDr.Item(4)) - last_odo
-                                Dim key_date As String = oleDr.Item(2).ToString
+                                Dim row_key As String = oleDr.Item(2).ToString
                                 ' Column 2 of the row is the value matched against [Key].
                                 oleSqlUpd = "UPDATE AutoFileFuel SET [Trip]=? WHERE [Key]=?"
                                 oleUpd = New System.Data.OleDb.OleDbCommand(oleSqlUpd, con)
                                 oleUpd.Parameters.AddWithValue("@Trip", CStr(trip_dist))
-                                oleUpd.Parameters.AddWithValue("@Key", key_date)
+                                oleUpd.Parameters.AddWithValue("@Key", row_key)
                                 num_upd = oleUpd.ExecuteNonQuery
 
                             End If
@@ -731,17 +731,17 @@ Friend Class frmImport
 
         Dim s As String
         Dim sArray() As String
-        Dim cmd As Integer
+        Dim idx As Integer
         Dim cmbImport, cmbDateFmt, cmbDistance, cmbVolume As Integer
-        Dim DatDel, VehicleImp As String
+        Dim DatDel, import_file As String
         Dim sections, keyname, default_val As String
 
         Try
             cboVehicles.Items.Clear()
 
-            For cmd = 0 To MainForm.cboVehicles.Items.Count - 1
-                cboVehicles.Items.Add(VB6.GetItemString(MainForm.cboVehicles, cmd))
-            Next cmd
+            For idx = 0 To MainForm.cboVehicles.Items.Count - 1
+                cboVehicles.Items.Add(VB6.GetItemString(MainForm.cboVehicles, idx))
+            Next idx
 
             cboVehicles.SelectedIndex = MainForm.cboVehicles.SelectedIndex
 
@@ -771,10 +771,10 @@ Friend Class frmImport
             sections = "Main"
             keyname = "ImportFile"
             default_val = ""
-            VehicleImp = ReadINI(sections, keyname, default_val, INIfile)
+            import_file = ReadINI(sections, keyname, default_val, INIfile)
 
-            If VehicleImp <> "" Then
-                lblFilename.Text = VehicleImp
+            If import_file <> "" Then
+                lblFilename.Text = import_file
             End If
 
             lstFieldsSelected.Items.Clear()
@@ -788,9 +788,9 @@ Friend Class frmImport
                 ' "Date~~Odometer~~" splits into "Date", "Odometer" and "".
                 sArray = Split(s, "~~")
 
-                For cmd = 0 To UBound(sArray) - 1
-                    lstFieldsSelected.Items.Add(sArray(cmd))
-                Next cmd
+                For idx = 0 To UBound(sArray) - 1
+                    lstFieldsSelected.Items.Add(sArray(idx))
+                Next idx
 
             End If
 
@@ -834,11 +834,11 @@ Friend Class frmImport
     End Sub
 
     ''' <summary>
-    ''' Reads one line and splits it into i columns stored in o. The delimiter is appended so the
+    ''' Reads one line and splits it into col_count columns stored in cols. The delimiter is appended so the
     ''' last column also ends with one. Example: "a,b" becomes "a,b," and yields "a" and "b".
     ''' Returns False for a blank or whitespace-only line, which is still consumed.
     ''' </summary>
-    Private Function ParseImportLine(ByRef F As Integer, ByRef o() As String, ByRef i As Integer, ByRef sDelim As String) As Boolean
+    Private Function ParseImportLine(ByRef F As Integer, ByRef cols() As String, ByRef col_count As Integer, ByRef sDelim As String) As Boolean
 
         'this function reads one line from the import file and parses it into an
         'array of strings for import.  The array of strings has one entry for each
@@ -857,7 +857,7 @@ Friend Class frmImport
         sImportLine = sImportLine & sDelim
 
         quote_pos = 0
-        For C = 0 To i - 1
+        For C = 0 To col_count - 1
             ' Quoted fields are recognised only with the comma delimiter; with tab, quote
             ' characters stay in the value. A quoted field runs up to a closing quote followed by
             ' a comma, and doubled quotes inside it collapse to one.
@@ -871,17 +871,17 @@ Friend Class frmImport
                     If sImportLine.IndexOf("""" & ",", Len(sImportLine) - comma_pos) < 1 Then Exit While
                     comma_pos = sImportLine.IndexOf("""" & ",", Len(sImportLine) - comma_pos)
                 End While
-                o(C) = Mid(sImportLine, quote_pos + 2, comma_pos - quote_pos - 1)
-                o(C) = Replace(o(C), """""", """")
+                cols(C) = Mid(sImportLine, quote_pos + 2, comma_pos - quote_pos - 1)
+                cols(C) = Replace(cols(C), """""", """")
                 quote_pos = comma_pos + 1
             Else
                 comma_pos = sImportLine.IndexOf(sDelim, quote_pos + 1)
                 If comma_pos > quote_pos Then
                     ' For the first column the start moves to -1, so Mid begins at character 1.
                     If quote_pos = 0 Then quote_pos = -1
-                    o(C) = Mid(sImportLine, quote_pos + 2, comma_pos - quote_pos - 1)
+                    cols(C) = Mid(sImportLine, quote_pos + 2, comma_pos - quote_pos - 1)
                 Else
-                    o(C) = ""
+                    cols(C) = ""
                 End If
                 quote_pos = comma_pos
             End If
