@@ -68,7 +68,7 @@ Friend Class frmExport
 	End Sub
 	
 	Private Sub cmdExport_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExport.Click
-        Dim fn_return As Integer
+        Dim file_num As Integer
         Try
 
             ' The check compares against the label's designer text, so changing that placeholder
@@ -87,8 +87,8 @@ Friend Class frmExport
 
             Dim fn As String = lblFilename.Text
             If My.Computer.FileSystem.FileExists(fn) Then
-                Dim dummy As Short = VB.MsgBox("The filename already exists.  Would you " & "like to overwrite the current file?", MsgBoxStyle.YesNo, "File Exists")
-                If dummy = MsgBoxResult.No Then Exit Sub
+                Dim answer As Short = VB.MsgBox("The filename already exists.  Would you " & "like to overwrite the current file?", MsgBoxStyle.YesNo, "File Exists")
+                If answer = MsgBoxResult.No Then Exit Sub
             End If
 
             'save filename
@@ -118,21 +118,21 @@ Friend Class frmExport
             sval = Support.Format(ind)
             result = WriteINI(sec, key, sval, INIfile)
 
-            Dim ediv As String = "comma"
-            If optDLtab.Checked = True Then ediv = "tab"
+            Dim delim_setting As String = "comma"
+            If optDLtab.Checked = True Then delim_setting = "tab"
             ' A custom text of "comma" or "tab" is saved the same as the built-in choices and
             ' reloads as that option.
-            If optDLcustom.Checked = True Then ediv = txtDelim.Text
+            If optDLcustom.Checked = True Then delim_setting = txtDelim.Text
             sec = "Main"
             key = "ExportDelim"
-            result = WriteINI(sec, key, ediv, INIfile)
+            result = WriteINI(sec, key, delim_setting, INIfile)
 
             ' The settings above are already written, so they persist even if the export below
             ' fails.
-            fn_return = FreeFile()
+            file_num = FreeFile()
 
             ' Output mode creates the file or overwrites what is there, after the prompt above.
-            FileOpen(fn_return, fn, OpenMode.Output)
+            FileOpen(file_num, fn, OpenMode.Output)
 
             lblExported.Visible = True
             lblNum.Visible = True
@@ -207,45 +207,44 @@ Friend Class frmExport
                     Next index
                 End If
             Next i
-            PrintLine(fn_return, line)
+            PrintLine(file_num, line)
 
 
             Dim cmd As OleDbCommand = New OleDbCommand
             cmd.Connection = con
             ' The key is taken by position, so lstKeys must stay in the same order as the vehicle
             ' combo.
-            Dim xkey As String = GetItemString(MainForm.lstKeys, cboVehicles.SelectedIndex)
+            Dim veh_key As String = GetItemString(MainForm.lstKeys, cboVehicles.SelectedIndex)
             If cboExport.SelectedIndex = 0 Then
                 cmd.CommandText = "SELECT * FROM AutoFileFuel WHERE REC_STATUS <> 2 AND [Key] like ?"
-                ' LIKE with "-%" matches every key that begins with xkey and "-", not only an exact
+                ' LIKE with "-%" matches every key that begins with veh_key and "-", not only an exact
                 ' match.
-                cmd.Parameters.AddWithValue("@key", xkey & "-%")
+                cmd.Parameters.AddWithValue("@key", veh_key & "-%")
                 rsSource = cmd.ExecuteReader()
-                Dim odom As Single
-                Dim odomd As Double
-                Dim tripe As Single
-                Dim tripd As Double
+                Dim qty As Single
+                Dim qty_units As Double
+                Dim stored_val As Single
+                Dim trip_units As Double
                 If rsSource.HasRows = True Then
                     Do While rsSource.Read() = True
                         line = ""
                         For i = 1 To numFields
                             If exFields(1, i) = "Economy" Then
-                                ' odom holds the Qty value here; economy is computed from the
-                                ' unit-formatted quantity and trip.
-                                odom = CSng(rsSource.GetValue(rsSource.GetOrdinal("Qty")))
-                                odomd = format_volume(odom)
-                                tripe = CSng(rsSource.GetValue(rsSource.GetOrdinal("Trip")))
-                                tripd = format_distance(tripe)
-                                s = calc_econ(odomd, tripd)
+                                ' Economy is computed from the unit-formatted quantity and trip.
+                                qty = CSng(rsSource.GetValue(rsSource.GetOrdinal("Qty")))
+                                qty_units = format_volume(qty)
+                                stored_val = CSng(rsSource.GetValue(rsSource.GetOrdinal("Trip")))
+                                trip_units = format_distance(stored_val)
+                                s = calc_econ(qty_units, trip_units)
                             ElseIf exFields(1, i) = "Date" Then
                                 xval = rsSource.GetString(rsSource.GetOrdinal(exFields(1, i)))
                                 s = fmtDate4Y(xval)
                             ElseIf exFields(1, i) = "Odometer" Or exFields(1, i) = "Trip" Then
-                                tripe = CSng(rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i))))
-                                s = format_distance(tripe)
+                                stored_val = CSng(rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i))))
+                                s = format_distance(stored_val)
                             ElseIf exFields(1, i) = "Qty" Then
-                                tripe = CSng(rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i))))
-                                s = format_volume(tripe)
+                                stored_val = CSng(rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i))))
+                                s = format_volume(stored_val)
                             Else
                                 s = rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i))).ToString
                             End If
@@ -260,7 +259,7 @@ Friend Class frmExport
                                 line = line & s & del
                             End If
                         Next i
-                        PrintLine(fn_return, line)
+                        PrintLine(file_num, line)
                         num += 1
                         ' Refresh repaints the count while the loop keeps the UI thread busy.
                         lblNum.Text = num
@@ -270,9 +269,9 @@ Friend Class frmExport
                 rsSource.Dispose()
             ElseIf cboExport.SelectedIndex = 1 Then 
                 cmd.CommandText = "SELECT * FROM AutoFileTrip WHERE REC_STATUS <> 2 AND [Key] like ?"
-                cmd.Parameters.AddWithValue("@key", xkey & "-%")
+                cmd.Parameters.AddWithValue("@key", veh_key & "-%")
                 rsSource = cmd.ExecuteReader()
-                Dim num2 As Single
+                Dim stored_dist As Single
                 If rsSource.HasRows = True Then
                     Do While rsSource.Read() = True
                         line = ""
@@ -282,8 +281,8 @@ Friend Class frmExport
                                 xval = rsSource.GetString(rsSource.GetOrdinal(exFields(1, i)))
                                 s = fmtDate4Y(xval)
                             ElseIf InStr(1, exFields(1, i), "Odometer") > 0 Or exFields(1, i) = "Distance" Then
-                                num2 = CSng(rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i))))
-                                s = format_distance(num2)
+                                stored_dist = CSng(rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i))))
+                                s = format_distance(stored_dist)
                             Else
                                 s = rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i))).ToString
                             End If
@@ -294,7 +293,7 @@ Friend Class frmExport
                                 line = line & s & del
                             End If
                         Next i
-                        PrintLine(fn_return, line)
+                        PrintLine(file_num, line)
                         num += 1
                         lblNum.Text = num
                         lblNum.Refresh()
@@ -303,9 +302,9 @@ Friend Class frmExport
                 rsSource.Dispose()
             ElseIf cboExport.SelectedIndex = 2 Then 
                 cmd.CommandText = "SELECT * FROM AutoFileSDat WHERE REC_STATUS <> 2 AND [Key] like ?"
-                cmd.Parameters.AddWithValue("@key", xkey & "-%")
+                cmd.Parameters.AddWithValue("@key", veh_key & "-%")
                 rsSource = cmd.ExecuteReader()
-                Dim num3 As Single
+                Dim stored_odo As Single
                 If rsSource.HasRows = True Then
                     Do While rsSource.Read() = True
                         line = ""
@@ -314,8 +313,8 @@ Friend Class frmExport
                                 xval = rsSource.GetString(rsSource.GetOrdinal(exFields(1, i)))
                                 s = fmtDate4Y(xval)
                             ElseIf exFields(1, i) = "Odometer" Then
-                                num3 = CSng(rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i))))
-                                s = format_distance(num3)
+                                stored_odo = CSng(rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i))))
+                                s = format_distance(stored_odo)
                             Else
                                 s = rsSource.GetValue(rsSource.GetOrdinal(exFields(1, i))).ToString
                             End If
@@ -326,7 +325,7 @@ Friend Class frmExport
                                 line = line & s & del
                             End If
                         Next i
-                        PrintLine(fn_return, line)
+                        PrintLine(file_num, line)
                         num += 1
                         lblNum.Text = num
                         lblNum.Refresh()
@@ -349,7 +348,7 @@ Friend Class frmExport
                                 line = line & s & del
                             End If
                         Next i
-                        PrintLine(fn_return, line)
+                        PrintLine(file_num, line)
                         num += 1
                         lblNum.Text = num
                         lblNum.Refresh()
@@ -358,7 +357,7 @@ Friend Class frmExport
                 rsSource.Dispose()
             End If
 
-            FileClose(fn_return)
+            FileClose(file_num)
 
             VB.MsgBox("Export Complete",  , "Export")
             ' The form closes after success and after an error.
@@ -369,7 +368,7 @@ Friend Class frmExport
         Catch ex As Exception
             ShowError(ex, "cmdExport_click")
             ' What was written so far is kept, and the file and reader are released.
-            FileClose(fn_return)
+            FileClose(file_num)
             If rsSource IsNot Nothing Then rsSource.Close()
             Me.Close()
         End Try
@@ -390,7 +389,7 @@ Friend Class frmExport
         End Try
     End Sub
 	
-	Private Sub cmdMove(ByVal Index As Integer)
+	Private Sub cmdMove(ByVal direction As Integer)
 		Try
 			Dim holdpos As Integer
 			Dim holditem As String = ""
@@ -402,7 +401,7 @@ Friend Class frmExport
 			' The selection is cleared before swapping so only the moved item ends up selected.
 			lstFieldsSelected.SelectedItems.Clear()
 			
-			If Index = 0 Then 'move up
+			If direction = 0 Then 'move up
 				If holdpos = 0 Then Exit Sub 
 				holditem = lstFieldsSelected.Items(holdpos).ToString
 				lstFieldsSelected.Items(holdpos) = lstFieldsSelected.Items(holdpos - 1)
@@ -453,10 +452,10 @@ Friend Class frmExport
 			
 			'ExportData
 			'0
-			defval = "Main"
+			sec = "Main"
 			key = "ExportData"
-			sec = "0"
-			readval = ReadINI(defval, key, sec, INIfile)
+			defval = "0"
+			readval = ReadINI(sec, key, defval, INIfile)
 			' Setting SelectedIndex rebuilds both field lists and clears the selected list, so the
 			' saved ExportFields must be loaded after this line. Val gives 0 for non-numeric text,
 			' and a value outside 0 to 3 throws, which the Catch reports.
@@ -464,20 +463,18 @@ Friend Class frmExport
 			
 			'ExportFile
 			'""
-			defval = "Main"
+			sec = "Main"
 			key = "ExportFile"
-			sec = ""
-			Dim outval = ReadINI(defval, key, sec, INIfile)
+			defval = ""
+			Dim outval = ReadINI(sec, key, defval, INIfile)
 			If outval <> "" Then lblFilename.Text = outval
 			
 			'ExportFields
 			Me.lstFieldsSelected.Items.Clear()
-			' Here defval carries the section and sec the default, keeping ReadINI's (section,
-			' key, default, file) order used above.
-			defval = "Main"
+			sec = "Main"
 			key = "ExportFields"
-			sec = ""
-			readval = ReadINI(defval, key, sec, INIfile)
+			defval = ""
+			readval = ReadINI(sec, key, defval, INIfile)
 			If readval <> "" Then
 				str = Split(readval, "~~")
 				' Every saved field ends with "~~", so the split leaves an empty last piece that
