@@ -178,7 +178,7 @@ Friend Class frmCustomServices
     End Sub
     Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
         Dim options(8) As String
-        Dim cmdStatus As Short
+        Dim rec_status As Short
         Dim ExecStatus As Short
         Dim tempStatus As Short
         Try
@@ -188,7 +188,7 @@ Friend Class frmCustomServices
             tempStatus = 0
             ' A blank status is treated as 0.
             If txtSTATUS.Text <> "" Then tempStatus = CShort(txtSTATUS.Text)
-            cmdStatus = REC_UNCH
+            rec_status = REC_UNCH
             ' Record keys are the vehicle key, "~", then the service name. Delete and the list
             ' lookup rebuild the key the same way, so all three must stay in step.
             options(0) = VB6.GetItemString(lstKeys, cboMasterList.SelectedIndex) & "~" & cboService.Text
@@ -205,25 +205,25 @@ Friend Class frmCustomServices
                 ' place. The old row is deleted and a new one added under the new key.
                 If options(0) <> txtKey.Text Then 'service type has been CHANGED
                     delete_record(txtKey.Text, "AutoFileSVeh") 'delete Key
-                    If InstallType <> "Win" Then cmdStatus = REC_NEW
-                    save_service_veh("add", 0, cmdStatus, options(0), options(1), options(2), options(3), options(4), options(5), options(6), options(7))
+                    If InstallType <> "Win" Then rec_status = REC_NEW
+                    save_service_veh("add", 0, rec_status, options(0), options(1), options(2), options(3), options(4), options(5), options(6), options(7))
                 Else
                     ' Non-"Win" installs keep REC_NEW on a record that has never left that state,
                     ' and mark any other edited record REC_CHGE. "Win" installs always save
                     ' REC_UNCH.
                     If InstallType <> "Win" Then 'If InstallType = "Mobile" then update the field change from new to changed
                         If tempStatus <> REC_NEW Then
-                            cmdStatus = REC_CHGE
+                            rec_status = REC_CHGE
                         Else
-                            cmdStatus = REC_NEW
+                            rec_status = REC_NEW
                         End If
                     End If
-                    save_service_veh("update", 0, cmdStatus, options(0), options(1), options(2), options(3), options(4), options(5), options(6), options(7))
+                    save_service_veh("update", 0, rec_status, options(0), options(1), options(2), options(3), options(4), options(5), options(6), options(7))
                 End If
             Else
                 'new record
-                If InstallType <> "Win" Then cmdStatus = REC_NEW
-                save_service_veh("add", 0, cmdStatus, options(0), options(1), options(2), options(3), options(4), options(5), options(6), options(7))
+                If InstallType <> "Win" Then rec_status = REC_NEW
+                save_service_veh("add", 0, rec_status, options(0), options(1), options(2), options(3), options(4), options(5), options(6), options(7))
             End If
             'Update display
             cboMasterList_TextChanged(cboMasterList, New System.EventArgs)
@@ -269,7 +269,7 @@ Friend Class frmCustomServices
         cboMasterList.SelectedIndex = My.Forms.frmEditMaster.lstMasterItems.SelectedIndex
     End Sub
     Private Sub lstMasterItems_SelIdxChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lstMasterItems.SelectedIndexChanged
-        Dim tempVehicle As String
+        Dim service_name As String
         Dim i As Integer
         Dim servicecmd As OleDb.OleDbCommand
         Dim servicers As OleDb.OleDbDataReader
@@ -286,12 +286,12 @@ Friend Class frmCustomServices
                 Do While servicers.Read
                     txtSTATUS.Text = servicers(1).ToString
                     txtKey.Text = servicers(2).ToString
-                    tempVehicle = Microsoft.VisualBasic.Right(servicers(2).ToString, servicers(2).ToString.Length - InStr(1, servicers(2).ToString, "~"))
+                    service_name = Microsoft.VisualBasic.Right(servicers(2).ToString, servicers(2).ToString.Length - InStr(1, servicers(2).ToString, "~"))
                     ' The field is reset to blank first, so a service name that is missing from
                     ' the type list shows as blank.
                     cboService.SelectedIndex = 0
                     For i = 0 To cboService.Items.Count - 1
-                        If VB6.GetItemString(cboService, i) = tempVehicle Then cboService.SelectedIndex = i
+                        If VB6.GetItemString(cboService, i) = service_name Then cboService.SelectedIndex = i
                     Next i
                     ' The flag is stored as the text of a CheckState value, so "1" reads back as
                     ' Checked and an empty value reads as Unchecked.

@@ -1107,47 +1107,47 @@ Friend Class frmEditMaster
 
             If MsgBox("Do you want to CLEAR this Master List?" & CR & CR & "This will delete ALL entries.", MsgBoxStyle.YesNo, "Clear Master List") <> MsgBoxResult.Yes Then Exit Sub
 
-            ' Selection events are suppressed while the list is emptied. mystr only ever takes one
+            ' Selection events are suppressed while the list is emptied. table_name only ever takes one
             ' of the fixed table names below.
             frmReady = False
 
             Dim mycmd As New OleDbCommand
-            Dim mystr As String = ""
+            Dim table_name As String = ""
             Dim i As Integer
             mycmd.Connection = con
 
             If cboMasterList.SelectedIndex = 1 Then 'oil grade
-                mystr = "AutoFileOil"
+                table_name = "AutoFileOil"
             ElseIf cboMasterList.SelectedIndex = 2 Then 'fuel type
-                mystr = "AutoFileFTyp"
+                table_name = "AutoFileFTyp"
             ElseIf cboMasterList.SelectedIndex = 3 Then 'vendor
-                mystr = "AutoFileVend"
+                table_name = "AutoFileVend"
             ElseIf cboMasterList.SelectedIndex = 4 Then 'payment type
-                mystr = "AutoFilePmt"
+                table_name = "AutoFilePmt"
             ElseIf cboMasterList.SelectedIndex = 5 Then 'category
-                mystr = "AutoFileCat"
+                table_name = "AutoFileCat"
             ElseIf cboMasterList.SelectedIndex = 6 Then 'for
-                mystr = "AutoFileFor"
+                table_name = "AutoFileFor"
             ElseIf cboMasterList.SelectedIndex = 7 Then 'destination
-                mystr = "AutoFileDest"
+                table_name = "AutoFileDest"
             ElseIf cboMasterList.SelectedIndex = 8 Then 'why
-                mystr = "AutoFileWhy"
+                table_name = "AutoFileWhy"
             ElseIf cboMasterList.SelectedIndex = 9 Then 'service types
-                mystr = "AutoFileSTyp"
+                table_name = "AutoFileSTyp"
             End If
 
             If InstallType <> "Win" Then
                 ' Rows still at 8 are deleted first so that the UPDATE below only flags the
                 ' remaining rows. Reversing the two would turn the 8 rows into 2 instead of
                 ' removing them.
-                mycmd.CommandText = "DELETE FROM " & mystr & "  WHERE [REC_STATUS]=8"
+                mycmd.CommandText = "DELETE FROM " & table_name & "  WHERE [REC_STATUS]=8"
                 i = mycmd.ExecuteNonQuery
                 'update records' status with 2 to be deleted from web
-                mycmd.CommandText = "UPDATE " & mystr & "  SET [REC_STATUS]=2 WHERE [REC_STATUS]<>2"
+                mycmd.CommandText = "UPDATE " & table_name & "  SET [REC_STATUS]=2 WHERE [REC_STATUS]<>2"
                 i = mycmd.ExecuteNonQuery
             Else
                 ' Win installs delete every row, including rows already flagged 2.
-                mycmd.CommandText = "DELETE FROM " & mystr
+                mycmd.CommandText = "DELETE FROM " & table_name
                 i = mycmd.ExecuteNonQuery
             End If
 

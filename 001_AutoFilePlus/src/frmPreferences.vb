@@ -118,37 +118,37 @@ Friend Class frmPreferences
 			cboEconomy.SelectedIndex = 0
 			cboRemindUnits.SelectedIndex = 0
 			
-			Dim rstemp As String = ""
-            rstemp = CommonMod.get_pref(prefs_table, "currency_symbol")
-            If rstemp <> "" Then txtCurrency.Text = rstemp
-            rstemp = CommonMod.get_pref(prefs_table, "date_format")
-            If rstemp <> "" Then cboDateFmt.Text = rstemp
-            rstemp = CommonMod.get_pref(prefs_table, "date_sep")
-            If rstemp <> "" Then cboDateSep.Text = rstemp
-            rstemp = CommonMod.get_pref(prefs_table, "units_distance")
-            If rstemp <> "" Then cboDistance.Text = rstemp
-            rstemp = CommonMod.get_pref(prefs_table, "units_volume")
-            If rstemp <> "" Then cboVolume.Text = rstemp
-            rstemp = CommonMod.get_pref(prefs_table, "units_economy")
-            If rstemp <> "" Then cboEconomy.Text = rstemp
-            rstemp = CommonMod.get_pref(prefs_table, "remind_distance")
-            If rstemp <> "" Then txtRemindDistance.Text = rstemp
-            rstemp = CommonMod.get_pref(prefs_table, "remind_time")
-            If rstemp <> "" Then txtRemindTime.Text = rstemp
-            rstemp = CommonMod.get_pref(prefs_table, "remind_units")
-            If rstemp <> "" Then cboRemindUnits.Text = rstemp
-            rstemp = CommonMod.get_pref(prefs_table, "remind_time_on")
+			Dim pref_val As String = ""
+            pref_val = CommonMod.get_pref(prefs_table, "currency_symbol")
+            If pref_val <> "" Then txtCurrency.Text = pref_val
+            pref_val = CommonMod.get_pref(prefs_table, "date_format")
+            If pref_val <> "" Then cboDateFmt.Text = pref_val
+            pref_val = CommonMod.get_pref(prefs_table, "date_sep")
+            If pref_val <> "" Then cboDateSep.Text = pref_val
+            pref_val = CommonMod.get_pref(prefs_table, "units_distance")
+            If pref_val <> "" Then cboDistance.Text = pref_val
+            pref_val = CommonMod.get_pref(prefs_table, "units_volume")
+            If pref_val <> "" Then cboVolume.Text = pref_val
+            pref_val = CommonMod.get_pref(prefs_table, "units_economy")
+            If pref_val <> "" Then cboEconomy.Text = pref_val
+            pref_val = CommonMod.get_pref(prefs_table, "remind_distance")
+            If pref_val <> "" Then txtRemindDistance.Text = pref_val
+            pref_val = CommonMod.get_pref(prefs_table, "remind_time")
+            If pref_val <> "" Then txtRemindTime.Text = pref_val
+            pref_val = CommonMod.get_pref(prefs_table, "remind_units")
+            If pref_val <> "" Then cboRemindUnits.Text = pref_val
+            pref_val = CommonMod.get_pref(prefs_table, "remind_time_on")
             ' With Option Strict Off the stored string converts to Boolean, so "1" checks the box
             ' and "0" clears it.
-            If rstemp <> "" Then chkRemindTime.Checked = rstemp
-            rstemp = CommonMod.get_pref(prefs_table, "remind_dist_on")
-            If rstemp <> "" Then chkRemindDistance.Checked = rstemp
-            rstemp = CommonMod.get_pref(prefs_table, "auto_add")
-            If rstemp <> "" Then chkAutoAdd.Checked = rstemp
-            rstemp = CommonMod.get_pref(prefs_table, "confirm_del")
-            If rstemp <> "" Then chkDelete.Checked = rstemp
-            rstemp = CommonMod.get_pref(prefs_table, "backup_DBs")
-            If rstemp <> "" Then chkBackup.Checked = rstemp
+            If pref_val <> "" Then chkRemindTime.Checked = pref_val
+            pref_val = CommonMod.get_pref(prefs_table, "remind_dist_on")
+            If pref_val <> "" Then chkRemindDistance.Checked = pref_val
+            pref_val = CommonMod.get_pref(prefs_table, "auto_add")
+            If pref_val <> "" Then chkAutoAdd.Checked = pref_val
+            pref_val = CommonMod.get_pref(prefs_table, "confirm_del")
+            If pref_val <> "" Then chkDelete.Checked = pref_val
+            pref_val = CommonMod.get_pref(prefs_table, "backup_DBs")
+            If pref_val <> "" Then chkBackup.Checked = pref_val
 
             ' Taken after the stored prefs are applied, so these are the baseline that Save passes
             ' with each new value.
