@@ -163,19 +163,6 @@ Partial Class MainForm
     Friend WithEvents dtpTripDateStart As System.Windows.Forms.DateTimePicker
     Friend WithEvents dtpTripDateStop As System.Windows.Forms.DateTimePicker
     Friend WithEvents dtpServDateIn As System.Windows.Forms.DateTimePicker
-    Private mDataFolder As String
-    Private mDatabaseName As String
-    Private mBackupFolder As String
-    Private mHelpFile As String
-    Private mCurrentVehicle As String
-    Private mCurrentKey As String
-    Private mCurrentType As String
-    Private mOdoUnits As String
-    Private mVolumeUnits As String
-    Private mCurrency As String
-    Private mDateFormat As String
-    Private mLastFile As String
-    Private mLoading As Boolean
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()

@@ -502,12 +502,12 @@ Module Module1
     ''' Zero shows as blank instead of "0.00"; other values round to two places, so 3.456 gives
     ''' "3.46".
     ''' </summary>
-    Function MyFmt(ByRef myStr As Double) As String
+    Function MyFmt(ByRef value As Double) As String
         ' custom number formatter
-        If myStr = 0 Then
+        If value = 0 Then
             MyFmt = ""
         Else
-            MyFmt = VB6.Format(myStr, "0.00")
+            MyFmt = VB6.Format(value, "0.00")
         End If
     End Function
 

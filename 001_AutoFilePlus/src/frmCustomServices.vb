@@ -158,9 +158,9 @@ Friend Class frmCustomServices
             txtKey.Text = ""
             cmdEdit_Click(cmdEdit, New System.EventArgs())
             cboService.SelectedIndex = 0
-            chkRepeatDist.CheckState = 1
+            chkRepeatDist.CheckState = System.Windows.Forms.CheckState.Checked
             txtService(3).Text = ""
-            chkRepeatTime.CheckState = 0
+            chkRepeatTime.CheckState = System.Windows.Forms.CheckState.Unchecked
             txtService(5).Text = ""
             ' Index 2 is "months" and index 0 of cboFromLast is "scheduled".
             cboRepeatUnits.SelectedIndex = 2
