@@ -6,12 +6,7 @@ Imports Primeworks.IO.Compression
 Imports Primeworks.Remote
 
 Namespace JaldeNo
-' --- Module level variables
 Partial Module Module1
-
-#Region " Shared variables "
-
-#End Region
 
 #Region " Shared routines "
     ''' <summary>
