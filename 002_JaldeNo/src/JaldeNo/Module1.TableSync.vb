@@ -97,7 +97,7 @@ Partial Module Module1
     ' deleted counts.
     Private Function apply_rows(ByVal cmd As Object, ByVal rows As List(Of Object()), ByVal replaceAll As Boolean) As Integer()
         Dim counts() As Integer = {0, 0, 0}
-        Dim names() As String = CType(ColNames, String())
+        Dim names() As String = ColNames
 
         If replaceAll Then counts(2) = prep(cmd, "DELETE FROM " & TableName).ExecuteNonQuery()
         For Each row As Object() In rows

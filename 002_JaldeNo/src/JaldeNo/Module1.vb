@@ -30,7 +30,7 @@ Partial Module Module1
     Private InsertSql As String
     Private ConnectMethod As String
     Private TableName As String
-    Private ColNames As Object
+    Private ColNames As String()
     Private DefValue As String
     Private tablecounter As Integer
 
