@@ -350,7 +350,6 @@ Module CommonMod
         Dim dlgResult As System.Windows.Forms.DialogResult
         Dim foundFile As String
         Dim f As C1ZipFile
-        Dim subkeyvalue As String
 
         Try
             'see if restore and overwrite data
@@ -416,9 +415,8 @@ Module CommonMod
             ' Only WM installs write sync_mode. A "Win" install exits with no restore message.
             If InstallType = "WM" Then
                 result = MsgBox("Database restore complete. The PC software will now be closed." & CR & CR & "You must synchronize your handheld in order to update the handheld data files." & CR & CR & "PLEASE ACTIVESYNC NOW.", MsgBoxStyle.OkOnly, "Restore Complete")
-                subkeyvalue = "pc_overwrites"
                 Dim regKey As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\QuareNo\AutoFile")
-                regKey.SetValue("sync_mode", subkeyvalue)
+                regKey.SetValue("sync_mode", "pc_overwrites")
             ElseIf InstallType = "BB" Then
                 result = MsgBox("Database restore complete. The PC software will now be closed." & CR & CR & "You must perform a synchronization operation in order to update the handheld data files." & CR & CR & "PLEASE SYNC NOW.", MsgBoxStyle.OkOnly, "Restore Complete")
             ElseIf InstallType = "Palm" Then
@@ -1054,12 +1052,10 @@ Module CommonMod
 
         Dim x1 As Integer
         Dim x2 As Integer
-        Dim tmp As String
 
         x1 = InStr(start, xml_text, Tag, CompareMethod.Text)
         x2 = InStr(x1, xml_text, Replace(Tag, "<", "</"), CompareMethod.Text)
-        tmp = Replace(Mid$(xml_text, x1 + Len(Tag), x2 - x1 - Len(Tag)), "&amp;", "&")
-        xml_strip = tmp
+        xml_strip = Replace(Mid$(xml_text, x1 + Len(Tag), x2 - x1 - Len(Tag)), "&amp;", "&")
 
     End Function
 

@@ -169,7 +169,7 @@ Friend Class frmCustomServices
             ' The limit is checked after the form has entered edit mode, so cancelling here
             ' restores the previously selected record.
             If lstMasterItems.Items.Count >= 100 Then
-                result = MsgBox("The maximum number of items is " & Format(CShort(100), "#") & ".", MsgBoxStyle.OkOnly, "Maximum Items")
+                result = MsgBox("The maximum number of items is " & Format(100, "#") & ".", MsgBoxStyle.OkOnly, "Maximum Items")
                 cmdCancel_Click(cmdCancel, New System.EventArgs())
             End If
         Catch excep As System.Exception

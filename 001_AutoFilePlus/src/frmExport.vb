@@ -111,11 +111,9 @@ Friend Class frmExport
             result = WriteINI(sec, key, s, INIfile)
 
             'save ExportData drop down
-            Dim ind As Integer = 0
-            ind = cboExport.SelectedIndex
             sec = "Main"
             key = "ExportData"
-            sval = Support.Format(ind)
+            sval = Support.Format(cboExport.SelectedIndex)
             result = WriteINI(sec, key, sval, INIfile)
 
             Dim delim_setting As String = "comma"

@@ -406,7 +406,6 @@ Friend Class frmGraph
     End Sub
 
 	Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
-		Dim CMDResult As System.Windows.Forms.DialogResult
 		Dim CMDFileName As String
 		
 		' Any error while saving ends the handler with the error shown.
@@ -419,8 +418,7 @@ Friend Class frmGraph
 		CommonDialog1Save.DefaultExt = "*.gif"
 		
 		
-        CMDResult = CommonDialog1Save.ShowDialog
-        If CMDResult = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If CommonDialog1Save.ShowDialog = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
         CMDFileName = CommonDialog1Save.FileName
         ' The format follows the last three characters of the file name, and anything other than
         ' gif or bmp is saved as JPEG.

@@ -352,7 +352,6 @@ Friend Class frmImport
         Dim oleSqlUpd As String
         Dim num_upd As Integer
         Dim sFields As String
-        Dim i_cmbImport, i_cmbDateFmt, i_cmbDistance, i_cmbVolume As Integer
 
         Try
 
@@ -388,20 +387,14 @@ Friend Class frmImport
             Setting = Format(chkHeader.CheckState, "")
             result = WriteINI(sections, keyname, Setting, INIfile)
 
-            i_cmbImport = 0
-            i_cmbImport = cboImport.SelectedIndex
-
             sections = "Main"
             keyname = "ImportData"
-            Setting = Format(i_cmbImport, "")
+            Setting = Format(cboImport.SelectedIndex, "")
             result = WriteINI(sections, keyname, Setting, INIfile)
-
-            i_cmbDateFmt = 0
-            i_cmbDateFmt = cboDateFmt.SelectedIndex
 
             sections = "Main"
             keyname = "ImportDateFmt"
-            Setting = Format(i_cmbDateFmt, "")
+            Setting = Format(cboDateFmt.SelectedIndex, "")
             result = WriteINI(sections, keyname, Setting, INIfile)
 
             If optDLtab.Checked Then
@@ -416,18 +409,14 @@ Friend Class frmImport
                 result = WriteINI(sections, keyname, Setting, INIfile)
             End If
 
-            i_cmbDistance = cboDistance.SelectedIndex
-
             sections = "Main"
             keyname = "ImportDistance"
-            Setting = Format(i_cmbDistance, "")
+            Setting = Format(cboDistance.SelectedIndex, "")
             result = WriteINI(sections, keyname, Setting, INIfile)
-
-            i_cmbVolume = cboVolume.SelectedIndex
 
             sections = "Main"
             keyname = "ImportVolume"
-            Setting = Format(i_cmbVolume, "")
+            Setting = Format(cboVolume.SelectedIndex, "")
             result = WriteINI(sections, keyname, Setting, INIfile)
 
             fNumber = FreeFile()
